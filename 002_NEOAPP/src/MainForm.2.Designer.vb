@@ -1,0 +1,54 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SplitContainerMain As System.Windows.Forms.SplitContainer
+    Friend WithEvents TimerRefresco As System.Windows.Forms.Timer
+    Friend WithEvents SplitContainerLeft As System.Windows.Forms.SplitContainer
+    Friend WithEvents labelConnected As System.Windows.Forms.Label
+    Friend WithEvents labelModel As System.Windows.Forms.Label
+    Friend WithEvents labelIP As System.Windows.Forms.Label
+    Friend WithEvents labelAP As System.Windows.Forms.Label
+    Friend WithEvents btnConnect As System.Windows.Forms.Button
+    Friend WithEvents btnExtract As System.Windows.Forms.Button
+    Friend WithEvents ToolStripContainer1 As System.Windows.Forms.ToolStripContainer
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SystemToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NEOToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ETXToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FrontalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnableEMGDebugConfigToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnableToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DisableToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ScreenCalibrationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MELDARELDiscoverToolToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents panelStatusLabels As System.Windows.Forms.Panel
+    Friend WithEvents LabelStatusFLT As System.Windows.Forms.Label
+    Friend WithEvents LabelStatusEMG As System.Windows.Forms.Label
+    Friend WithEvents LabelStatusDIS As System.Windows.Forms.Label
+    Friend WithEvents panelExtensionInfo As System.Windows.Forms.Panel
+    Friend WithEvents LabelExtensionInfo As System.Windows.Forms.Label
+    Friend WithEvents labelExtensionUnlink As System.Windows.Forms.Label
+    Friend WithEvents LabelExtensionConnection As System.Windows.Forms.Label
+    Friend WithEvents AccessLevelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangeAccessLevelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RememberPasswordToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ForgetPasswordToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowPasswordsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnUdpClients As System.Windows.Forms.Button
+    Friend WithEvents btnSupervision As System.Windows.Forms.Button
+    Friend WithEvents btnVumeters As System.Windows.Forms.Button
+    Friend WithEvents btnFileTransfer As System.Windows.Forms.Button
+    Friend WithEvents btnSystem As System.Windows.Forms.Button
+    Friend WithEvents btnMeasurements As System.Windows.Forms.Button
+    Friend WithEvents btnETXComm As System.Windows.Forms.Button
+    Friend WithEvents btnAudioMessages As System.Windows.Forms.Button
+    Friend WithEvents btnGPIO As System.Windows.Forms.Button
+    Friend WithEvents btnPresets As System.Windows.Forms.Button
+    Friend WithEvents btnFlexnet As System.Windows.Forms.Button
+    Friend WithEvents btnSerialPorts As System.Windows.Forms.Button
+    Friend WithEvents btnEvents As System.Windows.Forms.Button
+    Friend WithEvents btnZoneManager As System.Windows.Forms.Button
+    Friend WithEvents panelExtensionTag As Panel
+    Friend WithEvents Label2 As Label
+End Class

@@ -1,0 +1,51 @@
+Partial Class MainFormOld
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents rbInput13 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbInput12 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbInput11 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbInput10 As System.Windows.Forms.RadioButton
+    Friend WithEvents btnConfigCobranet6 As System.Windows.Forms.Button
+    Friend WithEvents btnConfigCobranet8 As System.Windows.Forms.Button
+    Friend WithEvents btnConfigCobranet7 As System.Windows.Forms.Button
+    Friend WithEvents btnConfigCobranet1 As System.Windows.Forms.Button
+    Friend WithEvents btnConfigCobranet2 As System.Windows.Forms.Button
+    Friend WithEvents btnConfigCobranet3 As System.Windows.Forms.Button
+    Friend WithEvents btnConfigCobranet5 As System.Windows.Forms.Button
+    Friend WithEvents btnConfigCobranet4 As System.Windows.Forms.Button
+    Friend WithEvents rbInput9 As System.Windows.Forms.RadioButton
+    Friend WithEvents btnPrioConfig As System.Windows.Forms.Button
+    Friend WithEvents btnOpenVumeters As System.Windows.Forms.Button
+    Friend WithEvents textMensajes As System.Windows.Forms.TextBox
+    Friend WithEvents btnFirmware As System.Windows.Forms.Button
+    Friend WithEvents btnCobranetInfo As System.Windows.Forms.Button
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents SystemToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnGPIOConfig As System.Windows.Forms.Button
+    Friend WithEvents chkBroadcastMode As System.Windows.Forms.CheckBox
+    Friend WithEvents textLogs As System.Windows.Forms.TextBox
+    Friend WithEvents tabInfoPanel As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents tabLogs As System.Windows.Forms.TabPage
+    Friend WithEvents btnReadErrorLog As System.Windows.Forms.Button
+    Friend WithEvents btnClearErrorLog As System.Windows.Forms.Button
+    Friend WithEvents btnSaveErrorLog As System.Windows.Forms.Button
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents GroupBoxSystem As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBoxMeas As System.Windows.Forms.GroupBox
+    Friend WithEvents btnSystem As System.Windows.Forms.Button
+    Friend WithEvents ScreenCalibrationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAcsi As System.Windows.Forms.Button
+    Friend WithEvents ButtonDebug1 As System.Windows.Forms.Button
+    Friend WithEvents btnSupervision As System.Windows.Forms.Button
+    Friend WithEvents btnEvents As System.Windows.Forms.Button
+    Friend WithEvents btnAudioMsg As System.Windows.Forms.Button
+    Friend WithEvents numTestValue1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents btnPresets As System.Windows.Forms.Button
+    Friend WithEvents btnMeasurements As System.Windows.Forms.Button
+    Friend WithEvents btnAdauTest As System.Windows.Forms.Button
+    Friend WithEvents btnZoneManager As System.Windows.Forms.Button
+    Friend WithEvents ResetToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NEOToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,57 @@
+Partial Class MainFormOld
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ETXToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FrontalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabelStatusEMG As System.Windows.Forms.Label
+    Friend WithEvents LabelStatusFLT As System.Windows.Forms.Label
+    Friend WithEvents LabelStatusDIS As System.Windows.Forms.Label
+    Friend WithEvents tabPageErrors As System.Windows.Forms.TabPage
+    Friend WithEvents listBoxErrors As System.Windows.Forms.ListBox
+    Friend WithEvents EnableEMGDebugConfigToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnableToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DisableToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSerialPorts As System.Windows.Forms.Button
+    Friend WithEvents MELDARELDiscoverToolToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnFlexnet As System.Windows.Forms.Button
+    Friend WithEvents LabelExtensionInfo As System.Windows.Forms.Label
+    Friend WithEvents labelExtensionUnlink As Label
+    Friend WithEvents LabelExtensionConnection As System.Windows.Forms.Label
+    Friend WithEvents btnSimeTest As System.Windows.Forms.Button
+    Friend WithEvents panelHiddenFeatures As System.Windows.Forms.Panel
+    Friend WithEvents TimerEventos As System.Windows.Forms.Timer
+    Friend WithEvents numTestRxBundle As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents groupAudioTestMode As System.Windows.Forms.GroupBox
+    Friend WithEvents rbAudioTestModeOFF As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAudioTestModeON As System.Windows.Forms.RadioButton
+    Friend WithEvents TimerAudioTestMode As System.Windows.Forms.Timer
+    Friend WithEvents numTestTxBundle As System.Windows.Forms.NumericUpDown
+    Friend WithEvents labelTxBundle As System.Windows.Forms.Label
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents ButtonDebug2 As System.Windows.Forms.Button
+    Friend WithEvents ButtonDebug3 As System.Windows.Forms.Button
+    Friend WithEvents btnETXComm As System.Windows.Forms.Button
+    Friend WithEvents btnTrace As System.Windows.Forms.Button
+    Friend WithEvents groupLiveSourcesTest As System.Windows.Forms.GroupBox
+    Friend WithEvents chkLiveSourceEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRemoteMaintenance As CheckBox
+    Private WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Private WithEvents LineShape8 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Private WithEvents LineShape7 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Private WithEvents LineShape6 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Private WithEvents LineShape5 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Private WithEvents LineShape4 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Private WithEvents LineShape3 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Private WithEvents LineShape2 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Private WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Private WithEvents LineShape10 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Private WithEvents LineShape9 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents btnHercules As Button
+    Friend WithEvents btnPrintLogEntries As System.Windows.Forms.Button
+    Friend WithEvents btnDelays As System.Windows.Forms.Button
+    Friend WithEvents btnUdpClientsInfo As System.Windows.Forms.Button
+    Friend WithEvents btnDiscLogo As System.Windows.Forms.Button
+    Friend WithEvents AccessLevelToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ChangeAccessLevelToolStripMenuItem As ToolStripMenuItem
+End Class

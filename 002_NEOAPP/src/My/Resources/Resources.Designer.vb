@@ -1,0 +1,482 @@
+Option Strict On
+Option Explicit On
+
+Imports System
+
+Namespace My.Resources
+    
+    '''<summary>
+    '''  A strongly-typed resource class, for looking up localized strings, etc.
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "17.0.0.0"),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Friend Class ResourcesFW
+        
+        Private Shared resourceMan As Global.System.Resources.ResourceManager
+        
+        Private Shared resourceCulture As Global.System.Globalization.CultureInfo
+        
+        <Global.System.Diagnostics.CodeAnalysis.SuppressMessageAttribute("Microsoft.Performance", "CA1811:AvoidUncalledPrivateCode")>  _
+        Friend Sub New()
+            MyBase.New
+        End Sub
+        
+        '''<summary>
+        '''  Returns the cached ResourceManager instance used by this class.
+        '''</summary>
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+        Friend Shared ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If Object.ReferenceEquals(resourceMan, Nothing) Then
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("NEOAPP.ResourcesFW", GetType(ResourcesFW).Assembly)
+                    resourceMan = temp
+                End If
+                Return resourceMan
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Overrides the current thread's CurrentUICulture property for all
+        '''  resource lookups using this strongly typed resource class.
+        '''</summary>
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+        Friend Shared Property Culture() As Global.System.Globalization.CultureInfo
+            Get
+                Return resourceCulture
+            End Get
+            Set
+                resourceCulture = value
+            End Set
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_neo_v02_42_00_XX_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_neo_v02_42_00_XX_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_neo_v02_42_01_XX_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_neo_v02_42_01_XX_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_neo_v02_42_02_00_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_neo_v02_42_02_00_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_neo_v02_42_03_00_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_neo_v02_42_03_00_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_neo_v02_42_04_00_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_neo_v02_42_04_00_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_neo_v02_42_05_00_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_neo_v02_42_05_00_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_neo_v02_42_06_00_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_neo_v02_42_06_00_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_neo_v02_42_07_00_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_neo_v02_42_07_00_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property front_neo_vXX_XX_XX_42_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("front_neo_vXX_XX_XX_42_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property neo_update_bundle_v02_42_00_42() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("neo_update_bundle_v02_42_00_42", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property neo_update_bundle_v02_42_01_42() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("neo_update_bundle_v02_42_01_42", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+    End Class
+    
+    '''<summary>
+    '''  A strongly-typed resource class, for looking up localized strings, etc.
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "17.0.0.0"),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Friend Class ResourcesFWOEM
+        
+        Private Shared resourceMan As Global.System.Resources.ResourceManager
+        
+        Private Shared resourceCulture As Global.System.Globalization.CultureInfo
+        
+        <Global.System.Diagnostics.CodeAnalysis.SuppressMessageAttribute("Microsoft.Performance", "CA1811:AvoidUncalledPrivateCode")>  _
+        Friend Sub New()
+            MyBase.New
+        End Sub
+        
+        '''<summary>
+        '''  Returns the cached ResourceManager instance used by this class.
+        '''</summary>
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+        Friend Shared ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If Object.ReferenceEquals(resourceMan, Nothing) Then
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("NEOAPP.ResourcesFWOEM", GetType(ResourcesFWOEM).Assembly)
+                    resourceMan = temp
+                End If
+                Return resourceMan
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Overrides the current thread's CurrentUICulture property for all
+        '''  resource lookups using this strongly typed resource class.
+        '''</summary>
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+        Friend Shared Property Culture() As Global.System.Globalization.CultureInfo
+            Get
+                Return resourceCulture
+            End Get
+            Set
+                resourceCulture = value
+            End Set
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_v02_42_00_XX_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_v02_42_00_XX_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_v02_42_01_XX_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_v02_42_01_XX_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_v02_42_02_00_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_v02_42_02_00_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_v02_42_03_00_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_v02_42_03_00_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_v02_42_04_00_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_v02_42_04_00_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_v02_42_05_00_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_v02_42_05_00_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_v02_42_06_00_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_v02_42_06_00_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_v02_42_07_00_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_v02_42_07_00_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property front_vXX_XX_XX_42_UPDATE() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("front_vXX_XX_XX_42_UPDATE", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property update_bundle_v02_42_00_42() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("update_bundle_v02_42_00_42", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property update_bundle_v02_42_01_42() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("update_bundle_v02_42_01_42", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+    End Class
+    
+    '''<summary>
+    '''  A strongly-typed resource class, for looking up localized strings, etc.
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "17.0.0.0"),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Friend Class ResourcesFWPlus
+        
+        Private Shared resourceMan As Global.System.Resources.ResourceManager
+        
+        Private Shared resourceCulture As Global.System.Globalization.CultureInfo
+        
+        <Global.System.Diagnostics.CodeAnalysis.SuppressMessageAttribute("Microsoft.Performance", "CA1811:AvoidUncalledPrivateCode")>  _
+        Friend Sub New()
+            MyBase.New
+        End Sub
+        
+        '''<summary>
+        '''  Returns the cached ResourceManager instance used by this class.
+        '''</summary>
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+        Friend Shared ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If Object.ReferenceEquals(resourceMan, Nothing) Then
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("NEOAPP.ResourcesFWPlus", GetType(ResourcesFWPlus).Assembly)
+                    resourceMan = temp
+                End If
+                Return resourceMan
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Overrides the current thread's CurrentUICulture property for all
+        '''  resource lookups using this strongly typed resource class.
+        '''</summary>
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+        Friend Shared Property Culture() As Global.System.Globalization.CultureInfo
+            Get
+                Return resourceCulture
+            End Get
+            Set
+                resourceCulture = value
+            End Set
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_NEO4250Eplus_v03_06_05_00_update() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_NEO4250Eplus_v03.06.05.00_update", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_NEO4500Eplus_v03_06_07_00_update() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_NEO4500Eplus_v03.06.07.00_update", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_NEO4500LEplus_v03_06_06_00_update() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_NEO4500LEplus_v03.06.06.00_update", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_NEO8060plus_v03_06_01_06_update() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_NEO8060plus_v03.06.01.06_update", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property etx_NEO8250Eplus_v03_06_03_00_update() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("etx_NEO8250Eplus_v03.06.03.00_update", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property front_neoplus_vxx_xx_xx_06_update() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("front_neoplus_vxx.xx.xx.06_update", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property mipaud_v01_01_01_01_update() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("mipaud_v01.01.01.01_update", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property NEO4250Eplus_v03_06_05_00_update_bundle() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("NEO4250Eplus_v03.06.05.00_update_bundle", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property NEO4500Eplus_v03_06_07_00_update_bundle() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("NEO4500Eplus_v03.06.07.00_update_bundle", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property NEO4500LEplus_v03_06_06_00_update_bundle() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("NEO4500LEplus_v03.06.06.00_update_bundle", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property NEO8060plus_v03_06_01_06_update_bundle() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("NEO8060plus_v03.06.01.06_update_bundle", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Friend Shared ReadOnly Property NEO8250Eplus_v03_06_03_00_update_bundle() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("NEO8250Eplus_v03.06.03.00_update_bundle", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
+    End Class
+End Namespace

@@ -1,0 +1,47 @@
+Imports MELDAREL.Device
+Imports System.Net.Sockets
+Imports System.Windows.Forms.VisualStyles.VisualStyleElement.ToolBar
+Imports System.Drawing.Drawing2D
+
+Public Class formCustomTime
+
+    ' Device
+    Private WithEvents neo As NEO240EN
+
+    ' Public constructor
+    Public Sub New(ByRef neoRef As NEO240EN)
+
+        ' This call is required by the designer.
+        InitializeComponent()
+
+        ' Neo
+        neo = neoRef
+
+        ' Add any initialization after the InitializeComponent() call.
+        Dim currentTime As DateTime
+
+        ' On failure the picker keeps its designer value. A device time outside the picker's
+        ' 2025–2050 range throws.
+        If neo.foGetDeviceTime(currentTime, 500)("state") = NEO240EN.NEO_RESULT.NEO_SUCCESS Then
+            customTime.Value = currentTime
+        End If
+
+    End Sub
+
+    Public Declare Auto Function GetKeyState Lib "user32.dll" (ByVal keyCode As Integer) As Short
+
+    Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
+
+        ' The date comes only from the calendar and the time only from the picker. The picker's
+        ' own date part is ignored, and milliseconds are zero.
+        Dim newDateTime As DateTime = New DateTime(calendar.SelectionStart.Year, calendar.SelectionStart.Month, calendar.SelectionStart.Day, customTime.Value.Hour, customTime.Value.Minute, customTime.Value.Second)
+        neo.foSetTime(newDateTime)
+        Me.Close()
+
+    End Sub
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        Me.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,50 @@
+Partial Class formOutputConfig
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents scrollGain As TrackBar
+    Friend WithEvents labelGain As Label
+    Friend WithEvents eqBar1_boost As TrackBar
+    Friend WithEvents groupEqualizer As GroupBox
+    Friend WithEvents eqBar7_boost As TrackBar
+    Friend WithEvents eqBar6_boost As TrackBar
+    Friend WithEvents eqBar3_boost As TrackBar
+    Friend WithEvents eqBar4_boost As TrackBar
+    Friend WithEvents eqBar2_boost As TrackBar
+    Friend WithEvents eqBar5_boost As TrackBar
+    Friend WithEvents eqBar7_QSlope As NumericUpDown
+    Friend WithEvents eqBar6_QSlope As NumericUpDown
+    Friend WithEvents eqBar5_QSlope As NumericUpDown
+    Friend WithEvents eqBar4_QSlope As NumericUpDown
+    Friend WithEvents eqBar3_QSlope As NumericUpDown
+    Friend WithEvents eqBar2_QSlope As NumericUpDown
+    Friend WithEvents eqBar1_QSlope As NumericUpDown
+    Friend WithEvents eqBar7_freq As NumericUpDown
+    Friend WithEvents eqBar6_freq As NumericUpDown
+    Friend WithEvents eqBar5_freq As NumericUpDown
+    Friend WithEvents eqBar4_freq As NumericUpDown
+    Friend WithEvents eqBar3_freq As NumericUpDown
+    Friend WithEvents eqBar2_freq As NumericUpDown
+    Friend WithEvents eqBar1_freq As NumericUpDown
+    Friend WithEvents eqBar1_filterType As ComboBox
+    Friend WithEvents eqBar2_filterType As ComboBox
+    Friend WithEvents eqBar3_filterType As ComboBox
+    Friend WithEvents eqBar4_filterType As ComboBox
+    Friend WithEvents eqBar5_filterType As ComboBox
+    Friend WithEvents eqBar6_filterType As ComboBox
+    Friend WithEvents eqBar7_filterType As ComboBox
+    Friend WithEvents eqEnable As CheckBox
+    Friend WithEvents groupVolume As GroupBox
+    Friend WithEvents panelControlesEQ As Panel
+    Friend WithEvents groupLoudness As GroupBox
+    Friend WithEvents checkLoudnessEnable As CheckBox
+    Friend WithEvents groupHardClip As GroupBox
+    Friend WithEvents numHardClipLOW As NumericUpDown
+    Friend WithEvents numHardClipHI As NumericUpDown
+    Friend WithEvents labelLoudnessLevel As Label
+    Friend WithEvents scrollLoudnessLevel As TrackBar
+    Friend WithEvents GroupBox5 As GroupBox
+    Friend WithEvents numHiBoost As NumericUpDown
+    Friend WithEvents numHiFreq As NumericUpDown
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents numLoBoost As NumericUpDown
+End Class

@@ -1,0 +1,57 @@
+Partial Class formOutputConfig
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents numLoFreq As System.Windows.Forms.NumericUpDown
+    Friend WithEvents panelLoudness As System.Windows.Forms.Panel
+    Friend WithEvents groupLimiter As System.Windows.Forms.GroupBox
+    Friend WithEvents checkLimiterEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents panelLimiter As System.Windows.Forms.Panel
+    Friend WithEvents numThreshold_limiter As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numDecay_limiter As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numRMSTC_limiter As System.Windows.Forms.NumericUpDown
+    Friend WithEvents groupToneGen As System.Windows.Forms.GroupBox
+    Friend WithEvents rbToneOFF As System.Windows.Forms.RadioButton
+    Friend WithEvents numToneFreq As System.Windows.Forms.NumericUpDown
+    Friend WithEvents rbToneOn As System.Windows.Forms.RadioButton
+    Friend WithEvents groupFilter As System.Windows.Forms.GroupBox
+    Friend WithEvents comboFilterType As System.Windows.Forms.ComboBox
+    Friend WithEvents numFilterFreq As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numFilterGain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numFilterQSlope As System.Windows.Forms.NumericUpDown
+    Friend WithEvents checkFilterEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents panelFilter As System.Windows.Forms.Panel
+    Friend WithEvents groupMixer As System.Windows.Forms.GroupBox
+    Friend WithEvents scrollLineLevel As System.Windows.Forms.TrackBar
+    Friend WithEvents scrollToneLevel As System.Windows.Forms.TrackBar
+    Friend WithEvents labelToneLevel As System.Windows.Forms.Label
+    Friend WithEvents labelLineLevel As System.Windows.Forms.Label
+    Friend WithEvents TimerRefresco As System.Windows.Forms.Timer
+    Friend WithEvents labelNoiseLevel As System.Windows.Forms.Label
+    Friend WithEvents scrollNoiseLevel As System.Windows.Forms.TrackBar
+    Friend WithEvents checkNoiseMute As System.Windows.Forms.CheckBox
+    Friend WithEvents groupNoise As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboNoiseType As System.Windows.Forms.ComboBox
+    Friend WithEvents labelMute As System.Windows.Forms.Label
+    Friend WithEvents btnMuteOFF As System.Windows.Forms.Button
+    Friend WithEvents btnMuteON As System.Windows.Forms.Button
+    Friend WithEvents btnBack As System.Windows.Forms.Button
+    Friend WithEvents groupLinGainOut As System.Windows.Forms.GroupBox
+    Friend WithEvents numLinearGainOut As System.Windows.Forms.NumericUpDown
+    Friend WithEvents groupSlowLimiter As System.Windows.Forms.GroupBox
+    Friend WithEvents checkSlowLimiterEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents numThreshold_SlowLimiter As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numDecay_SlowLimiter As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numRMSTC_SlowLimiter As System.Windows.Forms.NumericUpDown
+    Friend WithEvents panelControlesEQ_coef_1 As System.Windows.Forms.Panel
+    Friend WithEvents eqBar1_btn_discard As System.Windows.Forms.Button
+    Friend WithEvents eqBar1_btn_load As System.Windows.Forms.Button
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents eqBar1_A2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar1_A1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar1_B2 As System.Windows.Forms.NumericUpDown
+End Class

@@ -1,0 +1,53 @@
+Partial Class formSupervisionConfig
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents checkAmpChOut2 As CheckBox
+    Friend WithEvents checkAmpChOut4 As CheckBox
+    Friend WithEvents checkAmpChOut6 As CheckBox
+    Friend WithEvents checkAmpChOut8 As CheckBox
+    Friend WithEvents GroupBox5 As GroupBox
+    Friend WithEvents TableLayoutPanel2 As TableLayoutPanel
+    Friend WithEvents numHiThreshold As NumericUpDown
+    Friend WithEvents numLoThreshold As NumericUpDown
+    Friend WithEvents numGainTestTolerance As NumericUpDown
+    Friend WithEvents checkPowerCharger As CheckBox
+    Friend WithEvents checkPowerBatt As CheckBox
+    Friend WithEvents checkPowerMain As CheckBox
+    Friend WithEvents groupForcedFailure As GroupBox
+    Friend WithEvents btnForceFailureDis8 As Button
+    Friend WithEvents btnForceFailureDis7 As Button
+    Friend WithEvents btnForceFailureDis6 As Button
+    Friend WithEvents btnForceFailureDis5 As Button
+    Friend WithEvents btnForceFailureDis4 As Button
+    Friend WithEvents btnForceFailureDis3 As Button
+    Friend WithEvents btnForceFailureDis2 As Button
+    Friend WithEvents btnForceFailureDis1 As Button
+    Friend WithEvents btnForceFailure8 As Button
+    Friend WithEvents btnForceFailure7 As Button
+    Friend WithEvents btnForceFailure6 As Button
+    Friend WithEvents btnForceFailure5 As Button
+    Friend WithEvents btnForceFailure4 As Button
+    Friend WithEvents btnForceFailure3 As Button
+    Friend WithEvents btnForceFailure2 As Button
+    Friend WithEvents btnForceFailure1 As Button
+    Friend WithEvents labelEPS_Batt_Error As Label
+    Friend WithEvents labelEPS_Chg_Error As Label
+    Friend WithEvents labelEPS_Main_Error As Label
+    Friend WithEvents checkOut8B As CheckBox
+    Friend WithEvents checkOut1B As CheckBox
+    Friend WithEvents checkOut2B As CheckBox
+    Friend WithEvents checkOut3B As CheckBox
+    Friend WithEvents checkOut4B As CheckBox
+    Friend WithEvents checkOut5B As CheckBox
+    Friend WithEvents checkOut6B As CheckBox
+    Friend WithEvents checkOut7B As CheckBox
+    Friend WithEvents labelStatusEOL_B8 As Label
+    Friend WithEvents labelStatusEOL_A8 As Label
+    Friend WithEvents labelStatusEOL_B7 As Label
+    Friend WithEvents labelStatusEOL_A7 As Label
+    Friend WithEvents labelStatusEOL_B6 As Label
+    Friend WithEvents labelStatusEOL_A6 As Label
+    Friend WithEvents labelStatusEOL_B5 As Label
+    Friend WithEvents labelStatusEOL_A5 As Label
+    Friend WithEvents labelStatusEOL_B4 As Label
+End Class

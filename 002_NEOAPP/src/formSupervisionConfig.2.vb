@@ -1,0 +1,544 @@
+Imports MELDAREL.Device.NEO240EN
+Imports MELDAREL.Device.PCB4488S
+Imports System.Net.Sockets
+
+Partial Public Class formSupervisionConfig
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Sends the end-of-line enable for one line whenever its A or B check box changes. Both A and
+    ''' B states go out together, so the unit always gets the pair.
+    ''' </summary>
+    Private Sub btnSendEOL_Click(sender As Object, e As EventArgs) Handles checkOut6A.CheckedChanged, _
+        checkOut8A.CheckedChanged, checkOut7A.CheckedChanged, checkOut5A.CheckedChanged, _
+        checkOut4A.CheckedChanged, checkOut3A.CheckedChanged, checkOut2A.CheckedChanged, _
+        checkOut1A.CheckedChanged, checkOut8B.CheckedChanged, checkOut7B.CheckedChanged, _
+        checkOut6B.CheckedChanged, checkOut5B.CheckedChanged, checkOut3B.CheckedChanged, _
+        checkOut4B.CheckedChanged, checkOut2B.CheckedChanged, checkOut1B.CheckedChanged
+        Dim i As Integer
+
+        On Error Resume Next
+
+        ' Automatico is True while UpdateForm copies the unit's settings into the controls. This
+        ' guard stops those programmatic changes from being sent back to the unit. The same guard
+        ' appears in every handler that writes to the unit.
+        If Not Me.Iniciado Or Me.Automatico Then Exit Sub
+        If neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        If Not neo.Connected Or Not Me.Iniciado Then Exit Sub
+
+        For i = 0 To Me.listChecksA.Count - 1
+            If sender.Equals(Me.listChecksA(i)) Or sender.Equals(Me.listChecksB(i)) Then
+                neo.foSetLineSupEOLEnable(i + 1, Me.listChecksA(i).Checked, Me.listChecksB(i).Checked)
+                Exit For
+            End If
+        Next
+
+        ' After Exit For, i still points at the pair that raised the event. The warning below is
+        ' considered only when 24h mode is on and the sender was just checked, not unchecked.
+        If neo.NeoConfig.ampSupervisionConfig.config24hMode.lineEnabled And (sender.Equals(Me.listChecksA(i)) And Me.listChecksA(i).Checked Or sender.Equals(Me.listChecksB(i)) And Me.listChecksB(i).Checked) Then
+            ' isFirst stays True only if no other A or B box is checked. The warning therefore
+            ' appears once, when EOL is first turned on for any line.
+            Dim isFirst As Boolean = True
+            For i = 0 To Me.listChecksA.Count - 1
+                If sender.Equals(Me.listChecksA(i)) Then Continue For
+                If Me.listChecksA(i).Checked Then
+                    isFirst = False
+                    Exit For
+                End If
+            Next
+            For i = 0 To Me.listChecksB.Count - 1
+                If sender.Equals(Me.listChecksB(i)) Then Continue For
+                If Me.listChecksB(i).Checked Then
+                    isFirst = False
+                    Exit For
+                End If
+            Next
+
+            If isFirst Then MessageBox.Show("The 24h mode applies to impedance line and amplifier monitoring, not for EOL.", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
+    End Sub
+
+    Private Sub numFakeActThreshold_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles numFakeActThreshold.ValueChanged
+
+        On Error Resume Next
+
+        If Not Me.Iniciado Or Me.Automatico Then Exit Sub
+        If Me.neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        neo.foSetLineSupervisorFakeActThreshold(numFakeActThreshold.Value)
+    End Sub
+    Private Sub checkZSupEnable_CheckedChanged(sender As Object, e As EventArgs)
+
+        Dim i As Integer
+
+        On Error Resume Next
+
+        If Not Me.Iniciado Or Me.Automatico Then Exit Sub
+        If Me.neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        For i = 0 To Me.listChecksLineZSupervision.Count - 1
+            If sender.Equals(Me.listChecksLineZSupervision(i)) Then
+                neo.foSetLineZMeasEnable(Me.listChecksLineZSupervision(i).Checked, i + 1)
+            End If
+        Next
+    End Sub
+
+    Private Sub checkProtectEnable_CheckedChanged(sender As Object, e As EventArgs) Handles checkProtectEnable1.CheckedChanged, checkProtectEnable2.CheckedChanged, checkProtectEnable3.CheckedChanged, checkProtectEnable4.CheckedChanged, checkProtectEnable5.CheckedChanged, checkProtectEnable6.CheckedChanged, checkProtectEnable7.CheckedChanged, checkProtectEnable8.CheckedChanged
+        Dim i As Integer
+
+        On Error Resume Next
+
+        If Not Me.Iniciado Or Me.Automatico Then Exit Sub
+        If Me.neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        For i = 0 To Me.listChecksProtectEnable.Count - 1
+            If sender.Equals(Me.listChecksProtectEnable(i)) Then
+                neo.foSetLineProtectEnable(Me.listChecksProtectEnable(i).Checked, i + 1)
+            End If
+        Next
+    End Sub
+
+
+    Private Sub btnCalibrateLine_Click(sender As Object, e As EventArgs) Handles btnCalibrateLine8.Click, btnCalibrateLine7.Click, btnCalibrateLine6.Click, btnCalibrateLine5.Click, btnCalibrateLine4.Click, btnCalibrateLine3.Click, btnCalibrateLine2.Click, btnCalibrateLine1.Click
+        Dim lineNum As Byte
+
+        On Error Resume Next
+
+        If Not Me.Iniciado Or Me.Automatico Then Exit Sub
+        If Me.neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        If sender.Equals(Me.btnCalibrateLine1) Then lineNum = 1
+        If sender.Equals(Me.btnCalibrateLine2) Then lineNum = 2
+        If sender.Equals(Me.btnCalibrateLine3) Then lineNum = 3
+        If sender.Equals(Me.btnCalibrateLine4) Then lineNum = 4
+        If sender.Equals(Me.btnCalibrateLine5) Then lineNum = 5
+        If sender.Equals(Me.btnCalibrateLine6) Then lineNum = 6
+        If sender.Equals(Me.btnCalibrateLine7) Then lineNum = 7
+        If sender.Equals(Me.btnCalibrateLine8) Then lineNum = 8
+
+
+        neo.foSetCalibrateLine(lineNum)
+    End Sub
+
+    Private Sub numNomImp_ValueChanged(sender As Object, e As EventArgs) Handles numNomImp1.ValueChanged, numNomImp2.ValueChanged, numNomImp3.ValueChanged, numNomImp4.ValueChanged, numNomImp5.ValueChanged, numNomImp6.ValueChanged, numNomImp7.ValueChanged, numNomImp8.ValueChanged
+        Dim lineNum As Byte
+
+        On Error Resume Next
+
+        If Not Me.Iniciado Or Me.Automatico Then Exit Sub
+        If Me.neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        If sender.Equals(Me.numNomImp1) Then
+            lineNum = 1
+        ElseIf sender.Equals(Me.numNomImp2) Then
+            lineNum = 2
+        ElseIf sender.Equals(Me.numNomImp3) Then
+            lineNum = 3
+        ElseIf sender.Equals(Me.numNomImp4) Then
+            lineNum = 4
+        ElseIf sender.Equals(Me.numNomImp5) Then
+            lineNum = 5
+        ElseIf sender.Equals(Me.numNomImp6) Then
+            lineNum = 6
+        ElseIf sender.Equals(Me.numNomImp7) Then
+            lineNum = 7
+        ElseIf sender.Equals(Me.numNomImp8) Then
+            lineNum = 8
+        Else
+            Exit Sub
+        End If
+
+        If sender.value <> neo.NeoConfig.ampSupervisionConfig.zNominal(lineNum - 1) Then
+            neo.foSetNominalImpedance(lineNum, sender.value)
+        End If
+    End Sub
+
+    Private Sub numNomImpA_ValueChanged(sender As Object, e As EventArgs) Handles numNomImpA5.ValueChanged, numNomImpA6.ValueChanged, numNomImpA7.ValueChanged, numNomImpA8.ValueChanged, numNomImpA1.ValueChanged, numNomImpA2.ValueChanged, numNomImpA3.ValueChanged, numNomImpA4.ValueChanged
+        Dim lineNum As Byte
+
+        On Error Resume Next
+
+        If Not Me.Iniciado Or Me.Automatico Then Exit Sub
+        If Me.neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        If sender.Equals(Me.numNomImpA1) Then
+            lineNum = 1
+        ElseIf sender.Equals(Me.numNomImpA2) Then
+            lineNum = 2
+        ElseIf sender.Equals(Me.numNomImpA3) Then
+            lineNum = 3
+        ElseIf sender.Equals(Me.numNomImpA4) Then
+            lineNum = 4
+        ElseIf sender.Equals(Me.numNomImpA5) Then
+            lineNum = 5
+        ElseIf sender.Equals(Me.numNomImpA6) Then
+            lineNum = 6
+        ElseIf sender.Equals(Me.numNomImpA7) Then
+            lineNum = 7
+        ElseIf sender.Equals(Me.numNomImpA8) Then
+            lineNum = 8
+        Else
+            Exit Sub
+        End If
+
+        ' Same rule as the plain nominal impedance, against the A-side array.
+        If sender.value <> neo.NeoConfig.ampSupervisionConfig.zNominalA(lineNum - 1) Then
+            neo.foSetNominalImpedanceA(lineNum, sender.value)
+        End If
+    End Sub
+
+    Private Sub numNomImpB_ValueChanged(sender As Object, e As EventArgs) Handles numNomImpB5.ValueChanged, numNomImpB6.ValueChanged, numNomImpB7.ValueChanged, numNomImpB8.ValueChanged, numNomImpB1.ValueChanged, numNomImpB2.ValueChanged, numNomImpB3.ValueChanged, numNomImpB4.ValueChanged
+        Dim lineNum As Byte
+
+        On Error Resume Next
+
+        If Not Me.Iniciado Or Me.Automatico Then Exit Sub
+        If Me.neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        If sender.Equals(Me.numNomImpB1) Then
+            lineNum = 1
+        ElseIf sender.Equals(Me.numNomImpB2) Then
+            lineNum = 2
+        ElseIf sender.Equals(Me.numNomImpB3) Then
+            lineNum = 3
+        ElseIf sender.Equals(Me.numNomImpB4) Then
+            lineNum = 4
+        ElseIf sender.Equals(Me.numNomImpB5) Then
+            lineNum = 5
+        ElseIf sender.Equals(Me.numNomImpB6) Then
+            lineNum = 6
+        ElseIf sender.Equals(Me.numNomImpB7) Then
+            lineNum = 7
+        ElseIf sender.Equals(Me.numNomImpB8) Then
+            lineNum = 8
+        Else
+            Exit Sub
+        End If
+
+        ' Same rule as the plain nominal impedance, against the B-side array.
+        If sender.value <> neo.NeoConfig.ampSupervisionConfig.zNominalB(lineNum - 1) Then
+            neo.foSetNominalImpedanceB(lineNum, sender.value)
+        End If
+    End Sub
+
+    Private Sub VI_ValueChanged(sender As Object, e As EventArgs) Handles numVMin.ValueChanged, numVMax.ValueChanged, numIMin.ValueChanged, numIMax.ValueChanged
+
+        On Error Resume Next
+
+        If Not Me.Iniciado Or Me.Automatico Then Exit Sub
+        If Me.neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        ' All four thresholds go out in one call, taken from the current control values. Changing
+        ' one control resends the other three unchanged.
+        neo.foSetAmpVIMeasureThresholds(numVMin.Value, numVMax.Value, numIMin.Value, numIMax.Value)
+    End Sub
+
+
+    Private Sub Z_Params_ValueChanged(sender As Object, e As EventArgs) Handles numZUpperTolerance.ValueChanged, numZLowerTolerance.ValueChanged, numZHWMin.ValueChanged, numZHWMax.ValueChanged
+
+        On Error Resume Next
+
+        If Not Me.Iniciado Or Me.Automatico Then Exit Sub
+        If Me.neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        ' The argument order is hardware min, hardware max, lower tolerance, upper tolerance,
+        ' which is not the order of the Handles list.
+        neo.foSetLineZMeasConfig(numZHWMin.Value, numZHWMax.Value, numZLowerTolerance.Value, numZUpperTolerance.Value)
+    End Sub
+
+    Private Sub checkPowerMain_CheckedChanged(sender As Object, e As EventArgs) Handles chkInternalPowerMonitor.CheckedChanged, checkPowerMain.CheckedChanged, checkPowerBatt.CheckedChanged, checkPowerCharger.CheckedChanged
+
+        On Error Resume Next
+
+        If Not Me.Iniciado Or Me.Automatico Then Exit Sub
+        If Me.neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        ' All four power flags are sent together, so every check box here rewrites the full power
+        ' supervision setting.
+        neo.foSetPowerSupervisionEnable(Me.checkPowerMain.Checked, Me.checkPowerBatt.Checked, checkPowerCharger.Checked, chkInternalPowerMonitor.Checked)
+    End Sub
+
+    Private Sub btnACStart_Click(sender As Object, e As EventArgs) Handles btnACStart.Click
+        Me.neo.foSetACSupervisionCreateCSV()
+    End Sub
+
+    Private Sub btnGetCSVFile_Click(sender As Object, e As EventArgs) Handles btnGetCSVFile.Click
+        Me.neo.foUdpFileReadFromETXSD("ac.csv", "", "")
+    End Sub
+
+    Private Sub btnForceFailure_Click(sender As Object, e As EventArgs) Handles btnForceFailure8.Click, btnForceFailure7.Click, btnForceFailure6.Click, btnForceFailure5.Click, btnForceFailure4.Click, btnForceFailure3.Click, btnForceFailure2.Click, btnForceFailure1.Click
+        ' This handler has no On Error statement, so an exception from the unit call is not
+        ' swallowed as it is in the other handlers.
+        Dim ampNum As Byte = 0
+
+        If Not Me.Iniciado Or Me.Automatico Then Exit Sub
+        If Me.neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        If sender.Equals(Me.btnForceFailure1) Then ampNum = 1
+        If sender.Equals(Me.btnForceFailure2) Then ampNum = 2
+        If sender.Equals(Me.btnForceFailure3) Then ampNum = 3
+        If sender.Equals(Me.btnForceFailure4) Then ampNum = 4
+        If sender.Equals(Me.btnForceFailure5) Then ampNum = 5
+        If sender.Equals(Me.btnForceFailure6) Then ampNum = 6
+        If sender.Equals(Me.btnForceFailure7) Then ampNum = 7
+        If sender.Equals(Me.btnForceFailure8) Then ampNum = 8
+
+        ' ampNum stays 0 only when the sender is none of the eight buttons, and then nothing is
+        ' sent.
+        If ampNum <> 0 Then
+            neo.foSetForcedFailureOnAmplifier(ampNum, True)
+        End If
+    End Sub
+    Private Sub btnForceFailureDis_Click(sender As Object, e As EventArgs) Handles btnForceFailureDis8.Click, btnForceFailureDis7.Click, btnForceFailureDis6.Click, btnForceFailureDis5.Click, btnForceFailureDis4.Click, btnForceFailureDis3.Click, btnForceFailureDis2.Click, btnForceFailureDis1.Click
+        Dim ampNum As Byte = 0
+
+        If Not Me.Iniciado Or Me.Automatico Then Exit Sub
+        If Me.neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        If sender.Equals(Me.btnForceFailureDis1) Then ampNum = 1
+        If sender.Equals(Me.btnForceFailureDis2) Then ampNum = 2
+        If sender.Equals(Me.btnForceFailureDis3) Then ampNum = 3
+        If sender.Equals(Me.btnForceFailureDis4) Then ampNum = 4
+        If sender.Equals(Me.btnForceFailureDis5) Then ampNum = 5
+        If sender.Equals(Me.btnForceFailureDis6) Then ampNum = 6
+        If sender.Equals(Me.btnForceFailureDis7) Then ampNum = 7
+        If sender.Equals(Me.btnForceFailureDis8) Then ampNum = 8
+
+        If ampNum <> 0 Then
+            neo.foSetForcedFailureOnAmplifier(ampNum, False)
+        End If
+    End Sub
+
+    Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack1.Click
+        Me.Close()
+    End Sub
+
+    Private Sub form_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        ' In embedded mode Escape does nothing, so the host keeps control of closing.
+        If e.KeyCode = Keys.Escape And Not embedded_mode Then Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Only raises the flag. The controls are rebuilt on the next Timer1_Tick.
+    ''' </summary>
+    Private Sub Neo_OnDate_Event() Handles neo.data_On_Date
+        Need2UpdateForm = True
+    End Sub
+
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        On Error Resume Next
+
+        If Not Me.Iniciado Then Exit Sub
+        If Me.neo Is Nothing Then Exit Sub
+        ' Nothing is refreshed until the unit reports its data as current through OnDate.
+        If Not neo.Connected Or Not Me.Iniciado Or Not neo.OnDate() Then Exit Sub
+
+        'Solicito los contadores de las alarmas al NEO
+        UpdateChannelCountOnForm()
+
+        'Solicito los datos de configuracion al NEO
+        If Need2UpdateForm Then
+            UpdateForm()
+        End If
+
+        UpdatePowerStatusOnForm()
+        UpdateEOLStatusOnForm()
+        UpdateCalibrationStateOnForm()
+    End Sub
+
+
+    Private Sub UpdateForm()
+        Dim i As Integer
+
+
+
+        ' Any error jumps to err_. The controls after the failing line keep their previous values,
+        ' and Automatico is still cleared.
+        On Error GoTo err_
+
+        If Not Me.Iniciado Then Exit Sub
+        If neo Is Nothing Then Exit Sub
+        If Not neo.Connected Or Not neo.OnDate() Then Exit Sub
+
+        ' While this is True, the change handlers fired by the assignments below return without
+        ' sending anything to the unit.
+        Automatico = True
+
+        'Actualizo el form
+        numToneVolume.Value = neo.NeoConfig.lineSupervisor.toneVolume_dB
+        'Si no se ha inicializado el parametro frecuencia de supervision para el numericUpDown, no actualizo
+        If neo.NeoConfig.lineSupervisor.toneFreq_Hz > numToneFreq.Minimum Then numToneFreq.Value = neo.NeoConfig.lineSupervisor.toneFreq_Hz
+        numTestPeriod.Value = neo.NeoConfig.lineSupervisor.testPeriod_seg
+
+        ' A unit value outside a control's range throws here. That jumps to err_ and leaves every
+        ' later field unrefreshed.
+        numMinAccuracy.Value = neo.NeoConfig.ampSupervisionConfig.minAccuracyLevel
+        numMinSignal.Value = neo.NeoConfig.ampSupervisionConfig.minSignalLevel
+        numHiThreshold.Value = neo.NeoConfig.ampSupervisionConfig.tHiThreshold
+        numLoThreshold.Value = neo.NeoConfig.ampSupervisionConfig.tLoThreshold
+        numErrorThreshold.Value = neo.NeoConfig.ampSupervisionConfig.tErrorThreshold
+        numGainTestTolerance.Value = neo.NeoConfig.ampSupervisionConfig.gainTestTolerance
+
+        For i = 0 To 7
+            listChecksAmpCh(i).Checked = neo.NeoConfig.ampSupervisionConfig.chEnable(i)
+        Next
+
+        For i = 0 To 7
+            If Not (neo.NeoConfig.ampSupervisionConfig.lineProtectEnable Is Nothing) Then listChecksProtectEnable(i).Checked = neo.NeoConfig.ampSupervisionConfig.lineProtectEnable(i)
+            numImpedances(i).Value = neo.NeoConfig.ampSupervisionConfig.zNominal(i)
+            numImpedancesA(i).Value = neo.NeoConfig.ampSupervisionConfig.zNominalA(i)
+            numImpedancesB(i).Value = neo.NeoConfig.ampSupervisionConfig.zNominalB(i)
+            Dim currentSetting As UShort = 0
+            ' Before firmware 128 the unit has only an on/off Z measurement, so the combo shows
+            ' index 0 or 1. From 128 the index becomes 0 for off, 1 for plain, 2 for AB mode and 3
+            ' for class A mode.
+            If neo.NeoConfig.deviceInfo.etxFwVer < 128 Then
+                If neo.NeoConfig.ampSupervisionConfig.lineZmeasEnable(i) Then currentSetting = 1
+            Else
+                ' If the array is Nothing, or both the AB and class A flags are set, no branch
+                ' matches and the combo shows index 0.
+                If Not (neo.NeoConfig.ampSupervisionConfig.lineZmeasEnable Is Nothing) Then
+                    If Not neo.NeoConfig.ampSupervisionConfig.lineZmeasEnable(i) Then
+                        currentSetting = 0
+                    ElseIf Not neo.NeoConfig.ampSupervisionConfig.lineAbModeEnable(i) And Not neo.NeoConfig.ampSupervisionConfig.lineClassAModeEnable(i) Then
+                        currentSetting = 1
+                    ElseIf neo.NeoConfig.ampSupervisionConfig.lineAbModeEnable(i) And Not neo.NeoConfig.ampSupervisionConfig.lineClassAModeEnable(i) Then
+                        currentSetting = 2
+                    ElseIf Not neo.NeoConfig.ampSupervisionConfig.lineAbModeEnable(i) And neo.NeoConfig.ampSupervisionConfig.lineClassAModeEnable(i) Then
+                        currentSetting = 3
+                    End If
+                End If
+            End If
+
+            ComboBoxSupModes(i).SelectedIndex = currentSetting
+        Next
+
+        numVMin.Value = neo.NeoConfig.ampSupervisionConfig.vLoThreshold
+        numVMax.Value = neo.NeoConfig.ampSupervisionConfig.vHiThreshold
+        numIMin.Value = neo.NeoConfig.ampSupervisionConfig.iLoThreshold
+        numIMax.Value = neo.NeoConfig.ampSupervisionConfig.iHiThreshold
+
+        numZHWMax.Value = neo.NeoConfig.ampSupervisionConfig.zHWMax
+        numZHWMin.Value = neo.NeoConfig.ampSupervisionConfig.zHWMin
+        numZLowerTolerance.Value = neo.NeoConfig.ampSupervisionConfig.zLowerTolerance
+        numZUpperTolerance.Value = neo.NeoConfig.ampSupervisionConfig.zUpperTolerance
+
+        numFakeActThreshold.Value = neo.NeoConfig.lineSupervisor.fakeActThreshold
+
+        If Not neo.NeoConfig.lineSupervisor.eol Is Nothing Then
+            For i = 0 To Me.listChecksA.Count - 1
+                If i < neo.NeoConfig.lineSupervisor.eol.Length Then
+                    listChecksA(i).Checked = neo.NeoConfig.lineSupervisor.eol(i).enableA
+                    listChecksB(i).Checked = neo.NeoConfig.lineSupervisor.eol(i).enableB
+                Else
+                    listChecksA(i).Checked = False
+                    listChecksB(i).Checked = False
+                End If
+            Next
+        Else
+            ' With no eol data at all, all eight lines are cleared.
+            For i = 0 To 7
+                listChecksA(i).Checked = False
+                listChecksB(i).Checked = False
+            Next
+        End If
+
+        ' Element 0 of each ECI list is the general input. Elements 1 to 8 map to the 0-based
+        ' zonal arrays, so list item 1 reads zonal element 0.
+        listChecksEciEnable(0).Checked = neo.NeoConfig.eci.generalEnable
+        listChecksEciFltEnable(0).Checked = neo.NeoConfig.eci.generalFltEnable
+        listChecksEciNcMode(0).Checked = neo.NeoConfig.eci.generalNCMode
+        For i = 1 To 8
+            If Not neo.NeoConfig.eci.zonalEnable Is Nothing Then listChecksEciEnable(i).Checked = neo.NeoConfig.eci.zonalEnable(i - 1)
+            If Not neo.NeoConfig.eci.zonalFltEnable Is Nothing Then listChecksEciFltEnable(i).Checked = neo.NeoConfig.eci.zonalFltEnable(i - 1)
+            If Not neo.NeoConfig.eci.zonalNCMode Is Nothing Then listChecksEciNcMode(i).Checked = neo.NeoConfig.eci.zonalNCMode(i - 1)
+        Next
+
+        ' The index is not overwritten while the list is open, so a periodic refresh does not
+        ' change the user's pending choice.
+        If Not cbStatusOutMode.DroppedDown Then cbStatusOutMode.SelectedIndex = neo.NeoConfig.eci.statusOutFLTDISMode
+        chkStatusOutNormClosed.Checked = neo.NeoConfig.eci.statusOutNormallyClosed
+        chkEciAutoReset.Checked = neo.NeoConfig.eci.enableAutoReset
+        chkRecOutActiveHigh.Checked = neo.NeoConfig.recOutActiveHigh
+        chkAvoidVaMsgCut.Checked = neo.NeoConfig.eci.avoidVaMsgCutMode
+
+        For i = 0 To 8
+            ' Enabled for firmware above 126, or 126 with build 10 or later. So 126.9 is disabled,
+            ' while 126.10 and 127.0 are enabled.
+            listChecksEciNcMode(i).Enabled = neo.NeoConfig.deviceInfo.etxFwVer > 126 Or (neo.NeoConfig.deviceInfo.etxFwVer = 126 And neo.NeoConfig.deviceInfo.etxBuildNum >= 10)
+        Next
+
+        'Comprobar si el overrride ECI esta permitido (Solo mayores de 126.10)
+        cbStatusOutMode.Enabled = neo.NeoConfig.deviceInfo.etxFwVer > 126 Or (neo.NeoConfig.deviceInfo.etxFwVer = 126 And neo.NeoConfig.deviceInfo.etxBuildNum >= 10)
+        chkStatusOutNormClosed.Enabled = neo.NeoConfig.deviceInfo.etxFwVer > 126 Or (neo.NeoConfig.deviceInfo.etxFwVer = 126 And neo.NeoConfig.deviceInfo.etxBuildNum >= 10)
+        chkEciAutoReset.Enabled = neo.NeoConfig.deviceInfo.etxFwVer > 126 Or (neo.NeoConfig.deviceInfo.etxFwVer = 126 And neo.NeoConfig.deviceInfo.etxBuildNum >= 10)
+        labelStatusOutMode.Enabled = neo.NeoConfig.deviceInfo.etxFwVer > 126 Or (neo.NeoConfig.deviceInfo.etxFwVer = 126 And neo.NeoConfig.deviceInfo.etxBuildNum >= 10)
+        labelECINCMode.Enabled = neo.NeoConfig.deviceInfo.etxFwVer > 126 Or (neo.NeoConfig.deviceInfo.etxFwVer = 126 And neo.NeoConfig.deviceInfo.etxBuildNum >= 10)
+
+        'Solo se puede tocar el recOutActiveHigh a partir de la 126.10
+        chkRecOutActiveHigh.Enabled = neo.NeoConfig.deviceInfo.etxFwVer > 126 Or (neo.NeoConfig.deviceInfo.etxFwVer = 126 And neo.NeoConfig.deviceInfo.etxBuildNum >= 10)
+
+        checkPowerMain.Checked = neo.NeoConfig.powerConfig.main_supervision
+        checkPowerBatt.Checked = neo.NeoConfig.powerConfig.batt_supervision
+        checkPowerCharger.Checked = neo.NeoConfig.powerConfig.chg_supervision
+        chkInternalPowerMonitor.Checked = neo.NeoConfig.powerConfig.internalAcDcIMonitor
+        ' Internal AC/DC current monitoring can only be changed from firmware 142.
+        chkInternalPowerMonitor.Enabled = neo.NeoConfig.deviceInfo.etxFwVer >= 142
+
+        If neo.NeoConfig.powerConfig.batteryMode Then
+            labelBattMode.Text = "ON"
+            labelBattMode.ForeColor = Drawing.Color.Blue
+        Else
+            labelBattMode.Text = "Off"
+            labelBattMode.ForeColor = Drawing.Color.Black
+        End If
+
+        ' 24h mode needs firmware 141 or later. The beta label shows only on exactly 141.
+        group24hMode.Enabled = neo.NeoConfig.deviceInfo.etxFwVer >= 141
+        label24hBeta.Visible = (group24hMode.Enabled And neo.NeoConfig.deviceInfo.etxFwVer = 141)
+        check24hModeEnabled.Checked = neo.NeoConfig.ampSupervisionConfig.config24hMode.lineEnabled
+        check24hModeOnlyLines.Checked = neo.NeoConfig.ampSupervisionConfig.config24hMode.ampEnable
+        check24hModeSetOv24.Checked = neo.NeoConfig.ampSupervisionConfig.config24hMode.activateOverrides
+        num24hModeHour.Value = neo.NeoConfig.ampSupervisionConfig.config24hMode.hour
+        num24hModeMinute.Value = neo.NeoConfig.ampSupervisionConfig.config24hMode.minute
+        ' A last measure more than 365 days old is shown as not available, which covers an unset
+        ' value such as DateTime.MinValue. It is also not available when the group is disabled or
+        ' 24h mode is off.
+        If group24hMode.Enabled = False Or check24hModeEnabled.Checked = False Or (DateTime.Now - neo.NeoConfig.ampSupervisionConfig.config24hMode.lastMeasure).TotalDays > 365 Then
+            labelLastMeasure.Text = "Last Execution: <not available>"
+        Else
+            labelLastMeasure.Text = "Last Execution: " & neo.NeoConfig.ampSupervisionConfig.config24hMode.lastMeasure.ToString
+        End If
+
+        ' The dependent 24h controls follow the enable check box as read from the unit.
+        check24hModeOnlyLines.Enabled = check24hModeEnabled.Checked
+        check24hModeSetOv24.Enabled = check24hModeEnabled.Checked
+        num24hModeHour.Enabled = check24hModeEnabled.Checked
+        num24hModeMinute.Enabled = check24hModeEnabled.Checked
+        btnLaunch24hModeNow.Enabled = check24hModeEnabled.Checked
+        labelLaunchTimeTag.Enabled = check24hModeEnabled.Checked
+
+' Reached both after a normal pass and after an error. This makes sure the handlers are re-armed
+' in either case.
+err_:
+        Automatico = False
+        Exit Sub
+    End Sub
+
+
+
+End Class

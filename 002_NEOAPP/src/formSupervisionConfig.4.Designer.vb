@@ -1,0 +1,50 @@
+Partial Class formSupervisionConfig
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chkCIE_NcModeGen As CheckBox
+    Friend WithEvents chkCIE_NcModeZ1 As CheckBox
+    Friend WithEvents chkCIE_NcModeZ2 As CheckBox
+    Friend WithEvents chkCIE_NcModeZ3 As CheckBox
+    Friend WithEvents chkCIE_NcModeZ4 As CheckBox
+    Friend WithEvents chkCIE_NcModeZ5 As CheckBox
+    Friend WithEvents chkCIE_NcModeZ6 As CheckBox
+    Friend WithEvents chkCIE_NcModeZ7 As CheckBox
+    Friend WithEvents chkCIE_NcModeZ8 As CheckBox
+    Friend WithEvents cbStatusOutMode As ComboBox
+    Friend WithEvents chkEciAutoReset As CheckBox
+    Friend WithEvents labelStatusOutMode As Label
+    Friend WithEvents labelECINCMode As Label
+    Friend WithEvents chkStatusOutNormClosed As CheckBox
+    Friend WithEvents chkRecOutActiveHigh As CheckBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents tabSupervision As TabControl
+    Friend WithEvents tabSupervision1 As TabPage
+    Friend WithEvents tabSupervision2 As TabPage
+    Friend WithEvents GroupBox9 As TableLayoutPanel
+    Friend WithEvents checkProtectEnable8 As CheckBox
+    Friend WithEvents checkProtectEnable7 As CheckBox
+    Friend WithEvents checkProtectEnable6 As CheckBox
+    Friend WithEvents checkProtectEnable5 As CheckBox
+    Friend WithEvents checkProtectEnable4 As CheckBox
+    Friend WithEvents checkProtectEnable3 As CheckBox
+    Friend WithEvents checkProtectEnable2 As CheckBox
+    Friend WithEvents checkProtectEnable1 As CheckBox
+    Friend WithEvents numNomImp8 As NumericUpDown
+    Friend WithEvents labeZCh5 As Label
+    Friend WithEvents labeZCh6 As Label
+    Friend WithEvents labeZCh7 As Label
+    Friend WithEvents labeZCh8 As Label
+    Friend WithEvents numNomImp1 As NumericUpDown
+    Friend WithEvents numNomImp4 As NumericUpDown
+    Friend WithEvents numNomImp6 As NumericUpDown
+    Friend WithEvents numNomImp5 As NumericUpDown
+    Friend WithEvents numNomImp7 As NumericUpDown
+    Friend WithEvents btnCalibrateLine1 As Button
+    Friend WithEvents btnCalibrateLine2 As Button
+    Friend WithEvents btnCalibrateLine3 As Button
+    Friend WithEvents btnCalibrateLine4 As Button
+    Friend WithEvents btnCalibrateLine5 As Button
+    Friend WithEvents btnCalibrateLine6 As Button
+End Class

@@ -1,0 +1,52 @@
+Partial Class formSupervisionConfig
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnCalibrateLine7 As System.Windows.Forms.Button
+    Friend WithEvents btnCalibrateLine8 As System.Windows.Forms.Button
+    Friend WithEvents numNomImp2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImp3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpA1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpA2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpA3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpA4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpA5 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpA6 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpA7 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpA8 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpB1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpB2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpB3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpB4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpB5 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpB6 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpB7 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numNomImpB8 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents labelCalibrationState1 As System.Windows.Forms.Label
+    Friend WithEvents labelCalibrationState2 As System.Windows.Forms.Label
+    Friend WithEvents labelCalibrationState3 As System.Windows.Forms.Label
+    Friend WithEvents labelCalibrationState4 As System.Windows.Forms.Label
+    Friend WithEvents labelCalibrationState5 As System.Windows.Forms.Label
+    Friend WithEvents labelCalibrationState6 As System.Windows.Forms.Label
+    Friend WithEvents labelCalibrationState7 As System.Windows.Forms.Label
+    Friend WithEvents labelCalibrationState8 As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxSupMode1 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxSupMode5 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxSupMode6 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxSupMode7 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxSupMode8 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxSupMode2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxSupMode3 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxSupMode4 As System.Windows.Forms.ComboBox
+    Friend WithEvents chkAvoidVaMsgCut As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents group24hMode As System.Windows.Forms.GroupBox
+    Friend WithEvents btnLaunch24hModeNow As System.Windows.Forms.Button
+    Friend WithEvents check24hModeEnabled As System.Windows.Forms.CheckBox
+    Friend WithEvents check24hModeSetOv24 As System.Windows.Forms.CheckBox
+End Class

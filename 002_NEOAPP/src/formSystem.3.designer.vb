@@ -1,0 +1,56 @@
+Partial Class formSystem
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents labelInstallationVer As System.Windows.Forms.Label
+    Friend WithEvents labelMcuRevTitle As System.Windows.Forms.Label
+    Friend WithEvents labelMcuRev As System.Windows.Forms.Label
+    Friend WithEvents labelRecordPlaying As System.Windows.Forms.Label
+    Friend WithEvents checkEnableXAudio As System.Windows.Forms.CheckBox
+    Friend WithEvents checkKeepEthConfig As System.Windows.Forms.CheckBox
+    Friend WithEvents PanelMasterSpecialFeat2 As System.Windows.Forms.Panel
+    Friend WithEvents PanelMasterSpecialFeat1 As System.Windows.Forms.Panel
+    Friend WithEvents GroupBoxConductor As System.Windows.Forms.GroupBox
+    Friend WithEvents numConductorPriority As System.Windows.Forms.NumericUpDown
+    Friend WithEvents checkEnableXData As System.Windows.Forms.CheckBox
+    Friend WithEvents checkEnableCM2Supervision As System.Windows.Forms.CheckBox
+    Friend WithEvents chkOEM As System.Windows.Forms.CheckBox
+    Friend WithEvents labelBuildNums As System.Windows.Forms.Label
+    Friend WithEvents checkUDPTriggerEcho As System.Windows.Forms.CheckBox
+    Friend WithEvents checkEnablePaMicsOverride As System.Windows.Forms.CheckBox
+    Friend WithEvents labelIsOEMDevice As System.Windows.Forms.Label
+    Friend WithEvents numAdjustRtc As System.Windows.Forms.NumericUpDown
+    Friend WithEvents comboNeoIn As System.Windows.Forms.ComboBox
+    Friend WithEvents labelManuf As System.Windows.Forms.Label
+    Friend WithEvents labelManufTitle As System.Windows.Forms.Label
+    Friend WithEvents checkAllCallPttPa As System.Windows.Forms.CheckBox
+    Friend WithEvents checkAllCallPttVa As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckUdpPassAccess As System.Windows.Forms.CheckBox
+    Friend WithEvents textPassL3 As System.Windows.Forms.TextBox
+    Friend WithEvents textPassL2 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBoxPass As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBoxScreen As System.Windows.Forms.GroupBox
+    Friend WithEvents checkEnableAudioLinkSupervision As System.Windows.Forms.CheckBox
+    Friend WithEvents labelDateTime As System.Windows.Forms.Label
+    Friend WithEvents TimerGetDateTime As System.Windows.Forms.Timer
+    Friend WithEvents btnUpdateDateTime As System.Windows.Forms.Button
+    Friend WithEvents checkSupervisionDateTime As System.Windows.Forms.CheckBox
+    Friend WithEvents panelNEOInVersion As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents SafeModeText As System.Windows.Forms.Label
+    Friend WithEvents checkEnableBackupLinkSupervision As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnEditIP As System.Windows.Forms.Button
+    Friend WithEvents btnDiscardIP As System.Windows.Forms.Button
+    Friend WithEvents btnConfirmIP As System.Windows.Forms.Button
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents labelVLANData As System.Windows.Forms.Label
+    Friend WithEvents labelVLANAudio As System.Windows.Forms.Label
+    Friend WithEvents btnEditVLAN As System.Windows.Forms.Button
+    Friend WithEvents btnDiscardVLAN As System.Windows.Forms.Button
+    Friend WithEvents btnConfirmVLAN As System.Windows.Forms.Button
+    Friend WithEvents textGateway As System.Windows.Forms.TextBox
+    Friend WithEvents textSubmask As System.Windows.Forms.TextBox
+    Friend WithEvents textIP As System.Windows.Forms.TextBox
+    Friend WithEvents checkLocalVlanEdit As System.Windows.Forms.CheckBox
+    Friend WithEvents rbVLANLocal As System.Windows.Forms.RadioButton
+End Class

@@ -1,0 +1,52 @@
+Partial Class formZoneManager
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnBack As System.Windows.Forms.Button
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents TabControlMain As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageSources As System.Windows.Forms.TabPage
+    Friend WithEvents SplitContainerSources As System.Windows.Forms.SplitContainer
+    Friend WithEvents dgSources As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPageOutputs As System.Windows.Forms.TabPage
+    Friend WithEvents SplitContainerOutputs As System.Windows.Forms.SplitContainer
+    Friend WithEvents dgOutputs As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPageZones As System.Windows.Forms.TabPage
+    Friend WithEvents SplitContainerZones As System.Windows.Forms.SplitContainer
+    Friend WithEvents dgZones As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPageCobranet As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBoxRx As System.Windows.Forms.GroupBox
+    Friend WithEvents btnAddCobranetSource As System.Windows.Forms.Button
+    Friend WithEvents btnClearCobranetSource As System.Windows.Forms.Button
+    Friend WithEvents dgCobranetSources As System.Windows.Forms.DataGridView
+    Friend WithEvents labelCnSourcesCount As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxTx As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelTxStream As System.Windows.Forms.Label
+    Friend WithEvents numTxCobranetBundle As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents checkBroadcastSrc8 As System.Windows.Forms.CheckBox
+    Friend WithEvents checkBroadcastSrc7 As System.Windows.Forms.CheckBox
+    Friend WithEvents checkBroadcastSrc6 As System.Windows.Forms.CheckBox
+    Friend WithEvents checkBroadcastSrc5 As System.Windows.Forms.CheckBox
+    Friend WithEvents checkBroadcastSrc4 As System.Windows.Forms.CheckBox
+    Friend WithEvents checkBroadcastSrc3 As System.Windows.Forms.CheckBox
+    Friend WithEvents checkBroadcastSrc2 As System.Windows.Forms.CheckBox
+    Friend WithEvents checkBroadcastSrc1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents comboBroadcastEnable As System.Windows.Forms.ComboBox
+    Friend WithEvents rbHiddenSources As System.Windows.Forms.RadioButton
+    Friend WithEvents rbNormalSources As System.Windows.Forms.RadioButton
+    Friend WithEvents dgHiddenSources As System.Windows.Forms.DataGridView
+    Friend WithEvents PanelHiddenStats As System.Windows.Forms.Panel
+    Friend WithEvents LabelHiddenSrcActive As System.Windows.Forms.Label
+    Friend WithEvents LabelHiddenSrcTotal As System.Windows.Forms.Label
+    Friend WithEvents TabPageZoneBuilder As System.Windows.Forms.TabPage
+    Friend WithEvents dgZonesBuilder As System.Windows.Forms.DataGridView
+    Friend WithEvents btnRemoveZones As System.Windows.Forms.Button
+    Friend WithEvents btnAddZone As System.Windows.Forms.Button
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents dgOutputsBuilder As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupOutputAssignation As System.Windows.Forms.GroupBox
+    Friend WithEvents ListAssignedOutputs As System.Windows.Forms.ListBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents btnConfirmAssignation As System.Windows.Forms.Button
+End Class

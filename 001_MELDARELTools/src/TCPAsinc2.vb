@@ -202,7 +202,7 @@ Public Class TCPAsinc2
     ''' <summary>
     ''' Se genera un evento local cuando el socket se ha desconectado
     ''' </summary>
-    Private Sub initDisconnect()
+    Private Sub initDisconnect(ByVal sender As Object, ByVal e As Timers.ElapsedEventArgs)
         On Error Resume Next
         ' Stopping first means each start of the timer yields one Disconnected event.
         tmrDisconnect.Stop()

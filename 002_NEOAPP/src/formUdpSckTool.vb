@@ -316,11 +316,6 @@ Public Class formUdpSckTool
                     newLinesQueue.Enqueue(rcvChar)
 
                 End If
-                If textReceived.Text Is Nothing Then
-                    textReceived.Text = rcvChar
-                Else
-                    textReceived.Text = rcvChar
-                End If
 
             Catch ex As Exception
 

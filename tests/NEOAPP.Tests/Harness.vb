@@ -1,0 +1,100 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>The device stand-in (stubs/NeoDevice) run as its own process for a test.</summary>
+Public Class DeviceProcess
+    Implements IDisposable
+
+    Private ReadOnly proc As Process
+    Private ReadOnly lines As New List(Of String)
+    Public ReadOnly Ip As String
+    Public ReadOnly Port As Integer
+
+    Public Sub New(ByVal ip As String, ByVal port As Integer, ByVal ParamArray options() As String)
+        Me.Ip = ip
+        Me.Port = port
+        Dim exe As String = Path.Combine(Path.GetDirectoryName(GetType(DeviceProcess).Assembly.Location), "NeoDevice.exe")
+        Dim info As New ProcessStartInfo("mono", """" & exe & """ --ip " & ip & " --port " & port & " " & String.Join(" ", options))
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        proc = Process.Start(info)
+        AddHandler proc.OutputDataReceived, Sub(s, e)
+                                                If e.Data IsNot Nothing Then SyncLock lines : lines.Add(e.Data) : End SyncLock
+                                            End Sub
+        proc.BeginOutputReadLine()
+        If Not WaitFor("NEO device", 10000) Then Throw New Exception("device stand-in did not start")
+    End Sub
+
+    ''' <summary>Waits until the device has logged a line that contains the text.</summary>
+    Public Function WaitFor(ByVal text As String, Optional ByVal ms As Integer = 3000) As Boolean
+        Dim until As Date = Date.Now.AddMilliseconds(ms)
+        Do
+            SyncLock lines
+                If lines.Any(Function(l) l.Contains(text)) Then Return True
+            End SyncLock
+            Ui.Pump(20)
+        Loop While Date.Now < until
+        Return False
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not proc.HasExited Then proc.Kill()
+        proc.WaitForExit(2000)
+    End Sub
+End Class
+
+''' <summary>Drives Windows Forms from a test as a user would: clicks, message pumping, modal answers.</summary>
+Public Module Ui
+
+    Public Sub Pump(ByVal ms As Integer)
+        Dim until As Date = Date.Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop While Date.Now < until
+    End Sub
+
+    ''' <summary>Raises the control's Click as a mouse click would (OnClick is protected).</summary>
+    Public Sub Click(ByVal ctrl As Object)
+        If TypeOf ctrl Is ToolStripItem Then
+            DirectCast(ctrl, ToolStripItem).PerformClick()
+            Return
+        End If
+        ctrl.GetType().GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctrl, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next modal dialog by clicking its button with this text; for a file dialog,
+    ''' fileName is typed into its file name box first.
+    ''' </summary>
+    Public Sub AnswerNextDialog(ByVal buttonText As String, Optional ByVal fileName As String = Nothing)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms
+                                   If f.Modal Then
+                                       If fileName IsNot Nothing Then AllControls(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                       For Each b As Button In AllControls(f).OfType(Of Button)()
+                                           If b.Text.Replace("&", "") = buttonText Then
+                                               t.Stop()
+                                               b.PerformClick()
+                                               Return
+                                           End If
+                                       Next
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    Public Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        Dim all As New List(Of Control)
+        For Each c As Control In parent.Controls
+            all.Add(c)
+            all.AddRange(AllControls(c))
+        Next
+        Return all
+    End Function
+End Module

@@ -40,7 +40,7 @@ Partial Public Class MainForm
     Friend WithEvents btnLogs As Button
     Friend WithEvents panelNotCompatible As Panel
     Friend WithEvents btnDebugTools As Button
-    Friend WithEvents TimerEventos As Timer
+    Friend WithEvents TimerEventos As System.Windows.Forms.Timer
     Friend WithEvents panelGlobalInfo As Panel
     Friend WithEvents lblGlobalInfo As Label
     Friend WithEvents lblLocalErrors As Label

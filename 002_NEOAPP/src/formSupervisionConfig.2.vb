@@ -361,6 +361,7 @@ Partial Public Class formSupervisionConfig
     End Sub
 
 
+#If False Then ' repeat of UpdateForm in formSupervisionConfig.2.2.vb (the fuller copy, which is built)
     Private Sub UpdateForm()
         Dim i As Integer
 
@@ -538,6 +539,7 @@ err_:
         Automatico = False
         Exit Sub
     End Sub
+#End If
 
 
 

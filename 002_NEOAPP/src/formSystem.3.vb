@@ -4,7 +4,6 @@ Imports MELDAREL.Device
 Partial Public Class formSystem
     Inherits System.Windows.Forms.Form
 
-    Private Property neo As NEO240EN
 
 #Region "Declaraciones"
 

@@ -1,7 +1,7 @@
 ' STAND-IN: plays one NEO device on this machine (the real device is hardware and can't be had).
 ' It answers the discovery tool (discover, identify, set IP, factory reset) and the driver's
 ' connect probe on its UDP port, and logs each command it handles on standard output.
-' Usage: NeoDevice [--ip 127.0.0.1] [--port 60000] [--model NEO8060plus] [--model-code 28]
+' Usage: NeoDevice [--ip 127.0.0.1] [--port 60000] [--model NEO8060plus] [--model-code 2]
 '                  [--serial 12345] [--mac 00:50:C2:00:00:01] [--etxfw 306] [--etxbuild 1]
 '                  [--frontfw 6] [--frontbuild 1] [--master 1] [--extension 0] [--plus 1]
 Imports MELDAREL.Tools
@@ -10,7 +10,7 @@ Module Program
 
     ''' <summary>The device's identity: the command line's values, by option name.</summary>
     Public Identity As New Dictionary(Of String, String) From {
-        {"ip", "127.0.0.1"}, {"port", "60000"}, {"model", "NEO8060plus"}, {"model-code", "28"},
+        {"ip", "127.0.0.1"}, {"port", "60000"}, {"model", "NEO8060plus"}, {"model-code", "2"},
         {"serial", "12345"}, {"mac", "00:50:C2:00:00:01"}, {"etxfw", "306"}, {"etxbuild", "1"},
         {"frontfw", "6"}, {"frontbuild", "1"}, {"master", "1"}, {"extension", "0"}, {"plus", "1"}}
 

@@ -1,6 +1,7 @@
 ' STAND-IN: plays one NEO device on this machine (the real device is hardware and can't be had).
 ' It answers the discovery tool (discover, identify, set IP, factory reset) and the driver's
 ' connect probe on its UDP port, and logs each command it handles on standard output.
+' Trace, debug tests and the link monitor's answers: DebugServices.vb.
 ' Usage: NeoDevice [--ip 127.0.0.1] [--port 60000] [--model NEO8060plus] [--model-code 2]
 '                  [--serial 12345] [--mac 00:50:C2:00:00:01] [--etxfw 306] [--etxbuild 1]
 '                  [--frontfw 6] [--frontbuild 1] [--master 1] [--extension 0] [--plus 1]
@@ -23,6 +24,7 @@ Module Program
             Identity(args(i).TrimStart("-"c).ToLower()) = args(i + 1)
         Next
         Bind(Identity("ip"))
+        DebugServices.Start()
         Log("NEO device " & Identity("model") & " on " & Identity("ip") & ":" & Identity("port"))
         Dim buf(1500) As Byte
         Do
@@ -52,6 +54,7 @@ Module Program
     Public Sub Log(ByVal text As String)
         Console.WriteLine(text)
         Console.Out.Flush()
+        DebugServices.Trace(text)
     End Sub
 
     Private Function Reply(ByVal cmd As String, ByVal ParamArray pairs() As String) As String
@@ -101,6 +104,8 @@ Module Program
                         Log("SETIP refused: " & ex.Message)
                     End Try
                 End If
+            Case Else
+                DebugServices.Handle(f, from)
         End Select
     End Sub
 End Module

@@ -35,6 +35,7 @@ Public Class formDebugTools
         neo = neoRef
         embedded_mode = embedded
         btnBack.Visible = Not embedded        'Si esta "embebido" se le gestiona desde la ventana padre. De otra forma, se autogestiona
+        btnBack.BringToFront()
         userAccessLevel = accessLevel
 
 
@@ -57,6 +58,10 @@ Public Class formDebugTools
         Iniciado = True
     End Sub
 
+
+    Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
+        Me.Close()
+    End Sub
 
     ''' <summary>
     ''' This keeps the embedded tool from outliving this window.

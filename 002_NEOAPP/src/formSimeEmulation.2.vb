@@ -44,10 +44,10 @@ Partial Public Class formSimeEmulation
         ' Embedded windows hide Back, and Escape is ignored there too.
         Me.btnBack.Visible = Not embedded
         ' On failure this returns before the label lists, queue and timer exist. Iniciado stays
-        ' False, so every guarded handler exits early.
+        ' False, so every guarded handler exits early; the form stays open, unlinked.
         If res.Item("state") <> 1 Then
             Me.myNeo = Nothing
-            Me.Close()
+            Me.AddLog("No link with " & ip)
             Return
         End If
         Me.labelsDir = New ArrayList(New Label() {labelDir1, labelDir2, labelDir3, labelDir4, labelDir5, labelDir6, labelDir7, labelDir8, labelDir9, labelDir10, labelDir11, labelDir12, labelDir13, labelDir14, labelDir15, labelDir16})

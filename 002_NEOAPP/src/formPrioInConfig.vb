@@ -69,9 +69,9 @@ Public Class formPrioInConfig
         ' CheckedChanged also fires on the button being unchecked. Only the newly checked one
         ' sends.
         If (Not sender.Checked) Or Not Iniciado Or Not Automatico Then Exit Sub
-        ' List order sets the value sent: Input1 sends 1 and Input8 sends 8. The tick reads
-        ' prioNetTxSource as 0 for Input1.
-        Dim val As SByte = prioTxSources.IndexOf(sender) + 1
+        ' List order sets the value sent: Input1 sends 0 and Input8 sends 7, as the tick reads
+        ' prioNetTxSource.
+        Dim val As SByte = prioTxSources.IndexOf(sender)
         neo.foSetPrionetTXSource(val, False)
     End Sub
 

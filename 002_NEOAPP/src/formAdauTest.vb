@@ -54,7 +54,7 @@ Public Class formAdauTest
     End Sub
 
     Private Function IsValidHexadecimalText(text As String) As Boolean
-        Dim validChars As String = "0123456789ABCDEF"
+        Dim validChars As String = "0123456789ABCDEF ,;.:-"
         Dim isValid As Boolean = True
         For Each c As Char In text
             If (validChars.IndexOf(c) < 0) Then
@@ -90,7 +90,7 @@ Public Class formAdauTest
         If txt Is Nothing Then Return Nothing
         If Not IsValidHexadecimalText(txt) Then Return Nothing
 
-        While txt IsNot Nothing
+        While Not String.IsNullOrEmpty(txt)
             Dim pos As UInt16
             If txt.IndexOfAny(cBreaks) >= 0 Then
                 pos = txt.IndexOfAny(cBreaks)

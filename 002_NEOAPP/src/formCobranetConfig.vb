@@ -153,9 +153,10 @@ Public Class formCobranetConfig
             numSubMap = 4 - Me.outSlots(slot - 1).SelectedIndex
         End If
 
-        For x As Integer = 1 To numSubMap
+        ' As in SlotChanged, the channel leaves every slot of its direction before it takes its new submap.
+        For x As Integer = 1 To If(io = &H1, 8, 4)
             For z As Integer = 1 To 8
-                Dim submap = Me.neo.NeoConfig.cm2.outSlot(x - 1).submap(z - 1)
+                Dim submap = If(io = &H1, Me.neo.NeoConfig.cm2.inSlot(x - 1), Me.neo.NeoConfig.cm2.outSlot(x - 1)).submap(z - 1)
                 If submap = slot Then
                     Me.neo.foSetCobranetSubmap(io, x, z, 0, False)
                 End If

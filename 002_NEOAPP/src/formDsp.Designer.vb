@@ -99,6 +99,7 @@ Partial Class formDsp
         Me.LineShape3 = New Microsoft.VisualBasic.PowerPacks.LineShape()
         Me.LineShape2 = New Microsoft.VisualBasic.PowerPacks.LineShape()
         Me.LineShape1 = New Microsoft.VisualBasic.PowerPacks.LineShape()
+        Me.ShapeContainer1 = New Microsoft.VisualBasic.PowerPacks.ShapeContainer()
         Me.TimerRefresco = New System.Windows.Forms.Timer(Me.components)
         Me.TimerAudioTestMode = New System.Windows.Forms.Timer(Me.components)
         Me.GroupMatrix.SuspendLayout()
@@ -227,6 +228,7 @@ Partial Class formDsp
         Me.GroupMatrix.Controls.Add(Me.btnInConf5)
         Me.GroupMatrix.Controls.Add(Me.btnInConf4)
         Me.GroupMatrix.Controls.Add(Me.rbInput1)
+        Me.GroupMatrix.Controls.Add(Me.ShapeContainer1)
         Me.GroupMatrix.Location = New System.Drawing.Point(22, 21)
         Me.GroupMatrix.Name = "GroupMatrix"
         Me.GroupMatrix.Size = New System.Drawing.Size(472, 464)
@@ -1010,6 +1012,16 @@ Partial Class formDsp
         Me.rbInput1.Text = "INPUT 1"
         Me.rbInput1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.rbInput1.UseVisualStyleBackColor = False
+        '
+        'ShapeContainer1
+        '
+        Me.ShapeContainer1.Location = New System.Drawing.Point(3, 16)
+        Me.ShapeContainer1.Margin = New System.Windows.Forms.Padding(0)
+        Me.ShapeContainer1.Name = "ShapeContainer1"
+        Me.ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.LineShape10, Me.LineShape9, Me.LineShape8, Me.LineShape7, Me.LineShape6, Me.LineShape5, Me.LineShape4, Me.LineShape3, Me.LineShape2, Me.LineShape1})
+        Me.ShapeContainer1.Size = New System.Drawing.Size(466, 445)
+        Me.ShapeContainer1.TabIndex = 56
+        Me.ShapeContainer1.TabStop = False
         '
         'LineShape10
         '

@@ -58,6 +58,7 @@ Public Class formDsp
         parentLoc = loc
         neo = neoRef
         userAccessLevel = userAccess
+        embedded_mode = embedded
 
         entradas_conf = New ArrayList(New Object() {btnInConf1, btnInConf2, btnInConf3, btnInConf4, btnInConf5, btnInConf6, btnInConf7, btnInConf8, btnConfigCobranet1, btnConfigCobranet2, btnConfigCobranet3, btnConfigCobranet4, btnConfigCobranet5, btnConfigCobranet6, btnConfigCobranet7, btnConfigCobranet8})
         entradas = New ArrayList(New Object() {rbInput1, rbInput2, rbInput3, rbInput4, rbInput5, rbInput6, rbInput7, rbInput8, rbInput9, rbInput10, rbInput11, rbInput12, rbInput13, rbInput14, rbInput15, rbInput16})
@@ -130,12 +131,14 @@ Public Class formDsp
     End Sub
 
     ''' <summary>
-    ''' Closing with the test on steps TimerAudioTestMode by hand 11 times, 100 ms apart. This sends
-    ''' OFF and writes the saved broadcast settings back before the form goes. The window blocks for
-    ''' over a second while this runs.
+    ''' Closing with the test on steps TimerAudioTestMode by hand 11 times, 100 ms apart. On a master
+    ''' this sends OFF and writes the saved broadcast settings back before the form goes; an
+    ''' extension, which TimerRefresco serves, gets its OFF sent here. The window blocks for over a
+    ''' second while this runs.
     ''' </summary>
     Private Sub formDsp_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If Me.rbAudioTestModeON.Checked Then
+            If neo.Connected And neo.NeoConfig.deviceInfo.extension Then neo.foSetAudioTestMode(False, Me.numTestRxBundle.Value, 1)
             For t As Integer = 0 To 10
                 Me.rbAudioTestModeON.Checked = False
                 TimerAudioTestMode_Tick(sender, Nothing)
@@ -304,7 +307,7 @@ Public Class formDsp
     ''' <summary>
     ''' Routes the clicked output to the checked input; if no input is checked, ent stays 0. Setting
     ''' Checked back to True means a click cannot clear an output. That set re-enters this handler
-    ''' once with the same result.
+    ''' once: the nested call sends the route and records it, so the outer one sends nothing more.
     ''' </summary>
     Private Sub matrixOutputSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkOutput1.CheckedChanged, chkOutput2.CheckedChanged, chkOutput3.CheckedChanged, chkOutput4.CheckedChanged, chkOutput5.CheckedChanged, chkOutput6.CheckedChanged, chkOutput7.CheckedChanged, chkOutput8.CheckedChanged, chkOutput10.CheckedChanged, chkOutput9.CheckedChanged
         Dim ent, sal As Byte
@@ -327,6 +330,8 @@ Public Class formDsp
 
             'anterior
             Dim viejo As SByte = conexiones(sal)
+            ' A command is sent only when the routing changes; the device counts from 1.
+            If viejo <> ent Then neo.foSetMatrix(ent + 1, sal + 1, False)
             conexiones(sal) = ent
         End If
     End Sub
@@ -340,6 +345,7 @@ Public Class formDsp
         Dim input_ch As Byte
 
         Automatico = False
+        chkLiveSourceEnable.Checked = neo.NeoConfig.zm_ex.liveSourcesTest
         For i = 0 To entradas.Count - 1
             If entradas(i).checked Then
                 input_ch = i

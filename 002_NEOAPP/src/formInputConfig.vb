@@ -341,6 +341,56 @@ Public Class formInputConfig
         End If
     End Sub
     '
+    ''' <summary>
+    ''' Loads the controls from the channel's state in NeoConfig.adau. RefrescandoPantalla holds the
+    ''' handlers off meanwhile, so nothing loaded here is sent back; a value out of a control's range
+    ''' leaves that control as it was.
+    ''' </summary>
+    Private Sub RefrescaPantalla()
+        On Error Resume Next
+        RefrescandoPantalla = True
+        With neo.NeoConfig.adau.inProc(channel - 1)
+            btnMuteON.BackColor = If(.mute, Color.Red, SystemColors.Control)
+            btnMuteOFF.BackColor = If(.mute, SystemColors.Control, Color.LightGreen)
+            scrollGain.Value = .volume_dB
+            labelVolume.Text = scrollGain.Value.ToString
+            numLinearGain.Value = .linearGain
+            eqEnable.Checked = .eqEnable
+            For i As Byte = 0 To 6
+                Dim bar As NEO240EN.sNEO240EN_ADAU_EQ_BAR = .eq_bar(i)
+                Dim type As NEO240EN.FILTER_TYPES = If(bar.enabled, bar.type, NEO240EN.FILTER_TYPES.NONE)
+                ' Combo order as in SendPendingActions; "-None-" is the last item.
+                Dim index As Integer = ControlesEQ(i)(0).Items.Count - 1
+                Select Case type
+                    Case NEO240EN.FILTER_TYPES.EQ_PEAK : index = 0
+                    Case NEO240EN.FILTER_TYPES.EQ_LOW : index = 1
+                    Case NEO240EN.FILTER_TYPES.EQ_HIGH : index = 2
+                    Case NEO240EN.FILTER_TYPES.EQ_LOW_PASS : If neo.NeoConfig.deviceInfo.etxFwVer >= 140 Then index = 3
+                    Case NEO240EN.FILTER_TYPES.EQ_HIGH_PASS : If neo.NeoConfig.deviceInfo.etxFwVer >= 140 Then index = 4
+                    Case NEO240EN.FILTER_TYPES.EQ_LP_BUTTER : If neo.NeoConfig.deviceInfo.etxFwVer >= 140 Then index = 5
+                    Case NEO240EN.FILTER_TYPES.EQ_HP_BUTTER : If neo.NeoConfig.deviceInfo.etxFwVer >= 140 Then index = 6
+                End Select
+                If index = ControlesEQ(i)(0).Items.Count - 1 Then type = NEO240EN.FILTER_TYPES.NONE
+                ControlesEQ(i)(0).SelectedIndex = index
+                ControlesEQ(i)(1).Value = bar.freq
+                ControlesEQ(i)(2).Value = bar.boost
+                ControlesEQ(i)(3).Value = CDec(bar.Q_Slope)
+                ControlesEQ(i)(4).Text = ControlesEQ(i)(2).Value.ToString
+                UpdateFilterControlsLayout(i + 1, type)
+            Next
+            numHardClipHI.Value = CDec(.hardClip.hi)
+            numHardClipLOW.Value = CDec(.hardClip.low)
+            checkAVCEnable.Checked = .avc.enabled
+            checkCompressorEnable.Checked = .avc.enabled
+            numDecayRate.Value = CDec(.avc.decayRate)
+            numAVCMaxAtt.Value = CDec(.avc.maxAtt)
+            numAVCMaxGain.Value = CDec(.avc.maxGain)
+            numAVCOutputLvl.Value = CDec(.avc.outputLvl)
+            numAVCFreezeLvl.Value = CDec(.avc.freezeLvl)
+        End With
+        RefrescandoPantalla = False
+    End Sub
+    '
     Private Sub UpdateFilterControlsLayout(band As Byte, type As NEO240EN.FILTER_TYPES)
         ' Frequency stays editable for every type except NONE.
         ControlesEQ(band - 1)(1).Enabled = type <> NEO240EN.FILTER_TYPES.NONE

@@ -31,6 +31,156 @@ Partial Public Class formOutputConfig
 
     Private WithEvents neo As NEO240EN
 
+    Public Sub New(ByRef neoRef As NEO240EN, ch As Byte, loc As Point, Optional accessLevel As Byte = 3)
+        Me.InitializeComponent()
+        Me.Icon = Drawing.Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone
+        BrandTextHelper.BrandTextControl(Me)
+        parentLoc = loc
+        Me.Text = Me.Text & ": Channel " & ch.ToString
+        Me.channel = ch
+        neo = neoRef
+        ' Per band: type, frequency, boost, Q/slope, boost label and the custom coefficients' panel.
+        ControlesEQ = New ArrayList({New ArrayList({eqBar1_filterType, eqBar1_freq, eqBar1_boost, eqBar1_QSlope, eqBar1_lblGain, panelControlesEQ_coef_1}),
+                                     New ArrayList({eqBar2_filterType, eqBar2_freq, eqBar2_boost, eqBar2_QSlope, eqBar2_lblGain, panelControlesEQ_coef_2}),
+                                     New ArrayList({eqBar3_filterType, eqBar3_freq, eqBar3_boost, eqBar3_QSlope, eqBar3_lblGain, panelControlesEQ_coef_3}),
+                                     New ArrayList({eqBar4_filterType, eqBar4_freq, eqBar4_boost, eqBar4_QSlope, eqBar4_lblGain, panelControlesEQ_coef_4}),
+                                     New ArrayList({eqBar5_filterType, eqBar5_freq, eqBar5_boost, eqBar5_QSlope, eqBar5_lblGain, panelControlesEQ_coef_5}),
+                                     New ArrayList({eqBar6_filterType, eqBar6_freq, eqBar6_boost, eqBar6_QSlope, eqBar6_lblGain, panelControlesEQ_coef_6}),
+                                     New ArrayList({eqBar7_filterType, eqBar7_freq, eqBar7_boost, eqBar7_QSlope, eqBar7_lblGain, panelControlesEQ_coef_7})})
+        ' Per band: the five coefficients b0, b1, b2, a1, a2, then the load and discard buttons.
+        coefEQ = New ArrayList({New ArrayList({eqBar1_B0, eqBar1_B1, eqBar1_B2, eqBar1_A1, eqBar1_A2, eqBar1_btn_load, eqBar1_btn_discard}),
+                                New ArrayList({eqBar2_B0, eqBar2_B1, eqBar2_B2, eqBar2_A1, eqBar2_A2, eqBar2_btn_load, eqBar2_btn_discard}),
+                                New ArrayList({eqBar3_B0, eqBar3_B1, eqBar3_B2, eqBar3_A1, eqBar3_A2, eqBar3_btn_load, eqBar3_btn_discard}),
+                                New ArrayList({eqBar4_B0, eqBar4_B1, eqBar4_B2, eqBar4_A1, eqBar4_A2, eqBar4_btn_load, eqBar4_btn_discard}),
+                                New ArrayList({eqBar5_B0, eqBar5_B1, eqBar5_B2, eqBar5_A1, eqBar5_A2, eqBar5_btn_load, eqBar5_btn_discard}),
+                                New ArrayList({eqBar6_B0, eqBar6_B1, eqBar6_B2, eqBar6_A1, eqBar6_A2, eqBar6_btn_load, eqBar6_btn_discard}),
+                                New ArrayList({eqBar7_B0, eqBar7_B1, eqBar7_B2, eqBar7_A1, eqBar7_A2, eqBar7_btn_load, eqBar7_btn_discard})})
+        btnEdit = New ArrayList({eqBar1_btn_edit, eqBar2_btn_edit, eqBar3_btn_edit, eqBar4_btn_edit, eqBar5_btn_edit, eqBar6_btn_edit, eqBar7_btn_edit})
+        btnLoad = New ArrayList({eqBar1_btn_load, eqBar2_btn_load, eqBar3_btn_load, eqBar4_btn_load, eqBar5_btn_load, eqBar6_btn_load, eqBar7_btn_load})
+        btnDiscard = New ArrayList({eqBar1_btn_discard, eqBar2_btn_discard, eqBar3_btn_discard, eqBar4_btn_discard, eqBar5_btn_discard, eqBar6_btn_discard, eqBar7_btn_discard})
+        ' Firmware 140 and later takes the pass filters (as in formInputConfig) and custom
+        ' coefficients: they come before "-None-", giving the order SendPendingActions reads.
+        coefEqIsActive = neo.NeoConfig.deviceInfo.etxFwVer >= 140
+        If coefEqIsActive Then
+            For Each ctrl As ArrayList In ControlesEQ
+                ctrl(0).Items.Insert(3, "Low Pass")
+                ctrl(0).Items.Insert(4, "High Pass")
+                ctrl(0).Items.Insert(5, "LP_Butter")
+                ctrl(0).Items.Insert(6, "HP_Butter")
+                ctrl(0).Items.Insert(7, "Coefficients")
+            Next
+        End If
+        ' Linear gain needs level 4, as in formInputConfig.
+        Me.groupLinGainOut.Enabled = neo.Connected And accessLevel >= 4
+        listPendingActions = New List(Of CONTROLS_CHANGED)
+        updateScreen = True
+        Iniciado = True
+    End Sub
+
+    Private Sub formLoad(sender As Object, e As System.EventArgs) Handles Me.Load
+        Me.CenterToParent()
+        Me.BringToFront()
+    End Sub
+
+    Private Sub Salir() Handles btnBack.Click
+        On Error Resume Next
+        Me.Hide()
+        ControlesEQ = Nothing
+        Me.Dispose()
+    End Sub
+
+    Private Sub form_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+        If e.KeyCode = Keys.Escape Then Salir()
+    End Sub
+
+    ''' <summary>
+    ''' Loads the controls from the output's state in NeoConfig.adau. RefrescandoPantalla holds the
+    ''' handlers off meanwhile, so nothing loaded here is sent back; a value out of a control's range
+    ''' leaves that control as it was. Coefficients being edited are left alone.
+    ''' </summary>
+    Private Sub RefrescaPantalla()
+        On Error Resume Next
+        RefrescandoPantalla = True
+        With neo.NeoConfig.adau.outProc(channel - 1)
+            btnMuteON.BackColor = If(.mute, Color.Red, SystemColors.Control)
+            btnMuteOFF.BackColor = If(.mute, SystemColors.Control, Color.LightGreen)
+            scrollGain.Value = .volume_dB
+            labelGain.Text = scrollGain.Value.ToString
+            numLinearGainOut.Value = .linearGain
+            eqEnable.Checked = .eqEnable
+            For i As Byte = 0 To 6
+                Dim bar As NEO240EN.sNEO240EN_ADAU_EQ_BAR = .eq_bar(i)
+                Dim code As Byte = If(bar.enabled, bar.type, 0)
+                ' Combo order as in SendPendingActions; "-None-" is the last item.
+                Dim index As Integer = ControlesEQ(i)(0).Items.Count - 1
+                Select Case code
+                    Case 160 : index = 0
+                    Case 161 : index = 1
+                    Case 162 : index = 2
+                    Case 163 : If coefEqIsActive Then index = 3
+                    Case 164 : If coefEqIsActive Then index = 4
+                    Case 166 : If coefEqIsActive Then index = 5
+                    Case 167 : If coefEqIsActive Then index = 6
+                    Case 168 : If coefEqIsActive Then index = 7
+                End Select
+                If index = ControlesEQ(i)(0).Items.Count - 1 Then code = 0
+                ControlesEQ(i)(0).SelectedIndex = index
+                ControlesEQ(i)(1).Value = bar.freq
+                ControlesEQ(i)(2).Value = bar.boost
+                ControlesEQ(i)(3).Value = CDec(bar.Q_Slope)
+                ControlesEQ(i)(4).Text = ControlesEQ(i)(2).Value.ToString
+                If Not coefEditInProgress Then
+                    For j As Integer = 0 To 4
+                        coefEQ(i)(j).Value = CDec(bar.coef(j))
+                    Next
+                End If
+                UpdateFilterControlsLayout(i + 1, code)
+            Next
+            checkLoudnessEnable.Checked = .loudness.enabled
+            scrollLoudnessLevel.Value = .loudness.level
+            labelLoudnessLevel.Text = scrollLoudnessLevel.Value.ToString
+            numLoBoost.Value = CDec(.loudness.loBoost)
+            numHiBoost.Value = CDec(.loudness.hiBoost)
+            numLoFreq.Value = .loudness.loFreq
+            numHiFreq.Value = .loudness.hiFreq
+            numHardClipHI.Value = CDec(.hardClip.hi)
+            numHardClipLOW.Value = CDec(.hardClip.low)
+            checkLimiterEnable.Checked = .limiter.enabled
+            numRMSTC_limiter.Value = .limiter.rms_tc
+            numDecay_limiter.Value = .limiter.decay
+            numThreshold_limiter.Value = CDec(.limiter.threshold)
+            checkSlowLimiterEnable.Checked = .slowLimiter.enabled
+            numRMSTC_SlowLimiter.Value = .slowLimiter.rms_tc
+            numDecay_SlowLimiter.Value = .slowLimiter.decay
+            numThreshold_SlowLimiter.Value = CDec(.slowLimiter.threshold)
+            rbToneOn.Checked = .toneGenerator.enabled
+            rbToneOFF.Checked = Not .toneGenerator.enabled
+            numToneFreq.Value = CDec(.toneGenerator.freq)
+            ' Combo order as in SendPendingActions' Filter case.
+            Select Case .filter.type
+                Case 163 : comboFilterType.SelectedIndex = 0
+                Case 164 : comboFilterType.SelectedIndex = 1
+                Case 161 : comboFilterType.SelectedIndex = 2
+                Case 162 : comboFilterType.SelectedIndex = 3
+                Case 166 : comboFilterType.SelectedIndex = 4
+                Case 167 : comboFilterType.SelectedIndex = 5
+            End Select
+            checkFilterEnable.Checked = .filter.enabled
+            numFilterFreq.Value = .filter.freq
+            numFilterGain.Value = CDec(.filter.gain)
+            numFilterQSlope.Value = CDec(.filter.Q_Slope)
+            scrollToneLevel.Value = .toneMixer.toneLevel
+            scrollLineLevel.Value = .toneMixer.lineLevel
+            scrollNoiseLevel.Value = .toneMixer.noiseLevel
+            labelToneLevel.Text = scrollToneLevel.Value.ToString
+            labelLineLevel.Text = scrollLineLevel.Value.ToString
+            labelNoiseLevel.Text = scrollNoiseLevel.Value.ToString
+            checkNoiseMute.Checked = .noiseMute
+        End With
+        ComboNoiseType.SelectedIndex = If(neo.NeoConfig.adau.noiseTypeWhite, 1, 0)
+        RefrescandoPantalla = False
+    End Sub
+
     Private Sub btnMuteON_Click(sender As System.Object, e As System.EventArgs) Handles btnMuteON.Click
         ' Mute goes to the device immediately and bypasses the pending queue and its delay.
         If Not (RefrescandoPantalla Or Not Iniciado) Then
@@ -455,7 +605,7 @@ Partial Public Class formOutputConfig
     End Sub
 
     Private Sub UpdateFilterControlsLayout(band As Byte, type As MELDAREL.Device.NEO240EN.FILTER_TYPES)
-        ControlesEQ.Item(band - 1).Item(1).Enabled = True
+        ControlesEQ.Item(band - 1).Item(1).Enabled = type <> 0
         ' Boost is off for code 0 and for 163, 164, 166 and 167. Q/slope is off only for 0, 166
         ' and 167.
         ControlesEQ.Item(band - 1).Item(2).Enabled = type <> 0 And Not (type = 166 Or type = 167 Or type = 164 Or type = 163)

@@ -13,6 +13,18 @@ Partial Public Class formOutputConfig
     'Requerido por el Diseñador de Windows Forms
     Private components As System.ComponentModel.IContainer
 
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
     Friend WithEvents panelControlesEQ_coef_2 As System.Windows.Forms.Panel
     Friend WithEvents eqBar2_btn_discard As System.Windows.Forms.Button
     Friend WithEvents eqBar2_btn_load As System.Windows.Forms.Button

@@ -661,7 +661,7 @@ Namespace MELDAREL.Device
             If owner Is Nothing Then Return
             Dim f As FieldInfo = owner.GetType().GetField(field)
             If f Is Nothing Then Return
-            f.SetValue(owner, ConvertTo(value, f.FieldType))
+            SetFieldIn(owner, f, value)
             a.SetValue(NeoConfig, owner)
         End Sub
 
@@ -669,6 +669,18 @@ Namespace MELDAREL.Device
             If value Is Nothing OrElse type.IsInstanceOfType(value) Then Return value
             Return Convert.ChangeType(value, type)
         End Function
+
+        ''' <summary>
+        ''' Sets a field of owner in place. owner comes by reference and a structure goes on as ValueType:
+        ''' passed as Object, Visual Basic would hand a copy of the box.
+        ''' </summary>
+        Private Shared Sub SetFieldIn(ByRef owner As Object, ByVal f As FieldInfo, ByVal value As Object)
+            If TypeOf owner Is ValueType Then
+                f.SetValue(DirectCast(owner, ValueType), ConvertTo(value, f.FieldType))
+            Else
+                f.SetValue(owner, ConvertTo(value, f.FieldType))
+            End If
+        End Sub
 
         ''' <summary>A field of element i of a list of structures (the zones), read or written in place.</summary>
         Private Shared Function ElementField(ByVal list As IList, ByVal i As Integer, ByVal field As String) As Object
@@ -682,7 +694,7 @@ Namespace MELDAREL.Device
             Dim element As Object = list(i)
             Dim f As FieldInfo = element.GetType().GetField(field)
             If f Is Nothing Then Return
-            f.SetValue(element, ConvertTo(value, f.FieldType))
+            SetFieldIn(element, f, value)
             list(i) = element
         End Sub
 

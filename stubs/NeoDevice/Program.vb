@@ -4,6 +4,7 @@
 ' Usage: NeoDevice [--ip 127.0.0.1] [--port 60000] [--model NEO8060plus] [--model-code 2]
 '                  [--serial 12345] [--mac 00:50:C2:00:00:01] [--etxfw 306] [--etxbuild 1]
 '                  [--frontfw 6] [--frontbuild 1] [--master 1] [--extension 0] [--plus 1]
+'                  [--slink-port 14570]   (the AES67 module's Slink service: SlinkService.vb)
 Imports MELDAREL.Tools
 
 Module Program
@@ -23,6 +24,7 @@ Module Program
             Identity(args(i).TrimStart("-"c).ToLower()) = args(i + 1)
         Next
         Bind(Identity("ip"))
+        SlinkService.Start()
         Log("NEO device " & Identity("model") & " on " & Identity("ip") & ":" & Identity("port"))
         Dim buf(1500) As Byte
         Do

@@ -1,4 +1,8 @@
 ''' <summary>The column of row captions beside the aesTxChView panels of an AES view.</summary>
 Public Class aesTxChViewLabel
-    Inherits Form
+
+    Public Sub New()
+        ' This call is required by the designer.
+        InitializeComponent()
+    End Sub
 End Class

@@ -41,7 +41,6 @@ Public Class Slink
     ''' </summary>
     Private timerStatsIntervalSec As UShort = 5
     Public protocolHandler As Protocol
-    Private command_SLINK_CMD_GET_AES67_STATS As Object
     Private command_SLINK_CMD_GET_SOUND_STATS As Object
     Private command_SLINK_CMD_SET_RESET_STATS As Object
     Private command_SLINK_CMD_SET_RESTART_DEVICE As Object
@@ -79,7 +78,6 @@ Public Class Slink
     ''' socket is down.
     ''' </summary>
     Private Sub statsTimerCallback()
-        sendCommand(command_SLINK_CMD_GET_AES67_STATS)
         sendCommand(command_SLINK_CMD_GET_SOUND_STATS)
     End Sub
 
@@ -262,6 +260,7 @@ Public Class Slink
                     DebugHeader.actionCode = param
                     ' The body is one DebugCmdHeader, so dataLen is 4.
                     commandHeader.dataLen = Marshal.SizeOf(GetType(DebugCmdHeader))
+                    commandHeader.ConvertEndianness()
                     commandBytes = RawSerialize(New Object() {commandHeader, DebugHeader})
                 Case Else
                     commandHeader.ConvertEndianness()

@@ -463,7 +463,7 @@ Partial Class myAesView
         '
         Me.numDebug.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.numDebug.Location = New System.Drawing.Point(65, 113)
-        Me.numDebug.Maximum = New Decimal(New Integer() {65535, 0, 0, 0})
+        Me.numDebug.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
         Me.numDebug.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.numDebug.Name = "numDebug"
         Me.numDebug.Size = New System.Drawing.Size(48, 23)

@@ -38,6 +38,7 @@ Public Class myAesView
     Private logFilePath As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments
     Private logIsOn As Boolean = False
     Private logSeparator As String = ";"
+    Private drawing As Boolean = False
 
     Public Sub New(ipStr As String)
         InitializeComponent()
@@ -250,8 +251,11 @@ Public Class myAesView
     ''' before the lists exist.
     ''' </summary>
     Private Sub DrawChViews() Handles Me.Resize
+        ' Adding the views resizes this view, which raises Resize again while the lists are walked.
+        If drawing Then Return
+        drawing = True
         SplitContainer3.Panel2.Controls.Clear()
-        If chViews Is Nothing And txChViews Is Nothing Then Return
+        If chViews Is Nothing And txChViews Is Nothing Then drawing = False : Return
         chViews.Sort(Function(i, j) i.id.CompareTo(j.id))
         txChViews.Sort(Function(i, j) i.id.CompareTo(j.id))
         Dim space As Integer = 0
@@ -295,6 +299,7 @@ Public Class myAesView
         For Each chView As aesTxChView In txChViews
             chView.Visible = True
         Next
+        drawing = False
     End Sub
 
     Private Function DeleteTxChView(id As Byte)

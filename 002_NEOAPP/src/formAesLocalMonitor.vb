@@ -28,6 +28,9 @@ Public Class formAesLocalMonitor
                 offset -= 1
                 Return 0
             End If
+            If full Then
+                acc -= values(ptr)
+            End If
             values(ptr) = lastQorS
             Dim pv As Byte = ptr
             ptr += 1
@@ -35,9 +38,6 @@ Public Class formAesLocalMonitor
                 ptr = 0
             End If
             acc += values(pv)
-            If full Then
-                acc -= values(ptr)
-            End If
             ' Before the ring is full the divisor is the number of samples stored so far, e.g.
             ' samples 90, 80 and 100 give 270 \ 3 = 90; once full it is always 24.
             Dim total As Byte = CByte(acc \ If(full, values.Length, CInt(pv) + 1))

@@ -44,6 +44,7 @@ Public Class formAesModule
 
         parentLoc = loc
         neo = neoRef
+        embeddedMode = embedded
 
         If neoRef IsNot Nothing Then
             ' Below 300 the access level stays 0, and that is the level the monitor form receives.
@@ -224,7 +225,7 @@ Public Class formAesModule
     End Sub
 
 
-    Private Sub txtStaticIp_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtStaticIp_TextChanged(sender As Object, e As EventArgs) Handles txtStaticIp.TextChanged, txtSubmask.TextChanged, txtGateway.TextChanged, txtPtpMulticast.TextChanged
         If Not Automatico Then
             Try
                 IPAddress.Parse(sender.Text)
@@ -390,8 +391,7 @@ Public Class formAesModule
 
     Public Sub EnterToEditMode(enter As Boolean)
 
-        ' Static initialisers run only on the first call. Every later discard restores the texts
-        ' as they were at that first call.
+        ' Entering edit mode keeps the texts last loaded; leaving it restores them.
         Static ip As String = txtStaticIp.Text
         Static sm As String = txtSubmask.Text
         Static gw As String = txtGateway.Text
@@ -422,6 +422,8 @@ Public Class formAesModule
         cbPtpDelayRequest.AutoCheck = enter
 
         If enter Then
+            ip = txtStaticIp.Text : sm = txtSubmask.Text : gw = txtGateway.Text
+            ptpPrio1 = txtPtpPrio1.Text : ptpPrio2 = txtPtpPrio2.Text : ptpDomain = txtPtpDomain.Text : ptpMulticast = txtPtpMulticast.Text
             txtStaticIp.BackColor = Color.White
             txtSubmask.BackColor = Color.White
             txtGateway.BackColor = Color.White

@@ -47,7 +47,8 @@ Namespace MELDAREL.Device
             TX_AUDIO_CN_BROADCAST_BI = 11
             TX_AUDIO_CN_BROADCAST_TX400 = 12
             ZONE_MANAGER_EX_DATA = 13
-            DATA_VERSION_EXTENSION_ZM = 14
+            ''' <summary>The extension's zone data: the FLEXNET extension table reads its version at index &amp;H29.</summary>
+            DATA_VERSION_EXTENSION_ZM = 41
             DATA_VERSION_NEO_240_FLEX = 15
             eventInfo = 16
             release_1_2_3_4 = 17
@@ -74,7 +75,7 @@ Namespace MELDAREL.Device
             COBRANET = 38
             POWER = 39
             LOGS = 40
-            REMOTE_APPS = 41
+            REMOTE_APPS = 14
             SYSTEM_STATUS = 42
             ETX_COMM_CONFIG = 43
             ALL = 44

@@ -222,14 +222,20 @@ Public Class formAcsiLocalBus
         End If
     End Sub
 
-    ''' <summary>
-    ''' The Boolean flag is returned as the text "True" or "False".
-    ''' </summary>
-    Public ReadOnly Property GotChanges() As String
+    Public ReadOnly Property GotChanges() As Boolean
         Get
             Return gotChangesOnDevTable
         End Get
     End Property
+
+    ''' <summary>
+    ''' The bus mode (the combo's index is the mode number) and the plug and play setting shown on
+    ''' the panel, edited or not.
+    ''' </summary>
+    Public Sub ReadLocalBusConfiguration(ByRef busMode As NEO240EN.ACSI_BUS_MODES, ByRef plugAndPlay As Boolean)
+        busMode = CType(comboBusModes.SelectedIndex, NEO240EN.ACSI_BUS_MODES)
+        plugAndPlay = chkDiscoverEnabled.Checked
+    End Sub
 
     Private Sub chkDiscoverEnabled_CheckedChanged(sender As Object, e As EventArgs) Handles chkDiscoverEnabled.CheckedChanged
         ' Only for GUI Changes

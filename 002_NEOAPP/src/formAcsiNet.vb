@@ -22,6 +22,11 @@ Public Class formAcsiNet
     Dim appDomainIpListParamVer As Byte = 0
     Dim ProfilesGotChanges As Boolean = False
     Dim localBusForm As formAcsiLocalBus = Nothing
+    ''' <summary>
+    ''' Set when the device reports new data (and while editing), so the next tick outside edit mode
+    ''' reloads the panels.
+    ''' </summary>
+    Dim needToUpdatePanel As Boolean = True
 
 #Region " Constructor & Form Events"
 
@@ -66,20 +71,15 @@ Public Class formAcsiNet
     End Sub
 
     ''' <summary>
-    ''' Me.Parent must be set when the form loads. The loop climbs to the topmost ancestor and makes
-    ''' it the MDI parent of the local bus form, which is then hosted borderless inside the Local
-    ''' Bus tab.
+    ''' The local bus form is hosted borderless inside the Local Bus tab, as a child (not top-level)
+    ''' form: an MDI child of the main window may not be placed in a tab page (Mono refuses it).
     ''' </summary>
     Private Sub formLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Location = Point.Add(parentLoc, New Size(20, 40))
         Me.BringToFront()
 
         localBusForm = New formAcsiLocalBus(neo, New Point(0, 0), embedded_mode, 3)
-        Dim parent As Control = Me.Parent
-        While parent.Parent IsNot Nothing
-            parent = parent.Parent
-        End While
-        localBusForm.MdiParent = parent
+        localBusForm.TopLevel = False
         localBusForm.SuspendLayout()
         localBusForm.FormBorderStyle = Windows.Forms.FormBorderStyle.None
         localBusForm.Parent = TabPageLocalBus
@@ -87,6 +87,7 @@ Public Class formAcsiNet
         localBusForm.ResumeLayout()
         localBusForm.Show()
         localBusForm.BringToFront()
+        AddHandler localBusForm.evSendInfo, AddressOf localBusForm_evSendInfo
 
         ' The address list button needs a non-zero domain UID; numDomainUid_ValueChanged keeps
         ' this in step.
@@ -94,7 +95,7 @@ Public Class formAcsiNet
         acsinetAddrBtn.Location = New System.Drawing.Point(185, 35)
     End Sub
 
-    Private Sub btnBack_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnBack_Click(sender As System.Object, e As System.EventArgs) Handles btnBack.Click
         Me.Close()
     End Sub
 
@@ -106,8 +107,8 @@ Public Class formAcsiNet
                 If MessageBox.Show(Me, "Configuration is being edited." + vbNewLine + vbNewLine +
                         "Discard changes?", "Configuration Warning", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
 
-                    ' Discard changes
-                    ExitEditMode(confirmChanges:=False)
+                    ' Discard changes (through the edit bars, so they and the local bus leave edit mode too)
+                    MeldarelEditBar_EditModeChanged(False, False)
                 End If
             Else
                 Me.Close()
@@ -146,6 +147,60 @@ Public Class formAcsiNet
         If Iniciado Then
             RaiseEvent evSendInfo(text, textColor, False, Me)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Reports whether the device took a request (its result's "state" is 1).
+    ''' </summary>
+    Private Sub ShowResult(ByVal what As String, ByVal result As Collection)
+        If result IsNot Nothing AndAlso result("state") = 1 Then
+            ShowMessage(what & " sent")
+        Else
+            ShowMessage(what & " refused by the device", Color.Red)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The embedded local bus panel reports through this form.
+    ''' </summary>
+    Private Sub localBusForm_evSendInfo(ByVal text As String, ByVal textColor As System.Drawing.Color, ByVal bold As Boolean, ByVal sender As Object)
+        If Iniciado Then
+            RaiseEvent evSendInfo(text, textColor, bold, sender)
+        End If
+    End Sub
+
+    Private Sub neoDataOnDate() Handles neo.data_On_Date
+        needToUpdatePanel = True
+    End Sub
+
+    ''' <summary>
+    ''' Attached in the constructor. The sender list keeps its own version check and is looked at
+    ''' on every tick; profiles, local talkers and domain settings are reloaded after the device
+    ''' reported new data. Nothing is reloaded in edit mode; the first tick after it reloads all,
+    ''' so a discard shows the device's values again.
+    ''' </summary>
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+        If Not Iniciado OrElse neo Is Nothing OrElse Not neo.Connected Then Exit Sub
+
+        If editMode Then
+            needToUpdatePanel = True
+            Exit Sub
+        End If
+
+        If needToUpdatePanel Then
+            needToUpdatePanel = False
+            Automatico = True
+            If UpdateProfilesDataGrid(neo.NeoConfig.acsi.devicesV2) Then
+                UpdateProfilesRuntimeDataGrid(neo.NeoConfig.acsi.discovered, neo.NeoConfig.acsinetRuntime.acsinetSenderStatusList)
+                UpdateACSINetConfigOnPanel()
+            Else
+                ' not on date yet: try again on the next tick
+                needToUpdatePanel = True
+            End If
+            Automatico = False
+        End If
+
+        UpdateACSINetDeviceInfoOnPanel()
     End Sub
 
 #End Region
@@ -198,9 +253,9 @@ Public Class formAcsiNet
                     labelACSINetChannel.Text = .domainUID.ToString
                 End If
 
-                ' Masks the UID into 0..127 to fit the control, whose maximum is 128. A stored UID
-                ' of 130 shows as 2, and 128 shows as 0.
-                numDomainUid.Value = .domainUID And 127
+                ' Capped to the control's maximum (128), since a NumericUpDown value outside its range
+                ' throws.
+                numDomainUid.Value = Math.Min(.domainUID, numDomainUid.Maximum)
                 textDomainName.Text = .domainName
                 ' Clamped to the control's 1..16 range, because assigning a NumericUpDown value
                 ' outside Minimum..Maximum throws ArgumentOutOfRangeException.
@@ -678,7 +733,7 @@ Public Class formAcsiNet
             End If
 
             If ProfilesGotChanges Or localBusForm.GotChanges Then
-                neo.foSetNewAcsi2Config(acsibusMode, plugAndPlayEnabled, installed_devices)
+                ShowResult("ACSI devices configuration", neo.foSetNewAcsi2Config(acsibusMode, plugAndPlayEnabled, installed_devices))
             End If
 
         End If
@@ -813,7 +868,7 @@ Public Class formAcsiNet
         Next
 
         If ACSINetGotChanges Then
-            neo.foSetACSINetConfig(newConfig)
+            ShowResult("ACSINet domain configuration", neo.foSetACSINetConfig(newConfig))
         End If
 
     End Sub
@@ -1286,7 +1341,7 @@ Public Class formAcsiNet
                 End If
             Next
             If isValidSender Then
-                neo.foSetRunAcsinetIdentify(acsiId)
+                ShowResult("Identify", neo.foSetRunAcsinetIdentify(acsiId))
             End If
         End If
     End Sub

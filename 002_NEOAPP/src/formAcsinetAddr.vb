@@ -45,14 +45,16 @@ Public Class formAcsinetAddr
     Private Sub dataGridViewAddr_MouseClick(sender As Object, e As MouseEventArgs) Handles dataGridViewAddr.MouseClick
         If (e.Button = MouseButtons.Right) Then
             Dim dgvMenu As New ContextMenuStrip()
-            dgvMenu.Items.Add("Copy")
+            AddHandler dgvMenu.Items.Add("Copy").Click,
+                Sub()
+                    Dim content As DataObject = dataGridViewAddr.GetClipboardContent()
+                    ' With no cell selected there is nothing to copy and the clipboard keeps its old
+                    ' content.
+                    If content IsNot Nothing Then
+                        Clipboard.SetDataObject(content)
+                    End If
+                End Sub
             dgvMenu.Show(dataGridViewAddr, New Point(e.X, e.Y))
-            Dim content As DataObject = dataGridViewAddr.GetClipboardContent()
-            ' With no cell selected there is nothing to copy and the clipboard keeps its old
-            ' content.
-            If content IsNot Nothing Then
-                Clipboard.SetDataObject(content)
-            End If
         Else
             Return
         End If

@@ -695,13 +695,13 @@ exErr:
 
         Select Case model
             Case NEO_DEVICE_MODELS.NEOX_8CH_PLUS_EXT
-                slaveInfo.meldarelDeviceCode = MELDAREL_DEVICE_MODELS.NEOX_4CH_PLUS
-            Case NEO_DEVICE_MODELS.NEOX_4CH_EXT, NEO_DEVICE_MODELS.NEOX_4CH_PLUS_EXT
-                slaveInfo.meldarelDeviceCode = MELDAREL_DEVICE_MODELS.NEOX_8CH
-            Case NEO_DEVICE_MODELS.NEOX_4CH_PLUS
-                slaveInfo.meldarelDeviceCode = MELDAREL_DEVICE_MODELS.NEOX_4CH_EXT
-            Case NEO_DEVICE_MODELS.NEOX_4CH
                 slaveInfo.meldarelDeviceCode = MELDAREL_DEVICE_MODELS.NEOX_8CH_EXT
+            Case NEO_DEVICE_MODELS.NEOX_4CH_EXT, NEO_DEVICE_MODELS.NEOX_4CH_PLUS_EXT
+                slaveInfo.meldarelDeviceCode = MELDAREL_DEVICE_MODELS.NEOX_4CH_EXT
+            Case NEO_DEVICE_MODELS.NEOX_4CH_PLUS
+                slaveInfo.meldarelDeviceCode = MELDAREL_DEVICE_MODELS.NEOX_4CH_PLUS
+            Case NEO_DEVICE_MODELS.NEOX_4CH
+                slaveInfo.meldarelDeviceCode = MELDAREL_DEVICE_MODELS.NEOX_4CH
         End Select
     End Sub
 
@@ -908,7 +908,7 @@ exErr:
 
 exErr:
         lm.devCount = 0
-        dgFlexDevices.Rows.Clear()
+        dgFlexLinkMonitor.Rows.Clear()
 
     End Sub
 

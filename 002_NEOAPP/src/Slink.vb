@@ -41,6 +41,7 @@ Public Class Slink
     ''' </summary>
     Private timerStatsIntervalSec As UShort = 5
     Public protocolHandler As Protocol
+    Private command_SLINK_CMD_GET_AES67_STATS As Object
     Private command_SLINK_CMD_GET_SOUND_STATS As Object
     Private command_SLINK_CMD_SET_RESET_STATS As Object
     Private command_SLINK_CMD_SET_RESTART_DEVICE As Object
@@ -78,6 +79,7 @@ Public Class Slink
     ''' socket is down.
     ''' </summary>
     Private Sub statsTimerCallback()
+        sendCommand(command_SLINK_CMD_GET_AES67_STATS)
         sendCommand(command_SLINK_CMD_GET_SOUND_STATS)
     End Sub
 

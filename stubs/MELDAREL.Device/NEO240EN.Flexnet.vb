@@ -790,11 +790,6 @@ Namespace MELDAREL.Device
             Return Result(NEO_RESULT.NEO_SUCCESS)
         End Function
 
-        ''' <summary>Emergency state of a zone; zone 0 is the whole system (the stand-in's emergency is system-wide).</summary>
-        Public Function EmergencyStatusActive(ByVal zoneId As UShort) As Boolean
-            Return _connected AndAlso NeoConfig.systemStatus.EMG_Active
-        End Function
-
         ''' <summary>Whether this program may run maintenance actions (firmware updates) during an emergency.</summary>
         Public Property ActionsInEMGEnabled As Boolean = False
 

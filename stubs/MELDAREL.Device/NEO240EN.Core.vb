@@ -264,10 +264,10 @@ Namespace MELDAREL.Device
         ''' its factory default as initializer, in its own part of this class.
         ''' </summary>
         Partial Public Class NEO_CONFIG
-            Public deviceInfo As sNEO240EN_DEVICE_INFO
+            Public deviceInfo As sNEO240EN_DEVICE_INFO = New sNEO240EN_DEVICE_INFO With {.ScreenSaver = New sSCREEN_SAVER With {.loLevel = 50, .hiLevel = 100}}
             Public systemStatus As sNEO240EN_SYSTEM_STATUS
             Public ethConfig As sNEO240EN_ETH_CONFIG = New sNEO240EN_ETH_CONFIG With {
-                .ip = New Byte() {192, 168, 0, 3}, .mask = New Byte() {255, 255, 255, 0}, .gateway = New Byte() {192, 168, 0, 1}}
+                .ip = New Byte() {192, 168, 0, 3}, .mask = New Byte() {255, 255, 255, 0}, .gateway = New Byte() {192, 168, 0, 1}, .vlan_datos = 1, .vlan_audio = 2}
             ''' <summary>The device's version of each data area (pvneo).</summary>
             Friend versions(NEO_DATA_VERSIONS.ALL) As Short
             ''' <summary>The device's clock, as an offset from this machine's.</summary>

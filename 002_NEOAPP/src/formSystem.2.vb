@@ -340,7 +340,7 @@ Partial Public Class formSystem
     ''' <summary>
     ''' Only sets the flag. The refresh itself runs on the next Timer1 tick.
     ''' </summary>
-    Private Sub DataOnDateEvent()
+    Private Sub DataOnDateEvent() Handles neo.data_On_Date
         need2Update = True
     End Sub
 
@@ -449,7 +449,7 @@ Partial Public Class formSystem
         Dim r As LibNEODataAccess.NEOResponse
         r = neo.foSetCM2SupervisionDisable(Not checkEnableCM2Supervision.Checked, False)
     End Sub
-    Private Sub checkDisableCM2SwitchRestart_CheckedChanged(sender As Object, e As System.EventArgs)
+    Private Sub checkDisableCM2SwitchRestart_CheckedChanged(sender As Object, e As System.EventArgs) Handles checkEnableCM2SwitchRestart.CheckedChanged
         If neo Is Nothing Then Exit Sub
         If Not Iniciado Or Automatico Or Not neo.Connected Then Exit Sub
 

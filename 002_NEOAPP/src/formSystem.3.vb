@@ -9,6 +9,50 @@ Partial Public Class formSystem
 
 #End Region
 
+    ''' <summary>
+    ''' Opens the device's info and configuration. The access level decides what is shown: the data
+    ''' versions from level 5, the CobraNet group and the NEO-in converter choice from level 4.
+    ''' Embedded in the main window, BACK is hidden.
+    ''' </summary>
+    Public Sub New(ByRef neoRef As NEO240EN, ByVal loc As Point, ByVal accessLevel As Byte, Optional ByVal embedded As Boolean = False)
+        InitializeComponent()
+        Me.Icon = Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone()
+        BrandTextHelper.BrandTextControl(Me)
+
+        parentLoc = loc
+        neo = neoRef
+        userAccessLevel = accessLevel
+        embedded_mode = embedded
+        btnBack.Visible = Not embedded
+
+        groupBoxDataVer.Visible = accessLevel >= 5
+        GroupBoxConductor.Visible = accessLevel >= 4
+        panelNEOInVersion.Visible = neo.NeoConfig.deviceInfo.isNeoPlus Or neo.NeoConfig.deviceInfo.etxFwVer >= 129
+        comboNeoIn.Enabled = accessLevel >= 4
+        ' The options of firmware 140 on; the all-call PTTs are master-only.
+        checkSupervisionDateTime.Visible = neo.NeoConfig.deviceInfo.etxFwVer >= 140
+        CheckUdpPassAccess.Visible = neo.NeoConfig.deviceInfo.etxFwVer >= 140
+        checkAllCallPttPa.Enabled = neo.NeoConfig.deviceInfo.etxFwVer >= 140 And neo.NeoConfig.deviceInfo.master
+        checkAllCallPttVa.Enabled = checkAllCallPttPa.Enabled
+        ' The RTC adjust does not move until its first click is confirmed (numAdjustRtc_Click).
+        advertRtcAdjust = True
+        numAdjustRtc.Increment = 0
+        ' Firmware 302 on can apply VLANs to this device alone and discards a system change that
+        ' does not reach every device.
+        vlanLocalEditAvailable = neo.NeoConfig.deviceInfo.etxFwVer >= 302
+
+        need2Update = True
+        Iniciado = True
+    End Sub
+
+    Private Sub formSystem_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.Location = Point.Add(parentLoc, New Size(20, 40))
+    End Sub
+
+    Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
+        Me.Close()
+    End Sub
+
     Private Sub btnUpdateDateTime_Click(sender As Object, e As EventArgs) Handles btnUpdateDateTime.Click
         ' Handlers exit before the form is initialized or while controls are set by code, so only
         ' user actions reach the device.
@@ -21,7 +65,7 @@ Partial Public Class formSystem
         End If
     End Sub
 
-    Private Sub btnCustomTime_Click(sender As Object, e As EventArgs)
+    Private Sub btnCustomTime_Click(sender As Object, e As EventArgs) Handles btnCustomTime.Click
         If Not Iniciado Or Automatico Then
             Exit Sub
         End If
@@ -698,23 +742,20 @@ Partial Public Class formSystem
     End Function
 
     ''' <summary>
-    ''' The flag is sent together with both thresholds. Unchecking hides the threshold panel;
-    ''' checking does not show it here.
+    ''' The flag is sent together with both thresholds; the threshold panel follows the check box.
     ''' </summary>
-    Private Sub checkCM2Advanced_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub checkCM2Advanced_CheckedChanged(sender As Object, e As EventArgs) Handles checkCM2Advanced.CheckedChanged
         If Not Iniciado Or Automatico Then
             Exit Sub
         End If
         If Not IsNothing(neo) AndAlso
            neo.Connected Then
             neo.foSetCM2AdvSupervision(checkCM2Advanced.Checked, numCM2RuntimeThreshold.Value, numCM2FatalThreshold.Value)
-            If checkCM2Advanced.Checked = False Then
-                panelCM2Advanced.Visible = False
-            End If
+            panelCM2Advanced.Visible = checkCM2Advanced.Checked
         End If
     End Sub
 
-    Private Sub numCM2RuntimeThreshold_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub numCM2RuntimeThreshold_ValueChanged(sender As Object, e As EventArgs) Handles numCM2RuntimeThreshold.ValueChanged, numCM2FatalThreshold.ValueChanged
         If Not Iniciado Or Automatico Then
             Exit Sub
         End If
@@ -725,7 +766,7 @@ Partial Public Class formSystem
         End If
     End Sub
 
-    Private Sub checkEnablePortXDuringHibernation_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub checkEnablePortXDuringHibernation_CheckedChanged(sender As Object, e As EventArgs) Handles checkEnablePortXDuringHibernation.CheckedChanged
         If IsNothing(neo) Then
             Exit Sub
         End If

@@ -20,10 +20,10 @@ Public Class formCustomTime
         ' Add any initialization after the InitializeComponent() call.
         Dim currentTime As DateTime
 
-        ' On failure the picker keeps its designer value. A device time outside the picker's
-        ' 2025–2050 range throws.
+        ' On failure the picker keeps its designer value. The picker shows only the time of day,
+        ' so the device's time goes on the picker's own date (a date outside 2025–2050 would throw).
         If neo.foGetDeviceTime(currentTime, 500)("state") = NEO240EN.NEO_RESULT.NEO_SUCCESS Then
-            customTime.Value = currentTime
+            customTime.Value = customTime.Value.Date + currentTime.TimeOfDay
         End If
 
     End Sub

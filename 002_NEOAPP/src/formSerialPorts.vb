@@ -198,7 +198,7 @@ Public Class formSerialPorts
         ' A dropped-down list is skipped so the refresh does not replace a choice the user is
         ' still making.
         If Not (cbBaudRatesPA.DroppedDown) Then
-            If (neo.NeoConfig.deviceInfo.isNeoPlus And neo.NeoConfig.deviceInfo.master) Then
+            If (neo.NeoConfig.deviceInfo.isNeoPlus) Then
                 ' A stored value below 4 makes the subtraction negative and CByte throws, as does
                 ' an index past the list end. Both land in err_handler and the refresh is retried
                 ' on the next tick.
@@ -221,7 +221,7 @@ Public Class formSerialPorts
         labelModbusMode.Visible = (neo.NeoConfig.modbusConfig.mode_rtu) ' VCC controlled only if Modbus-RTU is disabled
 
         If Not (cbBaudRatesVA.DroppedDown) Then
-            If (neo.NeoConfig.deviceInfo.isNeoPlus And neo.NeoConfig.deviceInfo.master) Then
+            If (neo.NeoConfig.deviceInfo.isNeoPlus) Then
                 cbBaudRatesVA.SelectedIndex = CByte(neo.NeoConfig.serialPorts.VA.baud_rate - 4)
             Else
                 cbBaudRatesVA.SelectedIndex = CByte(neo.NeoConfig.serialPorts.VA.baud_rate)
@@ -338,7 +338,7 @@ err_handler:
                                                                                                         numStopBitsVA.ValueChanged, _
                                                                                                         rbMode485PA.CheckedChanged
 
-        If Not (Iniciado) Or (neo Is Nothing) Or Not (neo.Connected) Or (Automatico) Then Exit Sub
+        If Not (Iniciado) OrElse (neo Is Nothing) OrElse Not (neo.Connected) OrElse (Automatico) Then Exit Sub
 
         Dim port_type As Boolean
         Dim parity As MELDAREL.Device.NEO240EN.SERIAL_PARITY
@@ -675,8 +675,10 @@ err_handler:
 
         ElseIf (sender.Equals(Me.buttonDiscardModbus)) Then
             Automatico = True
-            ' Parameters are reloaded first so the mode index passed next is the device's, not the
+            ' Edit mode ends first, or the reload below would keep the discarded values. Parameters
+            ' are reloaded before the view so the mode index passed next is the device's, not the
             ' discarded choice.
+            Me.modbusEditActive = False
             Call Me.ModbusUpdateConfigurationParameters()
             Call Me.ModbusUpdateConfigurationView(ModbusMode.SelectedIndex)
             Automatico = False

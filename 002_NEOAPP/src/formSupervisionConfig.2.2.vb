@@ -229,7 +229,10 @@ Partial Public Class formSupervisionConfig
         btnLaunch24hModeNow.Enabled = check24hModeEnabled.Checked
         labelLaunchTimeTag.Enabled = check24hModeEnabled.Checked
 
-        ' Automatico is cleared on both exit paths. Otherwise an error would leave it stuck True.
+        ' Cleared only after a full refresh, so a failed one is retried and edits in progress are
+        ' not overwritten on every tick. Automatico is cleared on both exit paths. Otherwise an
+        ' error would leave it stuck True.
+        Need2UpdateForm = False
         Automatico = False
         Exit Sub
 
@@ -408,6 +411,66 @@ Done:
 
     End Sub
 
+    ''' <summary>
+    ''' Shows the controls of as many channels as the device has outputs (4 or 8). Runs on every
+    ''' tick; works only when the count changes.
+    ''' </summary>
+    Private Sub UpdateChannelCountOnForm()
+        If neo Is Nothing Then Exit Sub
+        Dim count As Integer = neo.NeoConfig.deviceInfo.outputsCount
+        If count < 1 Or count > 8 Then count = 8
+        If count = formDisplayedChannels Then Exit Sub
+        formDisplayedChannels = count
+
+        Dim channelLabels() As Control = {labelAmpSupCh5, labelCIECh5, labelEOLCh5, labelForceFail5, labeZCh5,
+                                          labelAmpSupCh6, labelCIECh6, labelEOLCh6, labelForceFail6, labeZCh6,
+                                          labelAmpSupCh7, labelCIECh7, labelEOLCh7, labelForceFail7, labeZCh7,
+                                          labelAmpSupCh8, labelCIECh8, labelEOLCh8, labelForceFail8, labeZCh8}
+        Dim buttons() As Control = {btnForceFailure1, btnForceFailureDis1, btnCalibrateLine1, btnForceFailure2, btnForceFailureDis2, btnCalibrateLine2,
+                                    btnForceFailure3, btnForceFailureDis3, btnCalibrateLine3, btnForceFailure4, btnForceFailureDis4, btnCalibrateLine4,
+                                    btnForceFailure5, btnForceFailureDis5, btnCalibrateLine5, btnForceFailure6, btnForceFailureDis6, btnCalibrateLine6,
+                                    btnForceFailure7, btnForceFailureDis7, btnCalibrateLine7, btnForceFailure8, btnForceFailureDis8, btnCalibrateLine8}
+        For iChannel = 0 To 7
+            Dim shown As Boolean = iChannel < count
+            For Each c As Control In {listChecksA(iChannel), listChecksB(iChannel), listChecksAmpCh(iChannel), listChecksProtectEnable(iChannel),
+                                      listChecksEciEnable(iChannel + 1), listChecksEciFltEnable(iChannel + 1), listChecksEciNcMode(iChannel + 1),
+                                      labelsStatusEOLA(iChannel), labelsStatusEOLB(iChannel), labelsInputEOLA(iChannel), labelsInputEOLB(iChannel),
+                                      labelsTestTone(iChannel), labelsCalibrationState(iChannel), numImpedances(iChannel), numImpedancesA(iChannel),
+                                      numImpedancesB(iChannel), ComboBoxSupModes(iChannel), buttons(3 * iChannel), buttons(3 * iChannel + 1), buttons(3 * iChannel + 2)}
+                c.Visible = shown
+            Next
+            If iChannel >= 4 Then
+                For k = 0 To 4
+                    channelLabels(5 * (iChannel - 4) + k).Visible = shown
+                Next
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Shows each line's calibration state as the device reports it.
+    ''' </summary>
+    Private Sub UpdateCalibrationStateOnForm()
+
+        If (Not Iniciado) Or (Not neo.Connected) Then Exit Sub
+        If neo.NeoConfig.ampSupervisionConfig.lineCalibrationState Is Nothing Then Exit Sub
+
+        For iLine = 0 To 7
+            Select Case neo.NeoConfig.ampSupervisionConfig.lineCalibrationState(iLine)
+                Case LINE_CALIBRATION_STATES.CALIBRATED
+                    labelsCalibrationState.Item(iLine).Text = "Calibrated"
+                    labelsCalibrationState.Item(iLine).ForeColor = Color.Green
+                Case LINE_CALIBRATION_STATES.FAILED
+                    labelsCalibrationState.Item(iLine).Text = "Failed"
+                    labelsCalibrationState.Item(iLine).ForeColor = Color.Red
+                Case Else
+                    labelsCalibrationState.Item(iLine).Text = "Not calibrated"
+                    labelsCalibrationState.Item(iLine).ForeColor = Color.DimGray
+            End Select
+        Next
+        updateCalibrationState = False
+
+    End Sub
 
 #End Region
 

@@ -87,6 +87,24 @@ Partial Public Class formSupervisionConfig
         Next
     End Sub
 
+    ''' <summary>
+    ''' A line's impedance supervision mode, as the combo lists it: 0 disabled, 1 enabled, 2 A+B,
+    ''' 3 class A (2 and 3 from firmware 128).
+    ''' </summary>
+    Private Sub ComboBoxSupMode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxSupMode1.SelectedIndexChanged, ComboBoxSupMode2.SelectedIndexChanged, ComboBoxSupMode3.SelectedIndexChanged, ComboBoxSupMode4.SelectedIndexChanged, ComboBoxSupMode5.SelectedIndexChanged, ComboBoxSupMode6.SelectedIndexChanged, ComboBoxSupMode7.SelectedIndexChanged, ComboBoxSupMode8.SelectedIndexChanged
+        Dim i As Integer
+
+        On Error Resume Next
+
+        If Not Me.Iniciado Or Me.Automatico Then Exit Sub
+        If Me.neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        i = Me.ComboBoxSupModes.IndexOf(sender)
+        If i < 0 Or sender.SelectedIndex < 0 Then Exit Sub
+        neo.foSetLineZMeasEnable(sender.SelectedIndex > 0, i + 1, sender.SelectedIndex = 2, sender.SelectedIndex = 3)
+    End Sub
+
     Private Sub checkProtectEnable_CheckedChanged(sender As Object, e As EventArgs) Handles checkProtectEnable1.CheckedChanged, checkProtectEnable2.CheckedChanged, checkProtectEnable3.CheckedChanged, checkProtectEnable4.CheckedChanged, checkProtectEnable5.CheckedChanged, checkProtectEnable6.CheckedChanged, checkProtectEnable7.CheckedChanged, checkProtectEnable8.CheckedChanged
         Dim i As Integer
 
@@ -323,7 +341,7 @@ Partial Public Class formSupervisionConfig
         End If
     End Sub
 
-    Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack1.Click
+    Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack1.Click, btnBack2.Click
         Me.Close()
     End Sub
 
@@ -361,185 +379,6 @@ Partial Public Class formSupervisionConfig
     End Sub
 
 
-#If False Then ' repeat of UpdateForm in formSupervisionConfig.2.2.vb (the fuller copy, which is built)
-    Private Sub UpdateForm()
-        Dim i As Integer
-
-
-
-        ' Any error jumps to err_. The controls after the failing line keep their previous values,
-        ' and Automatico is still cleared.
-        On Error GoTo err_
-
-        If Not Me.Iniciado Then Exit Sub
-        If neo Is Nothing Then Exit Sub
-        If Not neo.Connected Or Not neo.OnDate() Then Exit Sub
-
-        ' While this is True, the change handlers fired by the assignments below return without
-        ' sending anything to the unit.
-        Automatico = True
-
-        'Actualizo el form
-        numToneVolume.Value = neo.NeoConfig.lineSupervisor.toneVolume_dB
-        'Si no se ha inicializado el parametro frecuencia de supervision para el numericUpDown, no actualizo
-        If neo.NeoConfig.lineSupervisor.toneFreq_Hz > numToneFreq.Minimum Then numToneFreq.Value = neo.NeoConfig.lineSupervisor.toneFreq_Hz
-        numTestPeriod.Value = neo.NeoConfig.lineSupervisor.testPeriod_seg
-
-        ' A unit value outside a control's range throws here. That jumps to err_ and leaves every
-        ' later field unrefreshed.
-        numMinAccuracy.Value = neo.NeoConfig.ampSupervisionConfig.minAccuracyLevel
-        numMinSignal.Value = neo.NeoConfig.ampSupervisionConfig.minSignalLevel
-        numHiThreshold.Value = neo.NeoConfig.ampSupervisionConfig.tHiThreshold
-        numLoThreshold.Value = neo.NeoConfig.ampSupervisionConfig.tLoThreshold
-        numErrorThreshold.Value = neo.NeoConfig.ampSupervisionConfig.tErrorThreshold
-        numGainTestTolerance.Value = neo.NeoConfig.ampSupervisionConfig.gainTestTolerance
-
-        For i = 0 To 7
-            listChecksAmpCh(i).Checked = neo.NeoConfig.ampSupervisionConfig.chEnable(i)
-        Next
-
-        For i = 0 To 7
-            If Not (neo.NeoConfig.ampSupervisionConfig.lineProtectEnable Is Nothing) Then listChecksProtectEnable(i).Checked = neo.NeoConfig.ampSupervisionConfig.lineProtectEnable(i)
-            numImpedances(i).Value = neo.NeoConfig.ampSupervisionConfig.zNominal(i)
-            numImpedancesA(i).Value = neo.NeoConfig.ampSupervisionConfig.zNominalA(i)
-            numImpedancesB(i).Value = neo.NeoConfig.ampSupervisionConfig.zNominalB(i)
-            Dim currentSetting As UShort = 0
-            ' Before firmware 128 the unit has only an on/off Z measurement, so the combo shows
-            ' index 0 or 1. From 128 the index becomes 0 for off, 1 for plain, 2 for AB mode and 3
-            ' for class A mode.
-            If neo.NeoConfig.deviceInfo.etxFwVer < 128 Then
-                If neo.NeoConfig.ampSupervisionConfig.lineZmeasEnable(i) Then currentSetting = 1
-            Else
-                ' If the array is Nothing, or both the AB and class A flags are set, no branch
-                ' matches and the combo shows index 0.
-                If Not (neo.NeoConfig.ampSupervisionConfig.lineZmeasEnable Is Nothing) Then
-                    If Not neo.NeoConfig.ampSupervisionConfig.lineZmeasEnable(i) Then
-                        currentSetting = 0
-                    ElseIf Not neo.NeoConfig.ampSupervisionConfig.lineAbModeEnable(i) And Not neo.NeoConfig.ampSupervisionConfig.lineClassAModeEnable(i) Then
-                        currentSetting = 1
-                    ElseIf neo.NeoConfig.ampSupervisionConfig.lineAbModeEnable(i) And Not neo.NeoConfig.ampSupervisionConfig.lineClassAModeEnable(i) Then
-                        currentSetting = 2
-                    ElseIf Not neo.NeoConfig.ampSupervisionConfig.lineAbModeEnable(i) And neo.NeoConfig.ampSupervisionConfig.lineClassAModeEnable(i) Then
-                        currentSetting = 3
-                    End If
-                End If
-            End If
-
-            ComboBoxSupModes(i).SelectedIndex = currentSetting
-        Next
-
-        numVMin.Value = neo.NeoConfig.ampSupervisionConfig.vLoThreshold
-        numVMax.Value = neo.NeoConfig.ampSupervisionConfig.vHiThreshold
-        numIMin.Value = neo.NeoConfig.ampSupervisionConfig.iLoThreshold
-        numIMax.Value = neo.NeoConfig.ampSupervisionConfig.iHiThreshold
-
-        numZHWMax.Value = neo.NeoConfig.ampSupervisionConfig.zHWMax
-        numZHWMin.Value = neo.NeoConfig.ampSupervisionConfig.zHWMin
-        numZLowerTolerance.Value = neo.NeoConfig.ampSupervisionConfig.zLowerTolerance
-        numZUpperTolerance.Value = neo.NeoConfig.ampSupervisionConfig.zUpperTolerance
-
-        numFakeActThreshold.Value = neo.NeoConfig.lineSupervisor.fakeActThreshold
-
-        If Not neo.NeoConfig.lineSupervisor.eol Is Nothing Then
-            For i = 0 To Me.listChecksA.Count - 1
-                If i < neo.NeoConfig.lineSupervisor.eol.Length Then
-                    listChecksA(i).Checked = neo.NeoConfig.lineSupervisor.eol(i).enableA
-                    listChecksB(i).Checked = neo.NeoConfig.lineSupervisor.eol(i).enableB
-                Else
-                    listChecksA(i).Checked = False
-                    listChecksB(i).Checked = False
-                End If
-            Next
-        Else
-            ' With no eol data at all, all eight lines are cleared.
-            For i = 0 To 7
-                listChecksA(i).Checked = False
-                listChecksB(i).Checked = False
-            Next
-        End If
-
-        ' Element 0 of each ECI list is the general input. Elements 1 to 8 map to the 0-based
-        ' zonal arrays, so list item 1 reads zonal element 0.
-        listChecksEciEnable(0).Checked = neo.NeoConfig.eci.generalEnable
-        listChecksEciFltEnable(0).Checked = neo.NeoConfig.eci.generalFltEnable
-        listChecksEciNcMode(0).Checked = neo.NeoConfig.eci.generalNCMode
-        For i = 1 To 8
-            If Not neo.NeoConfig.eci.zonalEnable Is Nothing Then listChecksEciEnable(i).Checked = neo.NeoConfig.eci.zonalEnable(i - 1)
-            If Not neo.NeoConfig.eci.zonalFltEnable Is Nothing Then listChecksEciFltEnable(i).Checked = neo.NeoConfig.eci.zonalFltEnable(i - 1)
-            If Not neo.NeoConfig.eci.zonalNCMode Is Nothing Then listChecksEciNcMode(i).Checked = neo.NeoConfig.eci.zonalNCMode(i - 1)
-        Next
-
-        ' The index is not overwritten while the list is open, so a periodic refresh does not
-        ' change the user's pending choice.
-        If Not cbStatusOutMode.DroppedDown Then cbStatusOutMode.SelectedIndex = neo.NeoConfig.eci.statusOutFLTDISMode
-        chkStatusOutNormClosed.Checked = neo.NeoConfig.eci.statusOutNormallyClosed
-        chkEciAutoReset.Checked = neo.NeoConfig.eci.enableAutoReset
-        chkRecOutActiveHigh.Checked = neo.NeoConfig.recOutActiveHigh
-        chkAvoidVaMsgCut.Checked = neo.NeoConfig.eci.avoidVaMsgCutMode
-
-        For i = 0 To 8
-            ' Enabled for firmware above 126, or 126 with build 10 or later. So 126.9 is disabled,
-            ' while 126.10 and 127.0 are enabled.
-            listChecksEciNcMode(i).Enabled = neo.NeoConfig.deviceInfo.etxFwVer > 126 Or (neo.NeoConfig.deviceInfo.etxFwVer = 126 And neo.NeoConfig.deviceInfo.etxBuildNum >= 10)
-        Next
-
-        'Comprobar si el overrride ECI esta permitido (Solo mayores de 126.10)
-        cbStatusOutMode.Enabled = neo.NeoConfig.deviceInfo.etxFwVer > 126 Or (neo.NeoConfig.deviceInfo.etxFwVer = 126 And neo.NeoConfig.deviceInfo.etxBuildNum >= 10)
-        chkStatusOutNormClosed.Enabled = neo.NeoConfig.deviceInfo.etxFwVer > 126 Or (neo.NeoConfig.deviceInfo.etxFwVer = 126 And neo.NeoConfig.deviceInfo.etxBuildNum >= 10)
-        chkEciAutoReset.Enabled = neo.NeoConfig.deviceInfo.etxFwVer > 126 Or (neo.NeoConfig.deviceInfo.etxFwVer = 126 And neo.NeoConfig.deviceInfo.etxBuildNum >= 10)
-        labelStatusOutMode.Enabled = neo.NeoConfig.deviceInfo.etxFwVer > 126 Or (neo.NeoConfig.deviceInfo.etxFwVer = 126 And neo.NeoConfig.deviceInfo.etxBuildNum >= 10)
-        labelECINCMode.Enabled = neo.NeoConfig.deviceInfo.etxFwVer > 126 Or (neo.NeoConfig.deviceInfo.etxFwVer = 126 And neo.NeoConfig.deviceInfo.etxBuildNum >= 10)
-
-        'Solo se puede tocar el recOutActiveHigh a partir de la 126.10
-        chkRecOutActiveHigh.Enabled = neo.NeoConfig.deviceInfo.etxFwVer > 126 Or (neo.NeoConfig.deviceInfo.etxFwVer = 126 And neo.NeoConfig.deviceInfo.etxBuildNum >= 10)
-
-        checkPowerMain.Checked = neo.NeoConfig.powerConfig.main_supervision
-        checkPowerBatt.Checked = neo.NeoConfig.powerConfig.batt_supervision
-        checkPowerCharger.Checked = neo.NeoConfig.powerConfig.chg_supervision
-        chkInternalPowerMonitor.Checked = neo.NeoConfig.powerConfig.internalAcDcIMonitor
-        ' Internal AC/DC current monitoring can only be changed from firmware 142.
-        chkInternalPowerMonitor.Enabled = neo.NeoConfig.deviceInfo.etxFwVer >= 142
-
-        If neo.NeoConfig.powerConfig.batteryMode Then
-            labelBattMode.Text = "ON"
-            labelBattMode.ForeColor = Drawing.Color.Blue
-        Else
-            labelBattMode.Text = "Off"
-            labelBattMode.ForeColor = Drawing.Color.Black
-        End If
-
-        ' 24h mode needs firmware 141 or later. The beta label shows only on exactly 141.
-        group24hMode.Enabled = neo.NeoConfig.deviceInfo.etxFwVer >= 141
-        label24hBeta.Visible = (group24hMode.Enabled And neo.NeoConfig.deviceInfo.etxFwVer = 141)
-        check24hModeEnabled.Checked = neo.NeoConfig.ampSupervisionConfig.config24hMode.lineEnabled
-        check24hModeOnlyLines.Checked = neo.NeoConfig.ampSupervisionConfig.config24hMode.ampEnable
-        check24hModeSetOv24.Checked = neo.NeoConfig.ampSupervisionConfig.config24hMode.activateOverrides
-        num24hModeHour.Value = neo.NeoConfig.ampSupervisionConfig.config24hMode.hour
-        num24hModeMinute.Value = neo.NeoConfig.ampSupervisionConfig.config24hMode.minute
-        ' A last measure more than 365 days old is shown as not available, which covers an unset
-        ' value such as DateTime.MinValue. It is also not available when the group is disabled or
-        ' 24h mode is off.
-        If group24hMode.Enabled = False Or check24hModeEnabled.Checked = False Or (DateTime.Now - neo.NeoConfig.ampSupervisionConfig.config24hMode.lastMeasure).TotalDays > 365 Then
-            labelLastMeasure.Text = "Last Execution: <not available>"
-        Else
-            labelLastMeasure.Text = "Last Execution: " & neo.NeoConfig.ampSupervisionConfig.config24hMode.lastMeasure.ToString
-        End If
-
-        ' The dependent 24h controls follow the enable check box as read from the unit.
-        check24hModeOnlyLines.Enabled = check24hModeEnabled.Checked
-        check24hModeSetOv24.Enabled = check24hModeEnabled.Checked
-        num24hModeHour.Enabled = check24hModeEnabled.Checked
-        num24hModeMinute.Enabled = check24hModeEnabled.Checked
-        btnLaunch24hModeNow.Enabled = check24hModeEnabled.Checked
-        labelLaunchTimeTag.Enabled = check24hModeEnabled.Checked
-
-' Reached both after a normal pass and after an error. This makes sure the handlers are re-armed
-' in either case.
-err_:
-        Automatico = False
-        Exit Sub
-    End Sub
-#End If
 
 
 

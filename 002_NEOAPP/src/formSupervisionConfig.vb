@@ -331,6 +331,12 @@ Partial Public Class formSupervisionConfig
         neo.foSetECIAutoResetEnable(Me.chkEciAutoReset.Checked)
     End Sub
 
+    Private Sub chkAvoidVaMsgCut_CheckedChanged(sender As Object, e As EventArgs) Handles chkAvoidVaMsgCut.CheckedChanged
+        On Error Resume Next
+        If (Iniciado = False) Or (Automatico = True) Or (neo Is Nothing) Then Exit Sub
+        neo.foSetAvoidVaMsgCutMode(Me.chkAvoidVaMsgCut.Checked)
+    End Sub
+
     Private Sub chkStatusOutNormClosed_CheckedChanged(sender As Object, e As EventArgs) Handles chkStatusOutNormClosed.CheckedChanged
         On Error Resume Next
         If (Iniciado = False) Or (Automatico = True) Or (neo Is Nothing) Then Exit Sub

@@ -686,7 +686,6 @@ Namespace MELDAREL.Device
             Return Apply(NeoConfig.ampSupervisionConfig.config24hMode.lineEnabled, Sub() NeoConfig.ampSupervisionConfig.config24hMode.lastMeasure = DeviceNow(), NEO_DATA_VERSIONS.SUPERVISION)
         End Function
 
-#If False Then ' compiles once A6's NeoConfig.cm2 (with its advSupervision) is merged: then delete this line and its #End If
         ''' <summary>The CM2 (CobraNet module) custom error thresholds, 20 to 1000000, and whether they apply.</summary>
         Public Function foSetCM2AdvSupervision(ByVal enable As Boolean, ByVal runtimeThreshold As Integer, ByVal fatalThreshold As Integer) As Collection
             Return Apply(InRange(runtimeThreshold, 20, 1000000) AndAlso InRange(fatalThreshold, 20, 1000000), Sub()
@@ -695,7 +694,6 @@ Namespace MELDAREL.Device
                 NeoConfig.cm2.advSupervision.fatal_err_threshold = fatalThreshold
             End Sub, NEO_DATA_VERSIONS.COBRANET)
         End Function
-#End If
 
 #End Region
 

@@ -1,4 +1,4 @@
-Imports NEOAPP.MELDAREL.Device
+Imports MELDAREL.Device
 
 Partial Public Class formEvents
     Inherits System.Windows.Forms.Form
@@ -321,6 +321,7 @@ Partial Public Class formEvents
 
 
     Private Sub UpdateMessagesOnPanel()
+        Dim p As Integer = cbMsgAvailable.SelectedIndex
         cbMsgAvailable.Items.Clear()
 
         ' Two fixed entries are listed first, but only on etxFwVer 125 or later.
@@ -343,6 +344,7 @@ Partial Public Class formEvents
             End If
 
         End If
+        If p >= 0 AndAlso p < cbMsgAvailable.Items.Count Then cbMsgAvailable.SelectedIndex = p
     End Sub
 #End Region
 
@@ -368,6 +370,7 @@ Partial Public Class formEvents
             If (Not neo.NeoConfig.events.tInstalled Is Nothing) Then
                 For Each g As NEO240EN.sT_TRIGGER In neo.NeoConfig.events.tInstalled
                     If e.ToString.Trim.Substring(0, 3) = g.code Then
+                        isListed = False
                         Exit For
                     End If
                 Next
@@ -392,6 +395,7 @@ Partial Public Class formEvents
             If (Not neo.NeoConfig.events.tInstalled Is Nothing) Then
                 For Each g As NEO240EN.sT_TRIGGER In neo.NeoConfig.events.tInstalled
                     If e.ToString.Trim.Substring(0, 3) = g.code Then
+                        isListed = False
                         Exit For
                     End If
                 Next
@@ -690,6 +694,7 @@ Partial Public Class formEvents
 
         Dim rowNum As UInt16 = 0
         For Each c As NEO240EN.sT_EVENT In neo.NeoConfig.events.eInstalled
+            sRetType = "Unknown"
             If c.ret = 1 Then sRetType = "Single"
             If c.ret = 2 Then sRetType = "In-out"
             If c.ret = 3 Then sRetType = "Action"

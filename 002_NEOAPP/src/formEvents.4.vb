@@ -381,7 +381,7 @@ Partial Public Class formEvents
             ' The returned collection's "state" entry is read as the result.
             result = neo.foSetEventsFactoryReset()("state")
             If result <> NEO240EN.NEO_RESULT.OK Then
-                MessageBox.Show("Error occurred!" + vbNewLine + result.ToString, "Export CFG Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("Error occurred!" + vbNewLine + result.ToString, "Factory Reset Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End If
     End Sub
@@ -663,10 +663,9 @@ Partial Public Class formEvents
         ToolStripMenuItemGenORCond.Enabled = neo.EventManagerEditModeActive And hasMultipleSelected
         ToolStripMenuItemGenANDCond.Enabled = neo.EventManagerEditModeActive And hasMultipleSelected
 
-        ' This overwrites the edit-mode values set above. Launch and Stop end up enabled whenever
-        ' at most one row is selected, whatever the edit mode.
-        ToolStripMenuItemLaunch.Enabled = Not hasMultipleSelected
-        ToolStripMenuItemStop.Enabled = Not hasMultipleSelected
+        ' Launch and Stop also need a single selected row.
+        ToolStripMenuItemLaunch.Enabled = ToolStripMenuItemLaunch.Enabled And Not hasMultipleSelected
+        ToolStripMenuItemStop.Enabled = ToolStripMenuItemStop.Enabled And Not hasMultipleSelected
 
     End Sub
 

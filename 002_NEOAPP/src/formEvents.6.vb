@@ -77,6 +77,8 @@ Partial Public Class formEvents
                         Exit For
                     End If
                 Next
+                ' An installed input is not offered for a new trigger: it is listed again to be read.
+                If listIndex < 0 Then listIndex = lbTrigGPIO.Items.Add("   " & gp.code & ": " & gp.info)
 
                 If listIndex >= 0 Then
                     flag = True

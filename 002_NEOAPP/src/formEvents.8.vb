@@ -62,17 +62,17 @@ Partial Public Class formEvents
     End Function
 
     ''' <summary>
-    ''' Entry text is compared exactly with the tag constants. An index outside the list, such as -1
+    ''' Entry text is compared exactly with the branded tag constants. An index outside the list, such as -1
     ''' with no selection, or any other entry yields NONE.
     ''' </summary>
     Private Function ConvertListBoxIndexToAcsiType(index As Integer) As Byte
         Dim tmp As Byte = OpenStructure.ACSI_SYSTEM_TYPE.NONE
         If index < 0 Or index >= lbAcsiType.Items.Count Then Return OpenStructure.ACSI_SYSTEM_TYPE.NONE
-        If lbAcsiType.Items.Item(index) = TAG_MPS8Z Then
+        If lbAcsiType.Items.Item(index) = BrandText(TAG_MPS8Z) Then
             tmp = OpenStructure.ACSI_SYSTEM_TYPE.MPS8Z_NEO
-        ElseIf lbAcsiType.Items.Item(index) = TAG_MPS8Zplus Then
+        ElseIf lbAcsiType.Items.Item(index) = BrandText(TAG_MPS8Zplus) Then
             tmp = OpenStructure.ACSI_SYSTEM_TYPE.MPS8Z_NEOPLUS
-        ElseIf lbAcsiType.Items.Item(index) = TAG_VAP1 Then
+        ElseIf lbAcsiType.Items.Item(index) = BrandText(TAG_VAP1) Then
             tmp = OpenStructure.ACSI_SYSTEM_TYPE.VAP1
         Else
             tmp = OpenStructure.ACSI_SYSTEM_TYPE.NONE
@@ -100,7 +100,7 @@ Partial Public Class formEvents
 
         ' Loop to find the index
         For i As Integer = 0 To lbAcsiType.Items.Count - 1
-            If lbAcsiType.Items.Item(i) = tagName Then
+            If lbAcsiType.Items.Item(i) = BrandText(tagName) Then
                 index = i
                 Exit For
             End If

@@ -1,4 +1,4 @@
-Imports MELDAREL.Device
+Imports NEOAPP.MELDAREL.Device
 
 Partial Public Class formEvents
     Inherits System.Windows.Forms.Form

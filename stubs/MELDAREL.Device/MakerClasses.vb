@@ -1,5 +1,6 @@
-' The enums formEvents.5.vb and .8.vb take from the namespaces they import (MELDAREL.EventManagement, MELDAREL_Classes_v9.Classes), which nothing else provides.
-Namespace Global.MELDAREL.EventManagement
+' STAND-IN for two enums of the maker's class libraries (MELDAREL.EventManagement, MELDAREL_Classes_v9),
+' which can't be had: the ones formEvents.5.vb and .8.vb take from the namespaces they import.
+Namespace MELDAREL.EventManagement
     ''' <summary>How the triggers' menu makes conditions of the selected triggers (formEvents.RunAutoConditionGenerator).</summary>
     Public Enum AutoCondGenType As Byte
         ''' <summary>One condition per trigger.</summary>
@@ -11,7 +12,7 @@ Namespace Global.MELDAREL.EventManagement
     End Enum
 End Namespace
 
-Namespace Global.MELDAREL_Classes_v9.Classes
+Namespace MELDAREL_Classes_v9.Classes
     Public Class OpenStructure
         ''' <summary>ACSI systems an ACSI trigger can name (its type byte).</summary>
         Public Enum ACSI_SYSTEM_TYPE As Byte

@@ -61,7 +61,12 @@ Partial Public Class formGPIO
 
     End Sub
 
-    Private Sub ISLConfiguration_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ISLConfiguration_CheckedChanged(sender As Object, e As EventArgs) Handles chkLine1A.CheckedChanged, chkLine2A.CheckedChanged, chkLine3A.CheckedChanged, chkLine4A.CheckedChanged,
+                                                                                    chkLine5A.CheckedChanged, chkLine6A.CheckedChanged, chkLine7A.CheckedChanged, chkLine8A.CheckedChanged,
+                                                                                    chkLine1B.CheckedChanged, chkLine2B.CheckedChanged, chkLine3B.CheckedChanged, chkLine4B.CheckedChanged,
+                                                                                    chkLine5B.CheckedChanged, chkLine6B.CheckedChanged, chkLine7B.CheckedChanged, chkLine8B.CheckedChanged,
+                                                                                    chkSpare1.CheckedChanged, chkSpare2.CheckedChanged, chkSpare3.CheckedChanged, chkSpare4.CheckedChanged,
+                                                                                    chkSpare5.CheckedChanged, chkSpare6.CheckedChanged, chkSpare7.CheckedChanged, chkSpare8.CheckedChanged
         If Iniciado = False OrElse Automatico = True Then Exit Sub 'Se esta configurando, así que de momento, no actua
 
         ' The index is one-based and counts the same way in all three lists, so they must be kept
@@ -154,5 +159,107 @@ Partial Public Class formGPIO
         Me.GroupBoxGPIO.Enabled = True
         Automatico = False
 
+    End Sub
+
+    Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Sets every pin as input (direction 1) or as output (direction 0) at low level.
+    ''' </summary>
+    Private Sub changeAllGpioDirection(sender As Object, e As EventArgs) Handles btnAllGpioInputs.Click, btnAllGpioOutputs.Click
+        If Iniciado = False OrElse neo Is Nothing OrElse neo.Connected = False Then Exit Sub
+
+        Dim direction As Byte
+        If sender.Equals(btnAllGpioInputs) Then
+            direction = 1
+        Else
+            direction = 0
+        End If
+
+        ' Raised so that other handlers ignore the changes while the pins are being set.
+        Automatico = True
+        Me.GroupBoxGPIO.Enabled = False
+        Cursor = Cursors.WaitCursor
+
+        For index As Integer = 1 To neo.NeoConfig.ioPins.gpio.Length
+            neo.foSetGPIOPinConfig(index, direction, 0, False)
+        Next index
+
+        Cursor = Cursors.Default
+        Me.GroupBoxGPIO.Enabled = True
+        Automatico = False
+    End Sub
+
+    ''' <summary>
+    ''' Flips a pin's direction and keeps the level it reads. Pin number is the label's position in
+    ''' labelsDir plus 1; pins the device does not have (shown X) do nothing.
+    ''' </summary>
+    Private Sub labelDir_Click(sender As Object, e As EventArgs) Handles labelDir1.Click, labelDir2.Click, labelDir3.Click, labelDir4.Click, labelDir5.Click, labelDir6.Click, labelDir7.Click, labelDir8.Click, labelDir9.Click, labelDir10.Click, labelDir11.Click, labelDir12.Click, labelDir13.Click, labelDir14.Click, labelDir15.Click, labelDir16.Click
+        If Iniciado = False OrElse Automatico = True Then Exit Sub
+        If neo Is Nothing OrElse Not neo.Connected Then Exit Sub
+
+        Dim pinIdx As Integer = labelsDir.IndexOf(sender) + 1
+        If pinIdx < 1 OrElse pinIdx > neo.NeoConfig.ioPins.gpio.Length Then Exit Sub
+
+        ' The level kept is the one the pin reads now (labelsVal is only redrawn for outputs).
+        Dim valor As Byte = If(neo.NeoConfig.ioPins.gpio(pinIdx - 1).currValue, 1, 0)
+        Dim dir As Byte
+        ' The labels are switched right away; the next redraw shows what the device took.
+        If sender.Text = textoIn Then
+            dir = 0
+            labelsDir(pinIdx - 1).Text = textoOut
+            labelsDir(pinIdx - 1).ForeColor = textoOutColor
+            labelsVal(pinIdx - 1).Text = If(valor = 1, textoHigh, textoLow)
+            labelsVal(pinIdx - 1).ForeColor = If(valor = 1, textoHighColor, textoLowColor)
+            labelsVal(pinIdx - 1).Visible = True
+        Else
+            dir = 1
+            labelsDir(pinIdx - 1).Text = textoIn
+            labelsDir(pinIdx - 1).ForeColor = textoInColor
+            labelsVal(pinIdx - 1).Visible = False
+        End If
+
+        neo.foSetGPIOPinConfig(pinIdx, dir, valor, False)
+    End Sub
+
+    ''' <summary>
+    ''' Flips the level of an output pin; its direction stays.
+    ''' </summary>
+    Private Sub labelVal_Click(sender As Object, e As EventArgs) Handles labelVal1.Click, labelVal2.Click, labelVal3.Click, labelVal4.Click, labelVal5.Click, labelVal6.Click, labelVal7.Click, labelVal8.Click, labelVal9.Click, labelVal10.Click, labelVal11.Click, labelVal12.Click, labelVal13.Click, labelVal14.Click, labelVal15.Click, labelVal16.Click
+        If Iniciado = False OrElse Automatico = True Then Exit Sub
+        If neo Is Nothing OrElse Not neo.Connected Then Exit Sub
+
+        Dim pinIdx As Integer = labelsVal.IndexOf(sender) + 1
+        If pinIdx < 1 OrElse pinIdx > neo.NeoConfig.ioPins.gpio.Length Then Exit Sub
+
+        Dim dir As Byte = If(labelsDir(pinIdx - 1).Text = textoIn, 1, 0)
+        Dim valor As Byte
+        If sender.Text = textoHigh Then
+            valor = 0
+            labelsVal(pinIdx - 1).Text = textoLow
+            labelsVal(pinIdx - 1).ForeColor = textoLowColor
+        Else
+            valor = 1
+            labelsVal(pinIdx - 1).Text = textoHigh
+            labelsVal(pinIdx - 1).ForeColor = textoHighColor
+        End If
+
+        neo.foSetGPIOPinConfig(pinIdx, dir, valor, False)
+    End Sub
+
+    ''' <summary>
+    ''' Sends the zone of an override channel. Returns while Automatico is set, since the redraw
+    ''' writes .Value.
+    ''' </summary>
+    Private Sub numOvZone_ValueChanged(sender As Object, e As EventArgs) Handles numOv1Zone.ValueChanged, numOv2Zone.ValueChanged, numOv3Zone.ValueChanged, numOv4Zone.ValueChanged, numOv5Zone.ValueChanged, numOv6Zone.ValueChanged, numOv7Zone.ValueChanged, numOv8Zone.ValueChanged
+        If Iniciado = False OrElse Automatico = True Then Exit Sub
+        If neo Is Nothing OrElse Not neo.Connected Then Exit Sub
+
+        Dim channel As Integer = ovZones.IndexOf(sender) + 1
+        If channel < 1 Then Exit Sub
+
+        neo.foSetOverrideZone(channel, CUShort(CType(sender, NumericUpDown).Value))
     End Sub
 End Class

@@ -105,6 +105,90 @@ Partial Public Class formZoneManager
         End If
     End Sub
 
+    ''' <summary>
+    ''' Stops the timer with the form and lets go of the device's events.
+    ''' </summary>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing Then
+                If components IsNot Nothing Then components.Dispose()
+                neo = Nothing
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Tells the main window (through evSendInfo) what happened. A Color of Nothing is shown in black.
+    ''' </summary>
+    Private Sub AddMessage(ByVal text As String, ByVal textColor As Color)
+        If textColor.IsEmpty Then textColor = Color.Black
+        RaiseEvent evSendInfo(text, textColor, False, Me)
+    End Sub
+
+    Private Sub formLoad(sender As Object, e As EventArgs) Handles Me.Load
+        ' The window opens offset 20 px right and 40 px down from the location passed in by the
+        ' parent.
+        Location = Point.Add(parentLoc, New Size(20, 40))
+        AdaptFormToCobranetOrAesMode()
+        UpdatePAVolumeVisibility()
+        need2UpdatePanel = True
+        Me.BringToFront()
+    End Sub
+
+    ''' <summary>
+    ''' Closing while groups are being edited drops the edition, so the user confirms it first.
+    ''' </summary>
+    Private Sub formZoneManager_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If groupsIsEditing AndAlso e.CloseReason = CloseReason.UserClosing Then
+            If MessageBox.Show(BrandTextHelper.BrandText("Groups are being edited and the changes are not confirmed. Close anyway and discard them?"), BrandTextHelper.BrandText("Groups edition"), MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) <> DialogResult.OK Then
+                e.Cancel = True
+            End If
+        End If
+    End Sub
+
+    Private Sub form_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape AndAlso Not embedded_mode Then Me.Close()
+    End Sub
+
+    Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The device event only marks the panel as stale. The actual refresh happens on the next timer
+    ''' tick.
+    ''' </summary>
+    Private Sub NeoOnDate() Handles neo.data_On_Date
+        need2UpdatePanel = True
+    End Sub
+
+    ''' <summary>
+    ''' Every 250 ms: adds the zones queued by the + button once no click came for zonesToAddTimeout
+    ''' ticks, and redraws the panel when the device's data changed.
+    ''' </summary>
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        If Not Iniciado OrElse neo Is Nothing OrElse Not neo.Connected Then Exit Sub
+
+        If zonesToAdd > 0 Then
+            If zonesToAddTimeout > 0 Then
+                zonesToAddTimeout -= 1
+            Else
+                If neo.foSetAddZones(CUShort(zonesToAdd))("state") <> Device.NEO240EN.NEO_RESULT.NEO_SUCCESS Then
+                    AddMessage(BrandTextHelper.BrandText("Error: zones could not be added"), Color.Red)
+                End If
+                zonesToAdd = 0
+                need2UpdatePanel = True
+            End If
+        End If
+
+        If need2UpdatePanel Then
+            need2UpdatePanel = False
+            UpdatePanel()
+        End If
+    End Sub
+
 
 #End Region
 

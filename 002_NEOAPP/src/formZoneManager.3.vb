@@ -304,9 +304,90 @@ Partial Public Class formZoneManager
 
         If e.ColumnIndex = colZoneGainVaEn.Index Then
             ' The new VA enable state is sent along with the current VA gain cell.
-            neo.foSetZoneVolumeVA(row.Cells(0).Value, Not row.Cells(colZoneGainVaEn.Index).Value, row.Cells(colZoneGainVA.Index).Value)
+            neo.foSetZoneVolumeVA(row.Cells(0).Value, Not row.Cells(colZoneGainVaEn.Index).Value, row.Cells(colZoneGainVA.Index).Value, False)
             need2UpdatePanel = True
 
+            Exit Sub
+        End If
+
+    End Sub
+
+    Private Sub dgSources_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgSources.CellValueChanged
+
+        If Not Iniciado Then Exit Sub
+        If Automatico Then Exit Sub
+        If neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        If dgSources.Rows Is Nothing OrElse (dgSources.Rows.Count <= 0) Then Exit Sub
+        If (e.RowIndex < 0) Or (e.ColumnIndex < 0) Then Exit Sub
+
+        Dim row As DataGridViewRow = dgSources.Rows(e.RowIndex)
+
+        If e.ColumnIndex = colSourceGain.Index Then
+            Dim gain As SByte
+            ' As for zones, an entry outside -128..127 is dropped and the panel refreshed.
+            If SByte.TryParse(row.Cells(colSourceGain.Index).Value, gain) Then
+                neo.foSetSourceVolume(row.Cells(0).Value, gain, False)
+            End If
+            need2UpdatePanel = True
+            Exit Sub
+        End If
+
+        If e.ColumnIndex = colSourceGainVA.Index Then
+            Dim gain As SByte
+            If SByte.TryParse(row.Cells(colSourceGainVA.Index).Value, gain) Then
+                neo.foSetSourceVolumeVA(row.Cells(0).Value, True, gain, False)
+            End If
+            need2UpdatePanel = True
+            Exit Sub
+        End If
+
+        If e.ColumnIndex = colSourceName.Index Or e.ColumnIndex = colSourceDesc.Index Then
+            neo.foSetSourceExtraInfo(row.Cells(0).Value, row.Cells(colSourceName.Index).Value, row.Cells(colSourceDesc.Index).Value)
+            Exit Sub
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' As in the outputs grid, a checkbox cell still holds its pre-click value here, so Not of it is
+    ''' the state the user asked for.
+    ''' </summary>
+    Private Sub dgSources_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgSources.CellContentClick
+
+        If Not Iniciado Then Exit Sub
+        If Automatico Then Exit Sub
+        If neo Is Nothing Then Exit Sub
+        If Not neo.Connected Then Exit Sub
+
+        If dgSources.Rows Is Nothing OrElse (dgSources.Rows.Count <= 0) Then Exit Sub
+        If (e.RowIndex < 0) Or (e.ColumnIndex < 0) Then Exit Sub
+
+        Dim row As DataGridViewRow = dgSources.Rows(e.RowIndex)
+
+        If e.ColumnIndex = colSourceMute.Index Then
+            neo.foSetSourceMute(row.Cells(0).Value, CBool(Not row.Cells(colSourceMute.Index).Value), False)
+            need2UpdatePanel = True
+            Exit Sub
+        End If
+
+        If e.ColumnIndex = colSourceEnhancer.Index Then
+            neo.foSetSourceEnhancer(row.Cells(0).Value, CBool(Not row.Cells(colSourceEnhancer.Index).Value), False)
+            need2UpdatePanel = True
+            Exit Sub
+        End If
+
+        If e.ColumnIndex = colSourceEqualizer.Index Then
+            neo.foSetSourceEqualizer(row.Cells(0).Value, CBool(Not row.Cells(colSourceEqualizer.Index).Value), False)
+            need2UpdatePanel = True
+            Exit Sub
+        End If
+
+        If e.ColumnIndex = colSourceGainVaEn.Index Then
+            ' The new VA enable state is sent along with the current VA gain cell.
+            neo.foSetSourceVolumeVA(row.Cells(0).Value, CBool(Not row.Cells(colSourceGainVaEn.Index).Value), row.Cells(colSourceGainVA.Index).Value, False)
+            need2UpdatePanel = True
             Exit Sub
         End If
 
@@ -694,7 +775,7 @@ Partial Public Class formZoneManager
         Dim aes_stream_id As UInt16 = 0
         Dim ext_free_ch As UInt16 = 0
 
-        Dim add_source As New formAddAesStream(neo, Not neo.NeoConfig.deviceInfo.isNeoPlus(), _
+        Dim add_source As New formAddAesStream(neo, Not neo.NeoConfig.deviceInfo.isNeoPlus, _
                                                Location)
 
         add_source.ShowDialog()
@@ -801,11 +882,11 @@ Partial Public Class formZoneManager
                                              checkAudioEncrypt.Checked, checkSapAnnounce.Checked, _
                                              numTxCobranetBundle.Value, broadcast_sources)
 
-        ' Only a result other than NEO_OP_OK triggers a panel refresh and the Tx address update.
+        ' Only a result other than NEO_OP_OK triggers a panel refresh; the Tx address follows the bundle.
         If result.Item("state") <> MELDAREL.Device.NEO240EN.NEO_RESULT.NEO_OP_OK Then
             need2UpdatePanel = True
-            UpdateTxIpAddress()
         End If
+        UpdateTxIpAddress()
     End Sub
 
     Private Sub rbNormalSources_CheckedChanged(sender As Object, e As EventArgs) Handles rbNormalSources.CheckedChanged

@@ -469,9 +469,9 @@ L0:
                         If dgGroups.Rows IsNot Nothing Then
                             If dgGroups.Rows.Count > 0 Then
                                 ' Only user edits to real cells in edit mode revalidate. Header
-                                ' events and programmatic writes made while Automatico is set are
-                                ' ignored.
-                                If Not (e.RowIndex < 0 Or e.ColumnIndex < 0) Then
+                                ' events, programmatic writes made while Automatico is set and the
+                                ' level column (which the validation itself writes) are ignored.
+                                If Not (e.RowIndex < 0 Or e.ColumnIndex < 0 Or e.ColumnIndex = colGroupRecLevel.Index) Then
                                     If groupsIsEditing Then
                                         validateGroupsConfigOnForm()
                                     End If

@@ -95,7 +95,7 @@ Public Class formZoneManagerEx
         If IsUp Then Exit Sub
         IsUp = True
         Automatico = True
-        If neo.NeoConfig.zm_ex.outputs Is Nothing Then Exit Sub
+        If neo.NeoConfig.zm_ex.outputs Is Nothing Then GoTo L0
         ' The grids are sized from the device's output count, so they are rebuilt whenever that
         ' count changes. BuildDataGrids resets Automatico to False, which is why it is set again
         ' afterwards.

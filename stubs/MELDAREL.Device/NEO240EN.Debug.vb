@@ -39,22 +39,10 @@ Namespace MELDAREL.Device
             Dim zonesId() As UShort
         End Structure
 
-        ''' <summary>A zone as the Sime sees it: its gain, mute, name and the route it plays.</summary>
+        ''' <summary>The route a Sime gave a zone (its gain, mute and names are the zone manager's).</summary>
         Public Structure sSIME_ZONE
-            Dim gain As SByte
-            Dim mute As Boolean
-            Dim name As String
-            Dim description As String
             Dim routed As Boolean
             Dim route As sNEO240EN_ROUTE_FROM_SIME_DATA
-        End Structure
-
-        ''' <summary>A local source as the Sime sees it.</summary>
-        Public Structure sSIME_SOURCE
-            Dim gain As SByte
-            Dim mute As Boolean
-            Dim name As String
-            Dim description As String
         End Structure
 
         Public Event i2cDebugStatsReceived(ByVal newI2cStats As stI2C_DEBUG_STATS_v2)
@@ -64,37 +52,19 @@ Namespace MELDAREL.Device
         Public Event evSimeSourcesGainChanged(ByVal senderIp As String, ByVal sourceId() As UInt16, ByVal sourceGain() As SByte, ByVal sourceMute() As Boolean)
 
         Public Const I2C_BRANCHES As Integer = 5
-        Public Const SIME_ZONES As Integer = 8
-        Public Const SIME_SOURCES As Integer = 8
+        ''' <summary>Zones a Sime route can name (the zone manager's highest zone number).</summary>
+        Public Const SIME_ZONES As Integer = 1024
         Public Const SIME_PRIO_LEVELS As Integer = 9
         Public Const ZONE_GAIN_MIN As Integer = -100
 
         Partial Public Class NEO_CONFIG
-            Public simeZones() As sSIME_ZONE = NewSimeZones(SIME_ZONES)
-            Public simeSources() As sSIME_SOURCE = NewSimeSources(SIME_SOURCES)
+            Public simeZones(SIME_ZONES - 1) As sSIME_ZONE
             Public i2cStats As stI2C_DEBUG_STATS_v2 = NewI2cStats()
             ''' <summary>DSP register writes by DSP (0 = DSP 1, 1 = DSP 2): address to bytes written.</summary>
             Public dspRegisters() As Dictionary(Of UShort, Byte()) = {New Dictionary(Of UShort, Byte())(), New Dictionary(Of UShort, Byte())()}
             Public remoteMaintenance As Boolean = False
         End Class
 
-        Private Shared Function NewSimeZones(ByVal count As Integer) As sSIME_ZONE()
-            Dim z(count - 1) As sSIME_ZONE
-            For i As Integer = 0 To count - 1
-                z(i).name = "Zone " & (i + 1)
-                z(i).description = String.Empty
-            Next
-            Return z
-        End Function
-
-        Private Shared Function NewSimeSources(ByVal count As Integer) As sSIME_SOURCE()
-            Dim s(count - 1) As sSIME_SOURCE
-            For i As Integer = 0 To count - 1
-                s(i).name = "Source " & (i + 1)
-                s(i).description = String.Empty
-            Next
-            Return s
-        End Function
 
         Private Shared Function NewI2cStats() As stI2C_DEBUG_STATS_v2
             Dim s As New stI2C_DEBUG_STATS_v2
@@ -132,11 +102,11 @@ Namespace MELDAREL.Device
         End Sub
 
         Private Function ValidZone(ByVal zone As Integer) As Boolean
-            Return _connected AndAlso zone >= 1 AndAlso zone <= NeoConfig.simeZones.Length
+            Return _connected AndAlso zone >= 1 AndAlso zone <= NeoConfig.zm.zones.Length
         End Function
 
         Private Function ValidSource(ByVal source As Integer) As Boolean
-            Return _connected AndAlso source >= 1 AndAlso source <= NeoConfig.simeSources.Length
+            Return _connected AndAlso source >= 1 AndAlso source <= LOCAL_SOURCES
         End Function
 
         Private Shared Function ValidGain(ByVal gain As Integer) As Boolean
@@ -150,7 +120,7 @@ Namespace MELDAREL.Device
 
         ''' <summary>Every driver linked to the device tells its listeners that these zones' gain or mute changed.</summary>
         Private Sub NotifyZoneGains(ByVal zones() As UShort)
-            Dim gains() As SByte = zones.Select(Function(z) NeoConfig.simeZones(z - 1).gain).ToArray()
+            Dim gains() As SByte = zones.Select(Function(z) NeoConfig.zm.zones(z - 1).gain).ToArray()
             For Each link As NEO240EN In NeoConfig.links.ToArray()
                 link.RaiseZoneGainChanged(DeviceIp, zones, gains)
             Next
@@ -180,8 +150,8 @@ Namespace MELDAREL.Device
         End Sub
 
         Private Sub NotifySources(ByVal sources() As UShort)
-            Dim gains() As SByte = sources.Select(Function(s) NeoConfig.simeSources(s - 1).gain).ToArray()
-            Dim mutes() As Boolean = sources.Select(Function(s) NeoConfig.simeSources(s - 1).mute).ToArray()
+            Dim gains() As SByte = sources.Select(Function(s) NeoConfig.zm.sources(s - 1).gain).ToArray()
+            Dim mutes() As Boolean = sources.Select(Function(s) NeoConfig.zm.sources(s - 1).mute).ToArray()
             For Each link As NEO240EN In NeoConfig.links.ToArray()
                 link.RaiseSourcesGainChanged(DeviceIp, sources, gains, mutes)
             Next
@@ -190,33 +160,6 @@ Namespace MELDAREL.Device
         Private Sub RaiseSourcesGainChanged(ByVal ip As String, ByVal sources() As UShort, ByVal gains() As SByte, ByVal mutes() As Boolean)
             RaiseEvent evSimeSourcesGainChanged(ip, sources, gains, mutes)
         End Sub
-
-        Public Function foSetZoneVolume(ByVal zone As UShort, ByVal gain As SByte, ByVal waitAck As Boolean) As Collection
-            Return foSetZoneVolume(New UShort() {zone}, New SByte() {gain}, waitAck)
-        End Function
-
-        ''' <summary>Sets the gain (-100 to 0 dB) of each zone; all or none.</summary>
-        Public Function foSetZoneVolume(ByVal zones() As UShort, ByVal gains() As SByte, ByVal waitAck As Boolean) As Collection
-            If Not _connected Then Return Result(NEO_RESULT.NEO_NOT_CONNECTED)
-            If Not ValidZones(zones) OrElse gains Is Nothing OrElse gains.Length <> zones.Length OrElse Not gains.All(Function(g) ValidGain(g)) Then
-                Return Result(NEO_RESULT.NEO_INVALID_PARAM)
-            End If
-            For i As Integer = 0 To zones.Length - 1
-                NeoConfig.simeZones(zones(i) - 1).gain = gains(i)
-            Next
-            Changed(NEO_DATA_VERSIONS.ZONE_MANAGER)
-            NotifyZoneGains(zones)
-            Return Result(NEO_RESULT.NEO_SUCCESS)
-        End Function
-
-        Public Function foSetZoneMute(ByVal zone As UShort, ByVal mute As Boolean, ByVal waitAck As Boolean) As Collection
-            If Not _connected Then Return Result(NEO_RESULT.NEO_NOT_CONNECTED)
-            If Not ValidZone(zone) Then Return Result(NEO_RESULT.NEO_INVALID_PARAM)
-            NeoConfig.simeZones(zone - 1).mute = mute
-            Changed(NEO_DATA_VERSIONS.ZONE_MANAGER)
-            NotifyZoneGains(New UShort() {zone})
-            Return Result(NEO_RESULT.NEO_SUCCESS)
-        End Function
 
         Private Function ValidRoute(ByVal r As sNEO240EN_ROUTE_FROM_SIME_DATA) As Boolean
             If r.src_id < 1 OrElse (r.src_isLocalSrc AndAlso Not ValidSource(r.src_id)) Then Return False
@@ -277,43 +220,25 @@ Namespace MELDAREL.Device
             Return foClearZoneRouteFromSime(zones.ToArray())
         End Function
 
-        Public Function foSetSourceVolume(ByVal source As Byte, ByVal gain As SByte, ByVal waitAck As Boolean) As Collection
-            If Not _connected Then Return Result(NEO_RESULT.NEO_NOT_CONNECTED)
-            If Not ValidSource(source) OrElse Not ValidGain(gain) Then Return Result(NEO_RESULT.NEO_INVALID_PARAM)
-            NeoConfig.simeSources(source - 1).gain = gain
-            Changed(NEO_DATA_VERSIONS.ZONE_MANAGER)
-            NotifySources(New UShort() {source})
-            Return Result(NEO_RESULT.NEO_SUCCESS)
-        End Function
-
-        Public Function foSetSourceMute(ByVal source As Byte, ByVal mute As Boolean, ByVal waitAck As Boolean) As Collection
-            If Not _connected Then Return Result(NEO_RESULT.NEO_NOT_CONNECTED)
-            If Not ValidSource(source) Then Return Result(NEO_RESULT.NEO_INVALID_PARAM)
-            NeoConfig.simeSources(source - 1).mute = mute
-            Changed(NEO_DATA_VERSIONS.ZONE_MANAGER)
-            NotifySources(New UShort() {source})
-            Return Result(NEO_RESULT.NEO_SUCCESS)
-        End Function
-
         Public Function foGetZonesCount(ByRef count As UShort) As Boolean
-            count = If(_connected, CUShort(NeoConfig.simeZones.Length), 0US)
+            count = If(_connected, CUShort(NeoConfig.zm.zones.Length), 0US)
             Return _connected
         End Function
 
         Public Function foGetSourcesCount(ByRef count As UShort) As Boolean
-            count = If(_connected, CUShort(NeoConfig.simeSources.Length), 0US)
+            count = If(_connected, CUShort(LOCAL_SOURCES), 0US)
             Return _connected
         End Function
 
         Public Function foGetZoneVolume(ByVal zone As UShort, ByRef gain As SByte) As Boolean
             If Not ValidZone(zone) Then Return False
-            gain = NeoConfig.simeZones(zone - 1).gain
+            gain = NeoConfig.zm.zones(zone - 1).gain
             Return True
         End Function
 
         Public Function foGetZoneMute(ByVal zone As UShort, ByRef mute As Boolean) As Boolean
             If Not ValidZone(zone) Then Return False
-            mute = NeoConfig.simeZones(zone - 1).mute
+            mute = NeoConfig.zm.zones(zone - 1).mute
             Return True
         End Function
 
@@ -329,27 +254,27 @@ Namespace MELDAREL.Device
 
         Public Function foGetZoneExtraInfo(ByVal zone As UShort, ByRef name As String, ByRef description As String) As Boolean
             If Not ValidZone(zone) Then Return False
-            name = NeoConfig.simeZones(zone - 1).name
-            description = NeoConfig.simeZones(zone - 1).description
+            name = NeoConfig.zm.zones(zone - 1).name
+            description = NeoConfig.zm.zones(zone - 1).desc
             Return True
         End Function
 
         Public Function foGetSourceVolume(ByVal source As UShort, ByRef gain As SByte) As Boolean
             If Not ValidSource(source) Then Return False
-            gain = NeoConfig.simeSources(source - 1).gain
+            gain = NeoConfig.zm.sources(source - 1).gain
             Return True
         End Function
 
         Public Function foGetSourceMute(ByVal source As UShort, ByRef mute As Boolean) As Boolean
             If Not ValidSource(source) Then Return False
-            mute = NeoConfig.simeSources(source - 1).mute
+            mute = NeoConfig.zm.sources(source - 1).mute
             Return True
         End Function
 
         Public Function foGetSourceExtraInfo(ByVal source As UShort, ByRef name As String, ByRef description As String) As Boolean
             If Not ValidSource(source) Then Return False
-            name = NeoConfig.simeSources(source - 1).name
-            description = NeoConfig.simeSources(source - 1).description
+            name = NeoConfig.zm.sources(source - 1).name
+            description = NeoConfig.zm.sources(source - 1).desc
             Return True
         End Function
 
@@ -357,7 +282,7 @@ Namespace MELDAREL.Device
         Public Function foGetSourceVumeter(ByVal source As UShort, ByRef level As SByte) As Boolean
             level = CSByte(ZONE_GAIN_MIN)
             If Not ValidSource(source) Then Return False
-            If Not NeoConfig.simeSources(source - 1).mute Then level = NeoConfig.simeSources(source - 1).gain
+            If Not NeoConfig.zm.sources(source - 1).mute Then level = NeoConfig.zm.sources(source - 1).gain
             Return True
         End Function
 
@@ -366,10 +291,10 @@ Namespace MELDAREL.Device
             level = CSByte(ZONE_GAIN_MIN)
             If Not ValidZone(zone) Then Return False
             With NeoConfig.simeZones(zone - 1)
-                If .mute OrElse Not .routed OrElse .route.src_mute Then Return True
+                If NeoConfig.zm.zones(zone - 1).mute OrElse Not .routed OrElse .route.src_mute Then Return True
                 Dim sourceLevel As SByte = 0
                 If .route.src_isLocalSrc Then foGetSourceVumeter(.route.src_id, sourceLevel)
-                level = CSByte(Math.Max(ZONE_GAIN_MIN, CInt(sourceLevel) + .route.src_gain + .gain))
+                level = CSByte(Math.Max(ZONE_GAIN_MIN, CInt(sourceLevel) + .route.src_gain + NeoConfig.zm.zones(zone - 1).gain))
             End With
             Return True
         End Function

@@ -192,6 +192,8 @@ Namespace MELDAREL.Device
             ''' <summary>Volume of the priority input (-100 to 12).</summary>
             Dim prioInVol As SByte
             Dim prioInActive As Boolean
+            ''' <summary>The live-source test (formDsp) is on.</summary>
+            Dim liveSourcesTest As Boolean
             Dim liveSourceTxBundle As UShort
             Dim liveSourceTxPrivateMode As Boolean
             Dim liveSourceTxAudioEncrypt As Boolean
@@ -597,6 +599,7 @@ Namespace MELDAREL.Device
                 NeoConfig.zm.zones(zones(i) - 1).gain = gains(i)
             Next
             ZoneManagerChanged()
+            NotifyZoneGains(zones)
             Return r
         End Function
 
@@ -615,6 +618,7 @@ Namespace MELDAREL.Device
             If r("state") <> NEO_RESULT.NEO_SUCCESS Then Return r
             NeoConfig.zm.zones(zone - 1).mute = mute
             ZoneManagerChanged()
+            NotifyZoneGains(New UShort() {zone})
             Return r
         End Function
 
@@ -792,6 +796,7 @@ Namespace MELDAREL.Device
             If r("state") <> NEO_RESULT.NEO_SUCCESS Then Return r
             NeoConfig.zm.sources(s).gain = gain
             ZoneManagerChanged()
+            NotifySources(New UShort() {source})
             Return r
         End Function
 
@@ -811,6 +816,7 @@ Namespace MELDAREL.Device
             If r("state") <> NEO_RESULT.NEO_SUCCESS Then Return r
             NeoConfig.zm.sources(s).mute = mute
             ZoneManagerChanged()
+            NotifySources(New UShort() {source})
             Return r
         End Function
 

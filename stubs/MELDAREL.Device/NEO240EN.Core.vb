@@ -121,7 +121,7 @@ Namespace MELDAREL.Device
             NEO_8060ME = 5
             NEO_8080V = 6
             NEO_MINI = 7
-            NEOPLUS_8040 = 8
+            NEOPLUS_8040 = 18
             NEOPLUS_8060 = 9
             NEOPLUS_8060ME = 10
             NEOPLUS_8060ME_L = 11
@@ -131,7 +131,7 @@ Namespace MELDAREL.Device
             NEOX_4CH_PLUS = 15
             NEOX_8CH = 16
             NEOX_8CH_EXT = 17
-            MIPAUD = 18
+            MIPAUD = 8
         End Enum
 
         ''' <summary>The model's name, as the device reports it in its identity.</summary>
@@ -344,6 +344,7 @@ Namespace MELDAREL.Device
         ''' syncs those areas takes them and raises data_On_Date.
         ''' </summary>
         Protected Friend Sub Changed(ByVal ParamArray areas() As NEO_DATA_VERSIONS)
+            OnChanged(areas)
             For Each a As NEO_DATA_VERSIONS In areas
                 NeoConfig.versions(a) += 1S
             Next
@@ -351,6 +352,14 @@ Namespace MELDAREL.Device
             For Each link As NEO240EN In NeoConfig.links.ToArray()
                 link.TakeVersions()
             Next
+        End Sub
+
+        ''' <summary>What the device keeps of its links and changes (its client list and log): NEO240EN.Files.vb.</summary>
+        Partial Private Sub OnLinked(ByVal clientName As String)
+        End Sub
+        Partial Private Sub OnUnlinking()
+        End Sub
+        Partial Private Sub OnChanged(ByVal areas() As NEO_DATA_VERSIONS)
         End Sub
 
         Private Sub TakeVersions()
@@ -404,6 +413,7 @@ Namespace MELDAREL.Device
             Dim answer As Dictionary(Of String, String) = Probe(ip, port)
             If answer Is Nothing Then Return Result(NEO_RESULT.NEO_ERROR)
             Link(ip & ":" & port, answer)
+            OnLinked(clientName)
             Changed()
             Return Result(NEO_RESULT.NEO_SUCCESS)
         End Function
@@ -474,6 +484,7 @@ Namespace MELDAREL.Device
         ''' <summary>Ends the link; the device keeps its state for the next link.</summary>
         Public Sub pClose()
             If Not _connected Then Return
+            OnUnlinking()
             _connected = False
             SyncLock devices
                 NeoConfig.links.Remove(Me)

@@ -565,9 +565,12 @@ nop:
             Next
         End If
 
+        ' Each panel keeps its own (possibly unapplied) settings across the new list.
+        Dim portCfg As NEO240EN.sNEO240EN_ETX_COMM_PORT
         For i = 0 To 4
+            port_forms(i).GetPortConfig(portCfg)
             port_forms(i).SetVlanList(updatedList)
-            port_forms(i).SetPortConfig(neo.NeoConfig.etx_comm.ports(i))
+            port_forms(i).SetPortConfig(portCfg)
         Next
     End Sub
 
@@ -905,10 +908,12 @@ nop:
         If mac Is Nothing Then Return False
         If mac.Length <> 6 Then Return False
 
-        config(0) = FID
-        ' Flag byte bits: 0x80 use_FID, 0x40 override, 0x20 valid, 0x10 MCU, 0x08 X, 0x04 DSP,
-        ' 0x02 A, 0x01 B. For example, valid + MCU + port A gives 0x20 + 0x10 + 0x02 = 0x32.
-        If use_FID Then config(1) += &H80
+        ' Byte 0x71 holds the FID in bits 5..2 and use_FID in bit 0, as _Read_Mac_Addr_Table_Entry
+        ' reads it.
+        config(0) = (FID And &HF) << 2
+        If use_FID Then config(0) += &H1
+        ' Flag byte bits: 0x40 override, 0x20 valid, 0x10 MCU, 0x08 X, 0x04 DSP, 0x02 A, 0x01 B.
+        ' For example, valid + MCU + port A gives 0x20 + 0x10 + 0x02 = 0x32.
         If over_ride Then config(1) += &H40
         If valid Then config(1) += &H20
         If addrMCU Then config(1) += &H10

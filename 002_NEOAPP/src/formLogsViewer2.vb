@@ -69,7 +69,7 @@ Public Class formLogsViewer2
 
 #Region "Buttons and controls"
 
-    Private Sub btnBack_Click(sender As Object, e As EventArgs)
+    Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
         Me.Close()
     End Sub
 
@@ -319,7 +319,7 @@ SALIR:
         If Not localLog Then
             ' The type comes from the first entry only. A log of one entry or none gets logType 0
             ' and no tag.
-            If logEntries.Count > 1 Then
+            If logEntries IsNot Nothing AndAlso logEntries.Count > 1 Then
                 logType = neo.foSetLogType(logEntries(1))
             Else
                 logType = 0
@@ -344,7 +344,7 @@ SALIR:
 
         lblShowingLog.Visible = (typeTag <> "")
         lblShowingLog.Text = "Showing log: " & typeTag
-        If logEntries Is Nothing Or logEntries.Count <= 0 Then
+        If logEntries Is Nothing OrElse logEntries.Count <= 0 Then
             With lblShowingLog
                 .Text &= "       Total entries: 0"
             End With
@@ -358,8 +358,8 @@ SALIR:
 
         'Handles log pagination
         comboLogPagination.Items.Clear()
-        comboLogPagination.Visible = (logEntries.Count > Me.LOG_PAGINATION_SIZE)
-        If logEntries.Count > Me.LOG_PAGINATION_SIZE Then
+        comboLogPagination.Visible = (logEntries IsNot Nothing AndAlso logEntries.Count > Me.LOG_PAGINATION_SIZE)
+        If logEntries IsNot Nothing AndAlso logEntries.Count > Me.LOG_PAGINATION_SIZE Then
             ' Example: 1234 entries give "1 to 500", "501 to 1000" and "1001 to 1234".
             For i = 1 To logEntries.Count Step LOG_PAGINATION_SIZE
                 maxEntries = i + LOG_PAGINATION_SIZE - 1
@@ -381,7 +381,7 @@ SALIR:
 
         dgViewer.Rows.Clear()
 
-        If logEntries Is Nothing Or logEntries.Count <= 0 Then
+        If logEntries Is Nothing OrElse logEntries.Count <= 0 Then
             dgViewer.Rows.Add(1)
             dgViewer.Item(colId.Index, 0).Value = "---"
             dgViewer.Item(colDate.Index, 0).Value = "---"

@@ -1278,14 +1278,16 @@ Public Class formFirmwareUpdate2
             End If
 
         Next
-        ' The grid grows row by row until Location.X + Height reaches GroupFwUpdate.Height - 100.
+        ' The grid grows row by row until Location.Y + Height reaches GroupFwUpdate.Height - 100.
         ' The row that crosses the limit is still counted. With designer sizes the limit is 136
         ' px, or 479 px after the advanced-mode resize.
         dgFirmwareList.Height = dgFirmwareList.ColumnHeadersHeight
         For i As Integer = 0 To dgFirmwareList.Rows.Count - 1
             dgFirmwareList.Height += dgFirmwareList.Rows(i).Height
-            If dgFirmwareList.Location.X + dgFirmwareList.Height >= GroupFwUpdate.Height - 100 Then Exit For
+            If dgFirmwareList.Location.Y + dgFirmwareList.Height >= GroupFwUpdate.Height - 100 Then Exit For
         Next
+        ' The default row is found again after the sort by its resource key.
+        Dim _currentSelectedKey As Object = If(_currentSelectedRowIndex < dgFirmwareList.Rows.Count, dgFirmwareList.Rows(_currentSelectedRowIndex).Cells(colFwFileName.Index).Value, Nothing)
         ' Sorts the version text as strings, ascending.
         dgFirmwareList.Sort(colFwVersion, System.ComponentModel.ListSortDirection.Ascending)
         dgFirmwareList.ClearSelection()
@@ -1316,7 +1318,7 @@ Public Class formFirmwareUpdate2
 
             For Each _row As DataGridViewRow In dgFirmwareList.Rows
 
-                If _row.Index = _currentSelectedRowIndex Then
+                If _currentSelectedKey IsNot Nothing AndAlso _currentSelectedKey.Equals(_row.Cells(colFwFileName.Index).Value) Then
                     _row.DefaultCellStyle = _selectedVersionStyle
                     dgFirmwareList.CurrentCell = _row.Cells(0)
                     _row.Selected = True

@@ -361,27 +361,14 @@ Namespace MELDAREL.Device
             Return Result(NEO_RESULT.NEO_SUCCESS)
         End Function
 
-        ''' <summary>Log type ids and tags, as the log viewer reads them.</summary>
-        Private Shared ReadOnly LOG_TYPES As New Dictionary(Of Byte, String) From {{11, "FLT"}, {22, "EMG"}, {33, "DIS"}, {44, "ERR"}}
-
-        ''' <summary>
-        ''' Writes the list of every entry each log type can hold: a status flag of the device set
-        ''' or cleared. A flag goes to the log of its tag; the others go to the error log.
-        ''' </summary>
+        ''' <summary>Writes, for each of the device's logs, the list of every entry code that log can hold.</summary>
         Public Function foLogGenerateFullEntriesLists(ByVal fileName As String) As Collection
             If String.IsNullOrEmpty(fileName) Then Return Result(NEO_RESULT.NEO_INVALID_PARAM)
-            Dim flags() As Reflection.FieldInfo = GetType(sNEO240EN_SYSTEM_STATUS).GetFields().Where(Function(f) f.FieldType Is GetType(Boolean)).ToArray()
             Dim text As New StringBuilder()
-            For Each logType As KeyValuePair(Of Byte, String) In LOG_TYPES
-                text.AppendLine("Log " & logType.Value & " (type " & logType.Key & ")")
-                Dim code As Integer = 0
-                For i As Integer = 0 To flags.Length - 1
-                    Dim tag As String = flags(i).Name.Split("_"c)(0).ToUpper()
-                    Dim inThisLog As Boolean = If(LOG_TYPES.ContainsValue(tag), tag = logType.Value, logType.Value = "ERR")
-                    If Not inThisLog Then Continue For
-                    text.AppendLine(String.Format("  {0:D3}  {1} set", code, flags(i).Name))
-                    text.AppendLine(String.Format("  {0:D3}  {1} cleared", code + 1, flags(i).Name))
-                    code += 2
+            For Each logType As Byte In LOG_TYPES
+                text.AppendLine("Log " & LogName(logType) & " (type " & logType & ")")
+                For Each code As LOG_CODES In [Enum].GetValues(GetType(LOG_CODES))
+                    text.AppendLine(String.Format("  {0:D3}  {1}", CByte(code), code))
                 Next
             Next
             Try

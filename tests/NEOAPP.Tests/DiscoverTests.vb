@@ -26,6 +26,7 @@ Public Class DiscoverTests
             row.Selected = True
             Ui.Click(f.btnConnect)
             Assert.Equal("127.0.0.1", f.DirectConnectIp)
+            f.Dispose()
         End Using
     End Sub
 

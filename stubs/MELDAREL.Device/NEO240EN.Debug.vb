@@ -441,60 +441,36 @@ Namespace MELDAREL.Device
         Public Function foSetPrioInConfig(ByVal linearGain As Decimal, ByVal volume_dB As Integer, ByVal waitAck As Boolean) As Collection
             If Not _connected Then Return Result(NEO_RESULT.NEO_NOT_CONNECTED)
             If linearGain < 0 OrElse linearGain > 15.99D OrElse volume_dB < ZONE_GAIN_MIN OrElse volume_dB > 12 Then Return Result(NEO_RESULT.NEO_INVALID_PARAM)
-            Return AdauChanged(SetAdauField("prioIn.linearGain", linearGain) AndAlso SetAdauField("prioIn.volume_dB", volume_dB))
+            SyncLock NeoConfig
+                NeoConfig.adau.prioIn.linearGain = CSng(linearGain)
+                NeoConfig.adau.prioIn.volume_dB = CShort(volume_dB)
+            End SyncLock
+            Return PrioInChanged()
         End Function
 
         ''' <summary>Priority-net TX source: 0 to 7 (physical inputs 1-5, MIC, record inputs 1-2).</summary>
         Public Function foSetPrionetTXSource(ByVal source As SByte, ByVal waitAck As Boolean) As Collection
             If Not _connected Then Return Result(NEO_RESULT.NEO_NOT_CONNECTED)
             If source < 0 OrElse source > 7 Then Return Result(NEO_RESULT.NEO_INVALID_PARAM)
-            Return AdauChanged(SetAdauField("prioNetTxSource", source))
+            SyncLock NeoConfig
+                NeoConfig.adau.prioNetTxSource = CByte(source)
+            End SyncLock
+            Return PrioInChanged()
         End Function
 
         Public Function foSetPrioInActivate(ByVal active As Boolean, ByVal waitAck As Boolean) As Collection
             If Not _connected Then Return Result(NEO_RESULT.NEO_NOT_CONNECTED)
-            Return AdauChanged(SetAdauField("prioActive", If(active, 1, 0)))
+            SyncLock NeoConfig
+                NeoConfig.adau.prioActive = If(active, CByte(1), CByte(0))
+            End SyncLock
+            Return PrioInChanged()
         End Function
 
-        Private Function AdauChanged(ByVal stored As Boolean) As Collection
-            If Not stored Then Return Result(NEO_RESULT.NEO_ERROR)
+        ''' <summary>The priority input's settings (in NeoConfig.adau) were written to DSP 1.</summary>
+        Private Function PrioInChanged() As Collection
             CountDspWrite(1)
             Changed(NEO_DATA_VERSIONS.ADAU, NEO_DATA_VERSIONS.NEO_ADAU_DATA_VERSION)
             Return Result(NEO_RESULT.NEO_SUCCESS)
-        End Function
-
-        ''' <summary>
-        ''' Stores a value in a field of NeoConfig.adau by its path ("prioIn.volume_dB"). adau is
-        ''' declared by the DSP part (NEO240EN.Dsp.vb): it is reached by reflection so that this
-        ''' part builds on its own; structures on the path are copied, edited and stored back.
-        ''' </summary>
-        Private Function SetAdauField(ByVal path As String, ByVal value As Object) As Boolean
-            SyncLock NeoConfig
-                Return WithField(NeoConfig, ("adau." & path).Split("."c), 0, value) IsNot Nothing
-            End SyncLock
-        End Function
-
-        ''' <summary>The owner with the field at names(level..) set to value, or Nothing when the path doesn't exist.</summary>
-        Private Shared Function WithField(ByVal owner As Object, ByVal names() As String, ByVal level As Integer, ByVal value As Object) As Object
-            Dim f As Reflection.FieldInfo = owner.GetType().GetField(names(level))
-            If f Is Nothing Then Return Nothing
-            Dim newValue As Object
-            If level = names.Length - 1 Then
-                newValue = If(f.FieldType.IsEnum, [Enum].ToObject(f.FieldType, value), Convert.ChangeType(value, f.FieldType))
-            Else
-                Dim inner As Object = f.GetValue(owner)
-                If inner Is Nothing Then Return Nothing
-                newValue = WithField(inner, names, level + 1, value)
-                If newValue Is Nothing Then Return Nothing
-            End If
-            ' A structure is handed to reflection as ValueType: passed as Object, VB would copy it.
-            Dim boxed As ValueType = TryCast(owner, ValueType)
-            If boxed Is Nothing Then
-                f.SetValue(owner, newValue)
-                Return owner
-            End If
-            f.SetValue(boxed, newValue)
-            Return boxed
         End Function
 
 #End Region

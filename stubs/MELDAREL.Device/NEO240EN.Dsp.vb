@@ -1,9 +1,7 @@
 ' STAND-IN for the maker's NEO driver library (MELDAREL.Device.NEO240EN): DSP (ADAU), CobraNet (CM2), delays, power sharing.
 ' The device's DSP state lives in NeoConfig.adau and its CobraNet module's in NeoConfig.cm2; the
 ' routing page's audio test and live-source test also touch the zone manager's state (NeoConfig.zm,
-' NeoConfig.zm_ex), which the zones part of the driver declares: this part reaches those fields by
-' name, so each part builds alone.
-Imports System.Reflection
+' NeoConfig.zm_ex), which the zones part of the driver declares.
 
 Namespace MELDAREL.Device
     Partial Public Class NEO240EN
@@ -206,7 +204,7 @@ Namespace MELDAREL.Device
             ''' <summary>The audio test mode of the routing page, and what it replaced.</summary>
             Friend audioTestMode As Boolean
             Friend audioTestSavedSources() As sT_SOURCE_CN_STATUS
-            Friend audioTestSavedZoneSources() As Object
+            Friend audioTestSavedZoneSources() As UShort
         End Class
 
         Private Const ADAU_INPUTS As Integer = 8
@@ -643,61 +641,6 @@ Namespace MELDAREL.Device
 
 #Region "Broadcast, audio test, live-source test"
 
-        ''' <summary>The zone manager's field area.field (zm or zm_ex), or Nothing while it has none.</summary>
-        Private Function ZoneField(ByVal area As String, ByVal field As String) As Object
-            Dim a As FieldInfo = GetType(NEO_CONFIG).GetField(area)
-            If a Is Nothing Then Return Nothing
-            Dim owner As Object = a.GetValue(NeoConfig)
-            If owner Is Nothing Then Return Nothing
-            Dim f As FieldInfo = owner.GetType().GetField(field)
-            If f Is Nothing Then Return Nothing
-            Return f.GetValue(owner)
-        End Function
-
-        Private Sub SetZoneField(ByVal area As String, ByVal field As String, ByVal value As Object)
-            Dim a As FieldInfo = GetType(NEO_CONFIG).GetField(area)
-            If a Is Nothing Then Return
-            Dim owner As Object = a.GetValue(NeoConfig)
-            If owner Is Nothing Then Return
-            Dim f As FieldInfo = owner.GetType().GetField(field)
-            If f Is Nothing Then Return
-            SetFieldIn(owner, f, value)
-            a.SetValue(NeoConfig, owner)
-        End Sub
-
-        Private Shared Function ConvertTo(ByVal value As Object, ByVal type As Type) As Object
-            If value Is Nothing OrElse type.IsInstanceOfType(value) Then Return value
-            Return Convert.ChangeType(value, type)
-        End Function
-
-        ''' <summary>
-        ''' Sets a field of owner in place. owner comes by reference and a structure goes on as ValueType:
-        ''' passed as Object, Visual Basic would hand a copy of the box.
-        ''' </summary>
-        Private Shared Sub SetFieldIn(ByRef owner As Object, ByVal f As FieldInfo, ByVal value As Object)
-            If TypeOf owner Is ValueType Then
-                f.SetValue(DirectCast(owner, ValueType), ConvertTo(value, f.FieldType))
-            Else
-                f.SetValue(owner, ConvertTo(value, f.FieldType))
-            End If
-        End Sub
-
-        ''' <summary>A field of element i of a list of structures (the zones), read or written in place.</summary>
-        Private Shared Function ElementField(ByVal list As IList, ByVal i As Integer, ByVal field As String) As Object
-            Dim element As Object = list(i)
-            Dim f As FieldInfo = element.GetType().GetField(field)
-            If f Is Nothing Then Return Nothing
-            Return f.GetValue(element)
-        End Function
-
-        Private Shared Sub SetElementField(ByVal list As IList, ByVal i As Integer, ByVal field As String, ByVal value As Object)
-            Dim element As Object = list(i)
-            Dim f As FieldInfo = element.GetType().GetField(field)
-            If f Is Nothing Then Return
-            SetFieldIn(element, f, value)
-            list(i) = element
-        End Sub
-
         Private Function SetBroadcast(ByVal enable As Boolean, ByVal dinamic As Boolean, ByVal privateMode As Boolean, ByVal encryptAudio As Boolean?,
                                       ByVal sapAnnouncement As Boolean?, ByVal bundle As Decimal, ByVal disabledSources() As Byte) As Dictionary(Of String, Object)
             Dim r As New Dictionary(Of String, Object)
@@ -705,9 +648,7 @@ Namespace MELDAREL.Device
                 (disabledSources Is Nothing OrElse disabledSources.All(Function(s) InRange(s, 1, TEST_SOURCES)))
             r("state") = Checked(valid)("state")
             If r("state") <> NEO_RESULT.NEO_SUCCESS Then Return r
-            Dim b As New sNEO240EN_COBRANET_BROADCAST
-            Dim current As Object = ZoneField("zm", "cnBroadcast")
-            If current IsNot Nothing Then b = CType(current, sNEO240EN_COBRANET_BROADCAST)
+            Dim b As sNEO240EN_COBRANET_BROADCAST = NeoConfig.zm.cnBroadcast
             b.enable = enable
             b.dinamic = dinamic
             b.privateMode = privateMode
@@ -715,7 +656,7 @@ Namespace MELDAREL.Device
             If sapAnnouncement.HasValue Then b.sapAnnouncement = sapAnnouncement.Value
             b.bundle = CUShort(bundle)
             b.disabledSources = If(disabledSources Is Nothing, New Byte() {}, CType(disabledSources.Clone(), Byte()))
-            SetZoneField("zm", "cnBroadcast", b)
+            NeoConfig.zm.cnBroadcast = b
             Changed(NEO_DATA_VERSIONS.TX_AUDIO_CN_BROADCAST_BI, NEO_DATA_VERSIONS.TX_AUDIO_CN_BROADCAST_TX400, NEO_DATA_VERSIONS.CN_SOURCES_STATUS_comm_and_broadcast_cn_and_ctl_to_tx_audio)
             Return r
         End Function
@@ -740,17 +681,17 @@ Namespace MELDAREL.Device
         Public Function foSetAudioTestMode(ByVal enable As Boolean, ByVal rxBundle As Decimal, ByVal txBundle As Decimal) As Collection
             Dim r As Collection = Checked(InRange(rxBundle, 1, UShort.MaxValue) AndAlso InRange(txBundle, 1, UShort.MaxValue))
             If r("state") <> NEO_RESULT.NEO_SUCCESS Then Return r
-            Dim sources() As sT_SOURCE_CN_STATUS = TryCast(ZoneField("zm", "sources_cn"), sT_SOURCE_CN_STATUS())
-            Dim zones As IList = TryCast(ZoneField("zm", "zones"), IList)
+            Dim sources() As sT_SOURCE_CN_STATUS = NeoConfig.zm.sources_cn
+            Dim zones() As sNEO240EN_ZM_ZONE = NeoConfig.zm.zones
             If sources Is Nothing Then sources = New sT_SOURCE_CN_STATUS() {}
             SyncLock NeoConfig
                 If enable Then
                     If Not NeoConfig.audioTestMode Then
                         NeoConfig.audioTestSavedSources = CType(sources.Clone(), sT_SOURCE_CN_STATUS())
                         If zones IsNot Nothing Then
-                            NeoConfig.audioTestSavedZoneSources = New Object(Math.Min(TEST_SOURCES, zones.Count) - 1) {}
+                            NeoConfig.audioTestSavedZoneSources = New UShort(Math.Min(TEST_SOURCES, zones.Length) - 1) {}
                             For z As Integer = 0 To NeoConfig.audioTestSavedZoneSources.Length - 1
-                                NeoConfig.audioTestSavedZoneSources(z) = ElementField(zones, z, "effectiveSource")
+                                NeoConfig.audioTestSavedZoneSources(z) = zones(z).effectiveSource
                             Next
                         End If
                         NeoConfig.audioTestMode = True
@@ -763,24 +704,22 @@ Namespace MELDAREL.Device
                         If k >= 0 Then list(k) = s2 Else list.Add(s2)
                     Next
                     list.Sort(Function(x, y) x.id.CompareTo(y.id))
-                    SetZoneField("zm", "sources_cn", list.ToArray())
+                    NeoConfig.zm.sources_cn = list.ToArray()
                     If zones IsNot Nothing Then
-                        For z As Integer = 0 To Math.Min(TEST_SOURCES, zones.Count) - 1
-                            SetElementField(zones, z, "effectiveSource", TEST_FIRST_SOURCE + z)
+                        For z As Integer = 0 To Math.Min(TEST_SOURCES, zones.Length) - 1
+                            zones(z).effectiveSource = CUShort(TEST_FIRST_SOURCE + z)
                         Next
                     End If
-                    Dim b As New sNEO240EN_COBRANET_BROADCAST
-                    Dim current As Object = ZoneField("zm", "cnBroadcast")
-                    If current IsNot Nothing Then b = CType(current, sNEO240EN_COBRANET_BROADCAST)
-                    b.bundle = CUShort(txBundle)
-                    b.enable = True
-                    b.dinamic = False
-                    SetZoneField("zm", "cnBroadcast", b)
+                    With NeoConfig.zm.cnBroadcast
+                        .bundle = CUShort(txBundle)
+                        .enable = True
+                        .dinamic = False
+                    End With
                 ElseIf NeoConfig.audioTestMode Then
-                    SetZoneField("zm", "sources_cn", NeoConfig.audioTestSavedSources)
+                    NeoConfig.zm.sources_cn = NeoConfig.audioTestSavedSources
                     If zones IsNot Nothing AndAlso NeoConfig.audioTestSavedZoneSources IsNot Nothing Then
-                        For z As Integer = 0 To Math.Min(NeoConfig.audioTestSavedZoneSources.Length, zones.Count) - 1
-                            SetElementField(zones, z, "effectiveSource", NeoConfig.audioTestSavedZoneSources(z))
+                        For z As Integer = 0 To Math.Min(NeoConfig.audioTestSavedZoneSources.Length, zones.Length) - 1
+                            zones(z).effectiveSource = NeoConfig.audioTestSavedZoneSources(z)
                         Next
                     End If
                     NeoConfig.audioTestMode = False
@@ -797,7 +736,7 @@ Namespace MELDAREL.Device
         Public Function foSetLiveSourceTest(ByVal enable As Boolean) As Collection
             Dim r As Collection = Checked(True)
             If r("state") <> NEO_RESULT.NEO_SUCCESS Then Return r
-            SetZoneField("zm_ex", "liveSourcesTest", enable)
+            NeoConfig.zm_ex.liveSourcesTest = enable
             Changed(NEO_DATA_VERSIONS.LIVE_SOURCE_VU_AND_LIVE_SOURCE_STATE, NEO_DATA_VERSIONS.DATA_VERSION_EXTENSION_ZM)
             Return r
         End Function

@@ -771,21 +771,13 @@ Namespace MELDAREL.Device
 
         ''' <summary>
         ''' The unit whose ECI (fire panel) input is the system's general entry: 0 none, 1 the
-        ''' master, n the extension with id n. The ECI state (eci) is the system area's structure.
+        ''' master, n the extension with id n.
         ''' persist: ignored, the stand-in's device keeps every setting.
         ''' </summary>
         Public Function foSetGeneralECIEntryPoint(ByVal entryPoint As Integer, ByVal persist As Boolean) As Collection
             Dim r As Collection = Checked(entryPoint >= 0 AndAlso entryPoint <= 1 + NeoConfig.flexnetSlaves.Length)
             If r("state") <> NEO_RESULT.NEO_SUCCESS Then Return r
-            ' Set through reflection so this part builds before the system area's eci exists.
-            Dim eciField As Reflection.FieldInfo = GetType(NEO_CONFIG).GetField("eci")
-            If eciField Is Nothing Then Return Result(NEO_RESULT.NEO_ERROR)
-            ' Held as ValueType: an Object variable would get a copy of the boxed structure on each use.
-            Dim eci As ValueType = CType(eciField.GetValue(NeoConfig), ValueType)
-            Dim entryField As Reflection.FieldInfo = eci.GetType().GetField("generalEciEntryPoint")
-            If entryField Is Nothing Then Return Result(NEO_RESULT.NEO_ERROR)
-            entryField.SetValue(eci, Convert.ChangeType(entryPoint, entryField.FieldType))
-            eciField.SetValue(NeoConfig, eci)
+            NeoConfig.eci.generalEciEntryPoint = CByte(entryPoint)
             Changed(NEO_DATA_VERSIONS.ECI, NEO_DATA_VERSIONS.FLEXNET)
             Return Result(NEO_RESULT.NEO_SUCCESS)
         End Function

@@ -2,9 +2,7 @@
 ' The zone manager's state is NeoConfig.zm (master) and NeoConfig.zm_ex (what an extension shows of its
 ' own outputs, mirrored from zm plus its own priority and live-source settings); GPIO, overrides, EOL
 ' lines, ISL lines and override relays are NeoConfig.ioPins, isl and reles.
-' sT_SOURCE_CN_STATUS and sNEO240EN_COBRANET_BROADCAST are the DSP area's types (NEO240EN.Dsp.vb): this
-' part reaches their fields (id, cn_bundle, cn_channel) late-bound, and NeoConfig.powerConfig (the power
-' area's) the same way, so that each part builds on its own.
+' sT_SOURCE_CN_STATUS and sNEO240EN_COBRANET_BROADCAST are the DSP area's types (NEO240EN.Dsp.vb).
 Imports System.IO
 Imports System.Text
 Imports System.Threading
@@ -339,35 +337,16 @@ Namespace MELDAREL.Device
 
 #End Region
 
-#Region "Network sources (fields of the DSP area's sT_SOURCE_CN_STATUS, late-bound)"
+#Region "Network sources"
 
         Private Shared Function NewCnSource(ByVal id As UShort, ByVal bundle As UShort, ByVal channel As Byte) As sT_SOURCE_CN_STATUS
-            Dim entry As Object = New sT_SOURCE_CN_STATUS()
-            entry.id = id
-            entry.cn_bundle = bundle
-            entry.cn_channel = channel
-            Return CType(entry, sT_SOURCE_CN_STATUS)
-        End Function
-
-        Private Shared Function CnId(ByVal entry As sT_SOURCE_CN_STATUS) As UShort
-            Dim o As Object = entry
-            Return CUShort(o.id)
-        End Function
-
-        Private Shared Function CnBundle(ByVal entry As sT_SOURCE_CN_STATUS) As UShort
-            Dim o As Object = entry
-            Return CUShort(o.cn_bundle)
-        End Function
-
-        Private Shared Function CnChannel(ByVal entry As sT_SOURCE_CN_STATUS) As Byte
-            Dim o As Object = entry
-            Return CByte(o.cn_channel)
+            Return New sT_SOURCE_CN_STATUS With {.id = id, .cn_bundle = bundle, .cn_channel = channel}
         End Function
 
         Private Shared Function CnIndex(ByVal zm As sNEO240EN_ZONE_MANAGER, ByVal id As UShort) As Integer
             If zm.sources_cn Is Nothing Then Return -1
             For i As Integer = 0 To zm.sources_cn.Length - 1
-                If CnId(zm.sources_cn(i)) = id Then Return i
+                If zm.sources_cn(i).id = id Then Return i
             Next
             Return -1
         End Function
@@ -446,8 +425,8 @@ Namespace MELDAREL.Device
                         End If
                         Dim cn As Integer = CnIndex(zm, z.effectiveSource)
                         If cn >= 0 Then
-                            .src_cn_bundle = CnBundle(zm.sources_cn(cn))
-                            .src_cn_channel = CnChannel(zm.sources_cn(cn))
+                            .src_cn_bundle = zm.sources_cn(cn).cn_bundle
+                            .src_cn_channel = zm.sources_cn(cn).cn_channel
                         End If
                     End If
                 End With
@@ -1204,7 +1183,7 @@ Namespace MELDAREL.Device
             With NeoConfig.zm
                 Dim cn As New List(Of sT_SOURCE_CN_STATUS)(If(.sources_cn, New sT_SOURCE_CN_STATUS() {}))
                 cn.Add(NewCnSource(CUShort(id), streamId, CByte(channel)))
-                .sources_cn = cn.OrderBy(Function(c) CnId(c)).ToArray()
+                .sources_cn = cn.OrderBy(Function(c) c.id).ToArray()
                 Dim sources As New List(Of sNEO240EN_ZM_SOURCE)(.sources)
                 sources.Add(New sNEO240EN_ZM_SOURCE With {.id = CUShort(id), .name = If(name, ""), .desc = If(description, ""), .preLinked = preLinked})
                 .sources = sources.OrderBy(Function(s) s.id).ToArray()
@@ -1231,7 +1210,7 @@ Namespace MELDAREL.Device
             Dim r As Collection = Checked(CnIndex(NeoConfig.zm, localId) >= 0)
             If r("state") <> NEO_RESULT.NEO_SUCCESS Then Return r
             With NeoConfig.zm
-                .sources_cn = .sources_cn.Where(Function(c) CnId(c) <> localId).ToArray()
+                .sources_cn = .sources_cn.Where(Function(c) c.id <> localId).ToArray()
                 .sources = .sources.Where(Function(s) s.id <> localId).ToArray()
                 For i As Integer = 0 To .zones.Length - 1
                     If .zones(i).route = localId Then .zones(i).route = 0
@@ -1434,17 +1413,7 @@ Namespace MELDAREL.Device
 
         Private Sub TakeEPSReadback(ByVal state As Object)
             If Not _connected Then Return
-            Try
-                ' NeoConfig.powerConfig (the power area's) reached late-bound, so this part builds alone.
-                Dim cfg As Object = NeoConfig
-                Dim power As Object = cfg.powerConfig
-                Dim readback As Object = power.last_readback
-                readback.timestamp = Date.Now
-                power.last_readback = readback
-                cfg.powerConfig = power
-            Catch ex As MissingMemberException
-                Return
-            End Try
+            NeoConfig.powerConfig.last_readback.timestamp = Date.Now
             Changed(NEO_DATA_VERSIONS.POWER)
         End Sub
 

@@ -28,12 +28,12 @@ Partial Public Class MainForm
         ElseIf sender.Equals(btnFlexnet) Then
             tempBool = LoadNewSecondaryForm(New formFlexnetMaster(neo, Me.Location, True, userAccessLevel))
         ElseIf sender.Equals(btnAcsinet) Then
-            ' Firmware-version ranges pick the panel: below 140 formAcsiDevices, 140 to 301
-            ' inclusive formAcsiDevices2, above 301 formAcsiNet.
+            ' Firmware-version ranges pick the panel: below 140 formAcsiLocalBus (ACSI Devices),
+            ' from 140 formAcsiNet.
             If neo.NeoConfig.deviceInfo.etxFwVer < 140 Then
-                tempBool = LoadNewSecondaryForm(New formAcsiDevices(neo, Me.Location, True, userAccessLevel))
+                tempBool = LoadNewSecondaryForm(New formAcsiLocalBus(neo, Me.Location, True, userAccessLevel))
             ElseIf neo.NeoConfig.deviceInfo.etxFwVer <= 301 Then
-                tempBool = LoadNewSecondaryForm(New formAcsiDevices2(neo, Me.Location, True, userAccessLevel))
+                tempBool = LoadNewSecondaryForm(New formAcsiNet(neo, Me.Location, True, userAccessLevel))
             Else
                 tempBool = LoadNewSecondaryForm(New formAcsiNet(neo, Me.Location, True, userAccessLevel))
             End If
@@ -272,11 +272,10 @@ Partial Public Class MainForm
 
         ' Only these form types report status through evSendInfo to the main message line. The
         ' logs viewer instead signals the local errors tab.
-        If embeddedForm.GetType() = GetType(formAcsiDevices2) Then
-            AddHandler CType(embeddedForm, formAcsiDevices2).evSendInfo, AddressOf addMessage
-        ElseIf embeddedForm.GetType() = GetType(formAcsiNet) Then
+        If embeddedForm.GetType() = GetType(formAcsiNet) Then
             AddHandler CType(embeddedForm, formAcsiNet).evSendInfo, AddressOf addMessage
         ElseIf embeddedForm.GetType() = GetType(formFirmwareUpdate2) Then
+            RemoveHandler CType(embeddedForm, formFirmwareUpdate2).evSendInfo, AddressOf addMessage
             AddHandler CType(embeddedForm, formFirmwareUpdate2).evSendInfo, AddressOf addMessage
         ElseIf embeddedForm.GetType() = GetType(formPresets) Then
             AddHandler CType(embeddedForm, formPresets).evSendInfo, AddressOf addMessage
@@ -433,9 +432,9 @@ Partial Public Class MainForm
 
                 ' Status messages from the extracted form go to its frame's message area instead
                 ' of the main window's.
-                If embeddedForm.GetType() = GetType(formAcsiDevices2) Then
-                    RemoveHandler CType(embeddedForm, formAcsiDevices2).evSendInfo, AddressOf addMessage
-                    AddHandler CType(embeddedForm, formAcsiDevices2).evSendInfo, AddressOf auxFrameForms(freeIndex).addMessage
+                If embeddedForm.GetType() = GetType(formAcsiNet) Then
+                    RemoveHandler CType(embeddedForm, formAcsiNet).evSendInfo, AddressOf addMessage
+                    AddHandler CType(embeddedForm, formAcsiNet).evSendInfo, AddressOf auxFrameForms(freeIndex).addMessage
                 ElseIf embeddedForm.GetType() = GetType(formFirmwareUpdate2) Then
                     RemoveHandler CType(embeddedForm, formFirmwareUpdate2).evSendInfo, AddressOf addMessage
                     AddHandler CType(embeddedForm, formFirmwareUpdate2).evSendInfo, AddressOf auxFrameForms(freeIndex).addMessage

@@ -459,7 +459,7 @@ Partial Public Class MainForm
             RefreshConnectionInfo()
 
             ' On connection, read the device time and compare it with local
-            If neo IsNot Nothing And timeCheckDone = False Then
+            If neo IsNot Nothing AndAlso neo.Connected And timeCheckDone = False Then
                 If neo.foGetDeviceTime(DeviceTime, 1000)("state") = 1 Then
                     timeCheckDone = True
                     If Math.Abs((DeviceTime - Date.Now).TotalSeconds) >= 60 Then

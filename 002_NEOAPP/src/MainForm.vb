@@ -95,6 +95,18 @@ Partial Public Class MainForm
     ''' </summary>
     Const MAX_ACCEPTED_FW_VERSION_NEOPlus_MIPAUD As String = "v01.01.01.01"
 
+    ''' <summary>
+    ''' User access levels (formLogin gives one from the password). Below AccessLevel_Basic the
+    ''' program does not start.
+    ''' </summary>
+    Public Enum AccessLevels As Byte
+        AccessLevel_None = 0
+        AccessLevel_Basic = 3
+        AccessLevel_Advanced = 4
+        AccessLevel_Expert = 5
+        AccessLevel_Factory = 6
+    End Enum
+
 #End Region
 
 

@@ -23,9 +23,9 @@ Partial Public Class formEvents
 
     Public Sub New(ByRef neoRef As MELDAREL.Device.NEO240EN, ByVal loc As Drawing.Point, Optional ByVal embedded As Boolean = False)
         InitializeComponent()
-        ' Both cultures on this thread follow MainFormOld.LANGUAGE while the window is open; the
+        ' Both cultures on this thread follow MainForm.LANGUAGE while the window is open; the
         ' closing handler puts them back.
-        Dim culture As New System.Globalization.CultureInfo(MainFormOld.LANGUAGE)
+        Dim culture As New System.Globalization.CultureInfo(MainForm.LANGUAGE)
         Thread.CurrentThread.CurrentUICulture = culture
         Thread.CurrentThread.CurrentCulture = culture
         Me.Icon = CType(System.Drawing.Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone(), System.Drawing.Icon)

@@ -32,7 +32,7 @@ Public Class formUdpPassAccess
             ' Cancel is the default, so any close other than a granted access reports Cancel. Only
             ' processTick sets OK.
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
-            If Me.Owner Is MainFormOld Or Me.Owner Is MainForm Then
+            If TypeOf Me.Owner Is MainForm Then
                 Me.lblMain.Text = "The remote device requests a L2/L3 password to allow remote access"
                 Me.passOkLbl = "Access Alowed!"
                 Me.passWaintingLbl = "Waiting for response"
@@ -49,7 +49,7 @@ Public Class formUdpPassAccess
     End Sub
 
     Private Sub formLoad(sender As Object, e As EventArgs) Handles Me.Load
-        If Me.Owner Is MainForm Then
+        If TypeOf Me.Owner Is MainForm Then
             CenterToParent()
         Else
             Location = Point.Add(parentLoc, New Size(20, 40))
@@ -83,10 +83,8 @@ Public Class formUdpPassAccess
     ''' granted.
     ''' </summary>
     Private Sub Form_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        If Me.Owner Is MainFormOld Then
-            MainFormOld.setUserPasswordProcessState(False)
-        ElseIf Me.Owner Is MainForm Then
-            MainForm.setUserPasswordProcessState(False)
+        If TypeOf Me.Owner Is MainForm Then
+            CType(Me.Owner, MainForm).setUserPasswordProcessState(False)
         End If
     End Sub
 
@@ -96,7 +94,7 @@ Public Class formUdpPassAccess
         lblPassState.Visible = True
         lblSuspensivePoints.Visible = True
         LocalPassword = txtPass.Text
-        If Me.Owner Is MainFormOld Or Me.Owner Is MainForm Then
+        If TypeOf Me.Owner Is MainForm Then
             ' On this path the result arrives later through setPassAccessValidation, and the
             ' controls stay disabled until processTick handles it.
             Me.neo.foSetUserUdpPassAccess(txtPass.Text, False)
@@ -122,13 +120,13 @@ Public Class formUdpPassAccess
     End Sub
 
     ''' <summary>
-    ''' Returns &amp;HFFF when LocalPassword is not a whole number between 0 and 65535.
+    ''' Returns &amp;HFFFF (unknown) when LocalPassword is not a whole number between 0 and 65535.
     ''' </summary>
     Protected Friend Function getLocalPassword() As UInt16
         On Error GoTo exc
         Return Convert.ToUInt16(LocalPassword)
 exc:
-        Return &HFFF
+        Return &HFFFF
     End Function
 
     Private Sub enableControl(enable As Boolean)

@@ -209,6 +209,8 @@ Partial Public Class MainForm
             ' Any access level below 3 closes the form before Iniciado is set.
             If login.AccessLevel < 3 Then
                 login = Nothing
+                ' Mono ignores Close on a disabled form.
+                Me.Enabled = True
                 Close()
                 Return
             End If
@@ -277,6 +279,7 @@ Partial Public Class MainForm
                 End If
             End If
             Bound = False
+            SaveConfig(False)
             timeCheckDone = False
             reconnectStep = ReconnectSteps.RECONNECT_STEP_IDLE
             ' The labels go back to placeholder text until the next link reports real values.
@@ -373,6 +376,8 @@ Partial Public Class MainForm
             discover.EnablePortConfiguration()
             discover.ShowDialog()
             Dim ip As String = discover.DirectConnectIp.Trim()
+            ' The chosen device answers on the port the tool searched on.
+            If ip.Length > 0 AndAlso discover.numUDPPort.Value <> 60000 Then ip &= ":" & discover.numUDPPort.Value.ToString()
             discover.Dispose()
             If fbCheckValidIp(ip) Then
                 ' The first click drops the current link, so the second click connects to the

@@ -259,7 +259,9 @@ Partial Public Class MainForm
         embeddedForm = Nothing
         embeddedForm = formObj
 
-        embeddedForm.MdiParent = Me
+        ' A non-top-level child of the panel, not an MDI child of Me: Mono refuses to put an MDI child
+        ' in a panel.
+        embeddedForm.TopLevel = False
         ' Layout is suspended while the border, parent and dock change, so it is laid out once at
         ' ResumeLayout.
         embeddedForm.SuspendLayout()
@@ -424,8 +426,11 @@ Partial Public Class MainForm
                 auxFrameForms(freeIndex).Text = embeddedForm.Text
                 AddHandler auxFrameForms(freeIndex).FormClosed, AddressOf ExternalForm_FormClosed
 
-                embeddedForm.MdiParent = auxFrameForms(freeIndex)
+                ' A child of the frame, not an MDI child: under Mono a form that was an MDI child
+                ' keeps its MDI handlers and fails when it comes back to the main window.
+                embeddedForm.Parent = auxFrameForms(freeIndex)
                 embeddedForm.Dock = DockStyle.Fill
+                embeddedForm.BringToFront()
 
                 auxFrameForms(freeIndex).BringToFront()
                 auxFrameForms(freeIndex).Show()

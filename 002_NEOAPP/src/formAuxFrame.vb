@@ -37,6 +37,16 @@ Public Class formAuxFrame
         centerAppTag()
     End Sub
 
+    ''' <summary>The panel it holds is closed first; when the panel stays open, so does the frame.</summary>
+    Private Sub formAuxFrame_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        For Each child As Control In New ArrayList(Controls)
+            If TypeOf child Is Form Then
+                CType(child, Form).Close()
+                If Not child.IsDisposed Then e.Cancel = True
+            End If
+        Next
+    End Sub
+
     Private Sub formAuxFrame_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Me.CenterToParent()
     End Sub

@@ -90,11 +90,14 @@ Namespace MELDAREL.Device
         Private udpPassGranted As Boolean
         ''' <summary>The device asked this link for a password and has no valid one yet.</summary>
         Private udpPassRequested As Boolean
+        ''' <summary>The link was checked: the device asks when a link starts, not on every change.</summary>
+        Private udpPassLinkChecked As Boolean
 
         ''' <summary>A device that requests an L2/L3 password on UDP asks each new link for one.</summary>
         Private Sub UdpPassAccessOnData() Handles Me.data_On_Date
-            If Not _connected OrElse Not NeoConfig.deviceInfo.enableUdpPassAccess Then Return
-            If udpPassGranted OrElse udpPassRequested Then Return
+            If Not _connected OrElse udpPassLinkChecked Then Return
+            udpPassLinkChecked = True
+            If Not NeoConfig.deviceInfo.enableUdpPassAccess OrElse udpPassGranted Then Return
             udpPassRequested = True
             PostDeviceAnswer(Sub() RaiseEvent evUdpPassAccessRequest())
         End Sub
@@ -159,6 +162,7 @@ Namespace MELDAREL.Device
                 link.pClose()
                 link.udpPassGranted = False
                 link.udpPassRequested = False
+                link.udpPassLinkChecked = False
                 Dim l As NEO240EN = link
                 PostDeviceAnswer(Sub() l.RaiseResetOccurred())
             Next

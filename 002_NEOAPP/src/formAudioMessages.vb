@@ -95,6 +95,7 @@ Public Class formAudioMessages
     ''' <summary>Adds a WAV file as a new message under the first free ID ("01" to "99").</summary>
     Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
         If OnDevice AndAlso Not neo.Connected Then Return
+        If Not OnDevice Then Directory.CreateDirectory(messagesDir)
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Return
         Dim data() As Byte = File.ReadAllBytes(OpenFileDialog1.FileName)
         If Not NEO240EN.fbIsWaveAudio(data) Then
@@ -125,7 +126,6 @@ Public Class formAudioMessages
                 Return
             End If
         Else
-            Directory.CreateDirectory(messagesDir)
             File.WriteAllBytes(Path.Combine(messagesDir, id & "_" & name & ".wav"), data)
             needToUpdatePanel = True
         End If

@@ -33,7 +33,8 @@ Public Class formVumeters
     Private Sub AddMeters(ByVal table As TableLayoutPanel, ByVal prefix As String, ByVal count As Integer, ByVal bars As List(Of ProgressBar), ByVal labels As List(Of Label))
         table.SuspendLayout()
         table.RowStyles.Clear()
-        table.RowCount = count
+        ' A last, empty row takes the height the meters leave.
+        table.RowCount = count + 1
         For i As Integer = 0 To count - 1
             table.RowStyles.Add(New RowStyle(SizeType.Absolute, 28))
             Dim bar As New ProgressBar With {.Minimum = 0, .Maximum = -FLOOR_DB, .Dock = DockStyle.Fill}
@@ -44,6 +45,7 @@ Public Class formVumeters
             bars.Add(bar)
             labels.Add(level)
         Next
+        table.RowStyles.Add(New RowStyle(SizeType.Percent, 100))
         table.ResumeLayout()
     End Sub
 

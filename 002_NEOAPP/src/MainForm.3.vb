@@ -262,6 +262,8 @@ Partial Public Class MainForm
         ' A non-top-level child of the panel, not an MDI child of Me: Mono refuses to put an MDI child
         ' in a panel.
         embeddedForm.TopLevel = False
+        ' Like an MDI child, it has its parent before the border and dock change (their handlers read it).
+        embeddedForm.Parent = SplitContainerMain.Panel2
         ' Layout is suspended while the border, parent and dock change, so it is laid out once at
         ' ResumeLayout.
         embeddedForm.SuspendLayout()

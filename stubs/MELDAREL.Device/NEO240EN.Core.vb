@@ -265,7 +265,7 @@ Namespace MELDAREL.Device
         ''' its factory default as initializer, in its own part of this class.
         ''' </summary>
         Partial Public Class NEO_CONFIG
-            Public deviceInfo As sNEO240EN_DEVICE_INFO = New sNEO240EN_DEVICE_INFO With {.ScreenSaver = New sSCREEN_SAVER With {.loLevel = 50, .hiLevel = 100}}
+            Public deviceInfo As sNEO240EN_DEVICE_INFO
             Public systemStatus As sNEO240EN_SYSTEM_STATUS
             Public ethConfig As sNEO240EN_ETH_CONFIG = New sNEO240EN_ETH_CONFIG With {
                 .ip = New Byte() {192, 168, 0, 3}, .mask = New Byte() {255, 255, 255, 0}, .gateway = New Byte() {192, 168, 0, 1}, .vlan_datos = 1, .vlan_audio = 2}
@@ -475,6 +475,7 @@ Namespace MELDAREL.Device
                 .isNeoPlus = answer("PLUS") = "1"
                 .ap_ver = "v" & (.etxFwVer \ 100).ToString("00") & "." & (.etxFwVer Mod 100).ToString("00") & "." & .frontFwVer.ToString("00") & "." & .etxBuildNum.ToString("00")
                 If .manufacturer Is Nothing Then .manufacturer = "MELDAREL"
+                If .ScreenSaver.hiLevel = 0 Then .ScreenSaver = New sSCREEN_SAVER With {.loLevel = 50, .hiLevel = 100}
                 If .outputsCount = 0 Then .outputsCount = If(.modelCode = NEO_DEVICE_MODELS.NEOX_4CH OrElse .modelCode = NEO_DEVICE_MODELS.NEOX_4CH_EXT OrElse .modelCode = NEO_DEVICE_MODELS.NEOX_4CH_PLUS OrElse .modelCode = NEO_DEVICE_MODELS.NEOX_4CH_PLUS_EXT, CByte(4), CByte(8))
             End With
             NeoConfig.ethConfig.ip = IPAddress.Parse(answer("IP")).GetAddressBytes()

@@ -49,12 +49,26 @@ End Class
 ''' <summary>Drives Windows Forms from a test as a user would: clicks, message pumping, modal answers.</summary>
 Public Module Ui
 
+    Sub New()
+        ' An exception in a handler or a timer tick fails the test instead of opening the error dialog.
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
+    End Sub
+
     Public Sub Pump(ByVal ms As Integer)
         Dim until As Date = Date.Now.AddMilliseconds(ms)
         Do
             Application.DoEvents()
             Threading.Thread.Sleep(5)
         Loop While Date.Now < until
+    End Sub
+
+    ''' <summary>Pumps messages until the condition holds; fails after the time limit.</summary>
+    Public Sub WaitUntil(ByVal condition As Func(Of Boolean), Optional ByVal ms As Integer = 5000)
+        Dim until As Date = Date.Now.AddMilliseconds(ms)
+        Do Until condition()
+            If Date.Now > until Then Throw New TimeoutException("condition not met in " & ms & " ms")
+            Pump(20)
+        Loop
     End Sub
 
     ''' <summary>Raises the control's Click as a mouse click would (OnClick is protected).</summary>
@@ -70,12 +84,13 @@ Public Module Ui
     ''' Answers the next modal dialog by clicking its button with this text; for a file dialog,
     ''' fileName is typed into its file name box first.
     ''' </summary>
-    Public Sub AnswerNextDialog(ByVal buttonText As String, Optional ByVal fileName As String = Nothing)
+    Public Sub AnswerNextDialog(ByVal buttonText As String, Optional ByVal fileName As String = Nothing, Optional ByVal typed As String = Nothing)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms
                                    If f.Modal Then
                                        If fileName IsNot Nothing Then AllControls(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                       If typed IsNot Nothing Then AllControls(f).OfType(Of TextBox)().First(Function(c) c.Visible AndAlso c.Enabled).Text = typed
                                        For Each b As Button In AllControls(f).OfType(Of Button)()
                                            If b.Text.Replace("&", "") = buttonText Then
                                                t.Stop()

@@ -13,10 +13,10 @@ Public Class AppSession
     Public ReadOnly Device As DeviceProcess
     Public ReadOnly Main As MainForm
 
-    Public Sub New(ByVal port As Integer, Optional ByVal password As String = "level6", Optional ByVal connect As Boolean = True, Optional ByVal deviceOptions() As String = Nothing)
+    Public Sub New(ByVal port As Integer, Optional ByVal password As String = "level6", Optional ByVal connect As Boolean = True, Optional ByVal deviceOptions() As String = Nothing, Optional ByVal ip As String = "127.0.0.1")
         Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory)
         If File.Exists("config.txt") Then File.Delete("config.txt")
-        Device = New DeviceProcess("127.0.0.1", port, If(deviceOptions, New String() {}))
+        Device = New DeviceProcess(ip, port, If(deviceOptions, New String() {}))
         Ui.AnswerNextDialog("OK", typed:=password)
         Main = NEOAPP.My.MyProject.Forms.MainForm
         Main.Show()

@@ -162,7 +162,8 @@ Namespace MELDAREL.Device
         End Sub
 
         Private Function ValidRoute(ByVal r As sNEO240EN_ROUTE_FROM_SIME_DATA) As Boolean
-            If r.src_id < 1 OrElse (r.src_isLocalSrc AndAlso Not ValidSource(r.src_id)) Then Return False
+            ' A local source is any the zone manager holds (its network sources have local ids too).
+            If r.src_id < 1 OrElse (r.src_isLocalSrc AndAlso SourceIndex(NeoConfig.zm, r.src_id) < 0) Then Return False
             If r.src_channel < 1 OrElse r.src_channel > 8 OrElse r.src_prio >= SIME_PRIO_LEVELS Then Return False
             Return ValidGain(r.src_gain) AndAlso ValidZones(r.zonesId)
         End Function

@@ -476,7 +476,7 @@ Namespace MELDAREL.Device
                 .ap_ver = "v" & (.etxFwVer \ 100).ToString("00") & "." & (.etxFwVer Mod 100).ToString("00") & "." & .frontFwVer.ToString("00") & "." & .etxBuildNum.ToString("00")
                 If .manufacturer Is Nothing Then .manufacturer = "MELDAREL"
                 If .ScreenSaver.hiLevel = 0 Then .ScreenSaver = New sSCREEN_SAVER With {.loLevel = 50, .hiLevel = 100}
-                If .outputsCount = 0 Then .outputsCount = If(.modelCode = NEO_DEVICE_MODELS.NEOX_4CH OrElse .modelCode = NEO_DEVICE_MODELS.NEOX_4CH_EXT OrElse .modelCode = NEO_DEVICE_MODELS.NEOX_4CH_PLUS OrElse .modelCode = NEO_DEVICE_MODELS.NEOX_4CH_PLUS_EXT, CByte(4), CByte(8))
+                If .outputsCount = 0 Then .outputsCount = If(.modelCode = NEO_DEVICE_MODELS.MODEL_TX400 OrElse .modelCode = NEO_DEVICE_MODELS.NEOX_4CH OrElse .modelCode = NEO_DEVICE_MODELS.NEOX_4CH_EXT OrElse .modelCode = NEO_DEVICE_MODELS.NEOX_4CH_PLUS OrElse .modelCode = NEO_DEVICE_MODELS.NEOX_4CH_PLUS_EXT, CByte(4), CByte(8))
             End With
             NeoConfig.ethConfig.ip = IPAddress.Parse(answer("IP")).GetAddressBytes()
             deviceKey = key

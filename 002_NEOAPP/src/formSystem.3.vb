@@ -446,11 +446,6 @@ Partial Public Class formSystem
         If sender.Equals(btnConfirmIP) AndAlso ipEditActive AndAlso ipEditGotChanges Then
             If fbCheckValidIp(textIP.Text) And fbCheckValidIp(textSubmask.Text) And fbCheckValidIp(textGateway.Text) Then
 
-                Automatico = True
-                labelIP.Text = textIP.Text
-                labelSubMask.Text = textSubmask.Text
-                labelGateway.Text = textGateway.Text
-                Automatico = False
 
                 Dim auxCadenaIP() As String = textIP.Text.Trim.Split(".")
                 If auxCadenaIP.Length <> 4 Then
@@ -493,6 +488,12 @@ Partial Public Class formSystem
 
 
             If validIpConfiguration = True Then
+                ' The labels take the texts only when they are sent (a refused text stays in the edit).
+                Automatico = True
+                labelIP.Text = textIP.Text
+                labelSubMask.Text = textSubmask.Text
+                labelGateway.Text = textGateway.Text
+                Automatico = False
 
                 If neo.Connected = True Then
                     neo.foSetEthernetConfig(auxEthIP, auxEthNetSubMask, auxEthGateway, auxEthDNS, False)

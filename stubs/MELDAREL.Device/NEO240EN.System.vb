@@ -205,8 +205,6 @@ Namespace MELDAREL.Device
             Public recOutActiveHigh As Boolean
             ''' <summary>The RS-485 self-test's last result, as the device keeps it.</summary>
             Friend serialSelfTest As sSERIAL_SELFTEST_RESULT
-            ''' <summary>Files on the device's SD card, by name (the AC supervision CSV).</summary>
-            Friend sdCardFiles As New Dictionary(Of String, Byte())(StringComparer.OrdinalIgnoreCase)
 
             Private Shared Function FactoryLineSupervisor() As sLINE_SUPERVISOR_CONFIG
                 Dim ls As New sLINE_SUPERVISOR_CONFIG With {.toneVolume_dB = -20, .toneFreq_Hz = 20000, .testPeriod_seg = 60, .fakeActThreshold = 10, .eol = New sEOL_LINE(7) {}}
@@ -426,9 +424,18 @@ Namespace MELDAREL.Device
             End Sub, NEO_DATA_VERSIONS.ethConfig, NEO_DATA_VERSIONS.NEO_DATA_VER_IP_ADDRESS)
         End Function
 
-        ''' <summary>The control (data) and audio VLANs of the system, 1-4095.</summary>
+        ''' <summary>The control (data) and audio VLANs of the system, 1-4095: this device's and those of the FLEXNET extensions it reaches.</summary>
         Public Function foSetVLAN(ByVal vlanData As Integer, ByVal vlanAudio As Integer, ByVal waitAnswer As Boolean) As Collection
-            Return foSetVLANOnDevice(vlanData, vlanAudio, waitAnswer)
+            Dim r As Collection = foSetVLANOnDevice(vlanData, vlanAudio, waitAnswer)
+            If CInt(r("state")) <> NEO_RESULT.NEO_SUCCESS Then Return r
+            For Each x As sNEO240EN_FLEXNET_SLAVES_INFO In NeoConfig.flexnetSlaves.Where(Function(e) Not e.missing)
+                Dim ext As NEO_CONFIG = ExtensionState(FromUInt(ToUInt(x.IP)), Nothing)
+                If ext Is Nothing Then Continue For
+                ext.ethConfig.vlan_datos = CUShort(vlanData)
+                ext.ethConfig.vlan_audio = CUShort(vlanAudio)
+                ChangedOn(ext, NEO_DATA_VERSIONS.ethConfig)
+            Next
+            Return r
         End Function
 
         ''' <summary>The VLANs of this device only, 1-4095.</summary>
@@ -766,12 +773,14 @@ Namespace MELDAREL.Device
             End Sub, NEO_DATA_VERSIONS.POWER)
         End Function
 
-        ''' <summary>Writes ac.csv on the device's SD card: the time and the power supervision state, one row per call.</summary>
+        ''' <summary>Writes ac.csv on the device's ETX SD card: the time and the power supervision state, one row per call.</summary>
         Public Function foSetACSupervisionCreateCSV() As Collection
             Return Apply(True, Sub()
+                Dim card As Dictionary(Of String, Byte()) = NeoConfig.sdCards.etx
+                SyncLock card
                 Dim old() As Byte = Nothing
                 Dim csv As New StringBuilder()
-                If NeoConfig.sdCardFiles.TryGetValue("ac.csv", old) Then
+                If card.TryGetValue("ac.csv", old) Then
                     csv.Append(Encoding.ASCII.GetString(old))
                 Else
                     csv.AppendLine("time;main_supervision;main_error;batt_supervision;batt_error;chg_supervision;chg_error;ac_input_error;dc_input_error;battery_mode")
@@ -780,7 +789,8 @@ Namespace MELDAREL.Device
                     csv.AppendLine(String.Join(";", DeviceNow().ToString("yyyy-MM-dd HH:mm:ss"), .main_supervision, .main_error, .batt_supervision, .batt_error,
                         .chg_supervision, .chg_error, .ac_pwr_input_error, .dc_pwr_input_error, .batteryMode))
                 End With
-                NeoConfig.sdCardFiles("ac.csv") = Encoding.ASCII.GetBytes(csv.ToString())
+                card("ac.csv") = Encoding.ASCII.GetBytes(csv.ToString())
+                End SyncLock
             End Sub)
         End Function
 

@@ -57,6 +57,10 @@ Public Class SystemTests
             Assert.Equal("127.0.0.10", f.labelIP.Text)
             Assert.Equal("00:50:C2:00:00:01", f.labelMAC.Text)
             Assert.False(f.btnBack.Visible)
+            ' The device's status flags, live.
+            Assert.Equal("False", f.labelFLT.Text)
+            s.Neo.foSetForcedFailureOnAmplifier(1, True)
+            Ui.WaitUntil(Function() f.labelFLT.Text = "True" AndAlso f.labelFLT.ForeColor = Color.Blue)
 
             ' The data versions table (level 5 on): device and driver versions, double-click toggles sync.
             Ui.WaitUntil(Function() f.dgDataVersions.ColumnCount > 1 AndAlso f.dgDataVersions.Rows.Count >= 3)
@@ -138,13 +142,22 @@ Public Class SystemTests
             s.Neo.foSetTime(New Date(2020, 3, 4, 10, 0, 0))
             Ui.WaitUntil(Function() f.labelDateTime.Text.Contains("2020") AndAlso f.labelDateTime.ForeColor = Color.Red)
 
+            ' Cancel leaves the clock.
+            OnNextModal(Of formCustomTime)(Sub(d)
+                                               d.calendar.SetDate(New Date(2031, 6, 15))
+                                               Ui.Click(d.btnCancel)
+                                           End Sub)
+            Ui.Click(f.btnCustomTime)
+            Dim t As Date
+            s.Neo.foGetDeviceTime(t, 500)
+            Assert.Equal(2020, t.Year)
+
             ' Custom time: the day from the calendar, the time of day the device had.
             OnNextModal(Of formCustomTime)(Sub(d)
                                                d.calendar.SetDate(New Date(2031, 6, 15))
                                                Ui.Click(d.btnOK)
                                            End Sub)
             Ui.Click(f.btnCustomTime)
-            Dim t As Date
             s.Neo.foGetDeviceTime(t, 500)
             Assert.Equal(New Date(2031, 6, 15), t.Date)
             Assert.Equal(10, t.Hour)
@@ -238,18 +251,22 @@ Public Class SystemTests
             Dim f As formSystem = OpenSystem(s)
             f.textPassL2.Text = "1357"
             ' A wrong password is refused; the check box goes back off.
+            Dim refused As Boolean = False
             OnNextModal(Of formUdpPassAccess)(Sub(d)
-                                                  Ui.AllControls(d).OfType(Of TextBox)().First().Text = "9999"
-                                                  Ui.Click(Ui.AllControls(d).OfType(Of Button)().First(Function(b) b.Name = "btnSend"))
-                                                  OnNextModal(Of formUdpPassAccess)(Sub(d2) Ui.Click(Ui.AllControls(d2).OfType(Of Button)().First(Function(b) b.Name = "btnExit")))
+                                                  d.txtPass.Text = "9999"
+                                                  Ui.Click(d.btnSend)
+                                                  Ui.WaitUntil(Function() d.lblPassState.Text = "Invalid Password!")
+                                                  refused = True
+                                                  Ui.Click(d.btnExit)
                                               End Sub)
             Ui.Click(f.CheckUdpPassAccess)
+            Assert.True(refused)
             Assert.False(f.CheckUdpPassAccess.Checked)
             Assert.False(s.Neo.NeoConfig.deviceInfo.enableUdpPassAccess)
             ' The level-2 password grants it.
             OnNextModal(Of formUdpPassAccess)(Sub(d)
-                                                  Ui.AllControls(d).OfType(Of TextBox)().First().Text = "1357"
-                                                  Ui.Click(Ui.AllControls(d).OfType(Of Button)().First(Function(b) b.Name = "btnSend"))
+                                                  d.txtPass.Text = "1357"
+                                                  Ui.Click(d.btnSend)
                                               End Sub)
             Ui.Click(f.CheckUdpPassAccess)
             Assert.True(f.CheckUdpPassAccess.Checked)

@@ -161,8 +161,8 @@ Public Class Slink
     End Sub
 
     ''' <summary>
-    ''' Runs on an I/O thread, not the UI thread. Decoding, the stats event and the debug windows
-    ''' all run from here.
+    ''' Runs on an I/O thread, not the UI thread. Decoding runs from here; the stats event and the
+    ''' debug windows are passed to the UI thread (Protocol.uiContext) and waited for.
     ''' </summary>
     Private Sub ReceiveAsyncData(ByVal iar As IAsyncResult)
         Dim count As Integer = 0
@@ -223,8 +223,8 @@ Public Class Slink
     Partial Public Class Protocol
 #Region "Properties"
         ''' <summary>
-        ''' Raised on the receive thread after a sound-stats reply is decoded. UI handlers must
-        ''' marshal to the UI thread themselves.
+        ''' Raised after a sound-stats reply is decoded, on the thread that made this protocol (the
+        ''' UI thread of the view that made the link), while the receive thread waits.
         ''' </summary>
         Public Event UpdatedSoundStatsEvent()
 
@@ -240,6 +240,11 @@ Public Class Slink
         Public payloadRecorderStats As RecorderStats
         Public payloadAesTxStats(AES_TX_SLOTS - 1) As AesTxSlotStats
         Private AES_CALCULATE_QOS As Boolean = True
+        ''' <summary>
+        ''' The UI thread that made this protocol: the stats event and the debug windows run there, as
+        ''' windows and controls (under Mono above all) must not be used from the receive thread.
+        ''' </summary>
+        Private ReadOnly uiContext As SynchronizationContext = If(SynchronizationContext.Current, New SynchronizationContext())
 
 #End Region
         Public Function BuildCommand(cmdCode As Commands, Optional data As Byte() = Nothing, Optional ByVal param As Byte = 0) As Byte()
@@ -328,7 +333,7 @@ Public Class Slink
 
                     ' Raised even when part of the reply was too short and some fields kept their
                     ' earlier values.
-                    RaiseEvent UpdatedSoundStatsEvent()
+                    uiContext.Send(Sub(state) RaiseEvent UpdatedSoundStatsEvent(), Nothing)
 
                 Case Commands.SLINK_CMD_SET_RESET_STATS_ACK
                     outObject = Nothing
@@ -346,6 +351,7 @@ Public Class Slink
                     ' compared), 50 x 28-byte traces = 1400, a 4-byte ptr, a 20-byte
                     ' PushFailsSecAdj, then a 7-byte end marker. The end marker sits 8+1424 bytes
                     ' past the start and is read before the start check.
+                    uiContext.Send(Sub(state)
                     Select Case debugHeader.actionCode
                         Case 1
                             Dim traces(49) As PushFailsTrace
@@ -383,7 +389,7 @@ Public Class Slink
                                 frm.TextBox1.AppendText("SendTime_s;SendTime_ns; RecvTime_s;RecvTime_ns;Offset_s;Offset_ns;Status;")
                                 frm.TextBox1.AppendText(Environment.NewLine)
                                 ' ptr is advanced one slot, and rows are printed from there to the
-                                ' end of the array, then from the start, to follow the circular
+                                ' end of the array, then from the start up to the slot before it: the 50 slots in circular
                                 ' buffer order. A ptr of 49 wraps to 0.
                                 ptr += 1
                                 If ptr > 49 Then ptr = 0
@@ -425,7 +431,7 @@ Public Class Slink
                                     cnt += 1
                                 Next
 
-                                For i As Integer = 0 To ptr Step +1
+                                For i As Integer = 0 To CInt(ptr) - 1 Step +1
                                     If cnt = 25 Then
                                         frm.TextBox1.AppendText(Environment.NewLine)
                                     End If
@@ -450,16 +456,17 @@ Public Class Slink
                                 frm.TextBox1.AppendText(Environment.NewLine)
                                 frm.TextBox1.AppendText("timeStamp: " + secAdj.timeStamp.ToString())
 
-                                ' Modal and on the receive thread. No further reply is processed
-                                ' until the window is closed.
+                                ' Modal on the UI thread while the receive thread waits in Send, so no
+                                ' further reply is processed until the window is closed.
                                 frm.ShowDialog(Form.ActiveForm)
                             Else
-                                ' Also modal on the receive thread, so receiving waits for OK.
+                                ' Also modal, so receiving waits for OK.
                                 MessageBox.Show(Form.ActiveForm, "No hay trazas.", "Debug", MessageBoxButtons.OK)
                             End If
                         Case 2
                             MessageBox.Show(Form.ActiveForm, "Trazas reseteadas.", "Debug", MessageBoxButtons.OK)
                     End Select
+                                   End Sub, Nothing)
 
                     outObject = Nothing
                     Return True

@@ -123,7 +123,12 @@ Module SlinkService
 
     Private Function Handle(ByVal request() As Byte) As Byte()
         Dim code As Byte = request(3)
-        Dim dataLen As Integer = Math.Min(request(4) * 256 + request(5), request.Length - HEADER_LEN)
+        Dim dataLen As Integer = request(4) * 256 + request(5)
+        ' dataLen is in network order: a frame whose dataLen is not its body's length is dropped.
+        If dataLen <> request.Length - HEADER_LEN Then
+            Log("SLINK frame refused: dataLen " & dataLen & " for a " & (request.Length - HEADER_LEN) & "-byte body")
+            Return Nothing
+        End If
         Dim body(dataLen - 1) As Byte
         Array.Copy(request, HEADER_LEN, body, 0, dataLen)
         Advance()

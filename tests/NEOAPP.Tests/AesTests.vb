@@ -27,13 +27,13 @@ Public Class AesTests
         timer.Start()
     End Sub
 
-    ''' <summary>Does what brings up a message box, and returns the box's text once it has been answered with its first button.</summary>
-    Private Shared Function MessageAfter(ByVal action As Action) As String
+    ''' <summary>Does what brings up a message box, and returns the box's text once it has been answered with this button.</summary>
+    Private Shared Function MessageAfter(ByVal action As Action, Optional ByVal answer As String = "OK") As String
         Dim message As String = Nothing
         WhenModal(Of Form)(Sub(m)
                                message = m.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic) _
                                    .Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(m))).First(Function(t) Not String.IsNullOrEmpty(t))
-                               Ui.AllControls(m).OfType(Of Button)().First().PerformClick()
+                               Ui.AllControls(m).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = answer).PerformClick()
                            End Sub)
         action()
         Ui.WaitUntil(Function() message IsNot Nothing)
@@ -236,11 +236,140 @@ Public Class AesTests
             Assert.Equal(String.Join("-", s.Neo.NeoConfig.deviceInfo.mipaudInfo.mac.Select(Function(b) b.ToString("X2"))), f.txtMac.Text)
             Dim m As formAesLocalMonitor = f.SplitContainer1.Panel2.Controls.OfType(Of formAesLocalMonitor)().Single()
             Assert.True(f.SplitContainer1.Panel2.Visible)
+            Assert.False(m.btnBack.Visible)
             Assert.Equal(8, m.dgRxSlots.Rows.Count)
+            ' Embedded, Escape closes neither.
+            Key(f, Keys.Escape)
+            Key(m, Keys.Escape)
+            Assert.False(f.IsDisposed OrElse m.IsDisposed)
             Ui.WaitUntil(Function() CStr(m.dgPtp.Rows(0).Cells(m.ColPtpStatus.Index).Value) = "MASTER", 6000)
             Ui.Click(f.btnMonitor)
             Assert.False(f.SplitContainer1.Panel2.Visible)
             Assert.True(m.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ModuleConfirmsAnEditedConfigurationToTheDevice()
+        Using s As New AppSession(60131, ip:=IP)
+            Dim f As formAesModule = s.Open(Of formAesModule)(s.Main.btnAesModule)
+            Ui.Click(f.btnEditMode)
+            Assert.True(f.btnConfirmChanges.Enabled AndAlso Not f.txtStaticIp.ReadOnly AndAlso f.labelEditMode.Visible)
+            f.txtStaticIp.Text = "10.0.0.20"
+            f.txtSubmask.Text = "255.0.0.0"
+            f.txtGateway.Text = "10.0.0.1"
+            f.txtPtpDomain.Text = "5"
+            f.txtPtpPrio1.Text = "100"
+            Ui.Click(f.cbPtpSlaveOnly)
+            Ui.Click(f.btnConfirmChanges)
+            Assert.False(f.btnConfirmChanges.Enabled OrElse f.labelEditMode.Visible)
+
+            Dim cfg As MELDAREL.Device.NEO240EN.stAES_MODULE_GENERAL_CONFIG = s.Neo.NeoConfig.aesModuleConfig
+            Assert.Equal(CUInt(Net.IPAddress.Parse("10.0.0.20").Address), cfg.net.staticIp)
+            Assert.Equal(CUInt(Net.IPAddress.Parse("255.0.0.0").Address), cfg.net.submask)
+            Assert.Equal(5, cfg.ptp.domainNumber)
+            Assert.Equal(100, cfg.ptp.priority1)
+            Assert.True(cfg.ptp.slaveOnly)
+            ' The live info shows what the device took; a slave-only clock finds no master.
+            Ui.WaitUntil(Function() f.txtEffIp.Text = "10.0.0.20" AndAlso f.txtPtpDomain.Text = "5" AndAlso f.cbPtpSlaveOnly.Checked)
+            Dim m As formAesLocalMonitor = f.SplitContainer1.Panel2.Controls.OfType(Of formAesLocalMonitor)().Single()
+            Ui.WaitUntil(Function() m.txtErrors.Text.Contains("ERROR_LINK_PTP") AndAlso CStr(m.dgPtp.Rows(0).Cells(m.ColPtpStatus.Index).Value) = "LISTENING", 3000)
+
+            ' Discard puts back the texts last loaded, not those first shown.
+            Ui.Click(f.btnEditMode)
+            f.txtPtpDomain.Text = "9"
+            f.txtStaticIp.Text = "10.9.9.9"
+            Ui.Click(f.btnDiscardChanges)
+            Assert.Equal("5", f.txtPtpDomain.Text)
+            Assert.Equal("10.0.0.20", f.txtStaticIp.Text)
+            Assert.True(f.txtStaticIp.ReadOnly)
+            Assert.Equal(5, s.Neo.NeoConfig.aesModuleConfig.ptp.domainNumber)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ModuleLoadsTheDefaultNetworkAndTheExtensionsPtpDefaults()
+        Using s As New AppSession(60132, ip:=IP, deviceOptions:={"--master", "0"})
+            Dim f As formAesModule = s.Open(Of formAesModule)(s.Main.btnAesModule)
+            Ui.Click(f.btnEditMode)
+            f.txtStaticIp.Text = "10.1.1.1"
+            f.txtGateway.Text = "10.1.1.254"
+            Ui.Click(f.cbDhcp)
+            Ui.Click(f.cbBroadcastFilter)
+            Assert.True(f.cbDhcp.Checked)
+            Ui.Click(f.btnLoadDefaultNet)
+            Assert.Equal({"192.168.0.8", "255.255.255.0", "192.168.0.1"}, {f.txtStaticIp.Text, f.txtSubmask.Text, f.txtGateway.Text})
+            Assert.False(f.cbDhcp.Checked)
+            Assert.True(f.cbBroadcastFilter.Checked)
+
+            f.txtPtpMulticast.Text = "239.1.1.1"
+            f.txtPtpPrio1.Text = "1"
+            f.txtPtpPrio2.Text = "2"
+            Ui.Click(f.btnLoadDefaultPtp)
+            ' Not the master: the extension's priorities.
+            Assert.Equal({"224.0.1.129", "0", "254", "130"}, {f.txtPtpMulticast.Text, f.txtPtpDomain.Text, f.txtPtpPrio1.Text, f.txtPtpPrio2.Text})
+            f.txtPtpDomain.Text = "3"
+            Ui.Click(f.btnConfirmChanges)
+            Assert.Equal(3, s.Neo.NeoConfig.aesModuleConfig.ptp.domainNumber)
+            Assert.Equal(130, s.Neo.NeoConfig.aesModuleConfig.ptp.priority2)
+            Assert.Equal(CUInt(Net.IPAddress.Parse("192.168.0.1").Address), s.Neo.NeoConfig.aesModuleConfig.net.gateway)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ModuleRefusesBadInputAndAsksBeforeAnEditIsLeft()
+        Using s As New AppSession(60133, ip:=IP)
+            Dim f As formAesModule = s.Open(Of formAesModule)(s.Main.btnAesModule)
+            Dim before As MELDAREL.Device.NEO240EN.stAES_MODULE_GENERAL_CONFIG = s.Neo.NeoConfig.aesModuleConfig
+            Ui.Click(f.btnEditMode)
+            f.txtStaticIp.Text = "300.1.1.1"
+            Assert.Equal(Color.Red, f.txtStaticIp.ForeColor)
+            f.txtStaticIp.Text = "10.1.1.1"
+            Assert.Equal(Color.Black, f.txtStaticIp.ForeColor)
+            f.txtPtpMulticast.Text = "192.168.1.1"
+            Assert.Equal("There is an error in the input data:" & vbCrLf & "PTP IP Address must be multicast.", MessageAfter(Sub() Ui.Click(f.btnConfirmChanges)))
+            ' The edit is discarded and nothing reaches the device.
+            Assert.Equal("224.0.1.129", f.txtPtpMulticast.Text)
+            Assert.Equal("192.168.0.8", f.txtStaticIp.Text)
+            Assert.False(f.btnConfirmChanges.Enabled)
+
+            Ui.Click(f.btnEditMode)
+            f.txtPtpPrio1.Text = "300"
+            Assert.Equal("There is an error in the input data.", MessageAfter(Sub() Ui.Click(f.btnConfirmChanges)))
+            Ui.Click(f.btnEditMode)
+            f.txtGateway.Text = "0.0.0.0"
+            Assert.Equal("There is an error in the input data:" & vbCrLf & "Network Configuration have an invalid parameter.", MessageAfter(Sub() Ui.Click(f.btnConfirmChanges)))
+            Assert.Equal(before, s.Neo.NeoConfig.aesModuleConfig)
+
+            ' Leaving the panel while editing asks first: Cancel stays, OK discards and leaves.
+            Ui.Click(f.btnEditMode)
+            Assert.StartsWith("AES Module is being edited.", MessageAfter(Sub() s.Open(Of Form)(s.Main.btnAesMonitor), "Cancel"))
+            Assert.Same(f, s.Panel)
+            Assert.StartsWith("AES Module is being edited.", MessageAfter(Sub() s.Open(Of Form)(s.Main.btnAesMonitor)))
+            Assert.IsType(Of formAesMonitor)(s.Panel)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LocalMonitorResetsTheModulesStatsAndTheModuleItself()
+        Using s As New AppSession(60134, ip:=IP)
+            Dim f As formAesModule = s.Open(Of formAesModule)(s.Main.btnAesModule)
+            Dim m As formAesLocalMonitor = f.SplitContainer1.Panel2.Controls.OfType(Of formAesLocalMonitor)().Single()
+            Dim status As Func(Of String) = Function() CStr(m.dgPtp.Rows(0).Cells(m.ColPtpStatus.Index).Value)
+            Dim outOfTime As Func(Of Long) = Function() CLng(m.dgRxSlots.Rows(0).Cells(m.colOutOfTime.Index).Value)
+            Ui.WaitUntil(Function() status() = "MASTER", 6000)
+            ' Before the clock locked, the slots' packets came out of time.
+            Assert.InRange(outOfTime(), 2000, 6000)
+            Assert.Equal("True", CStr(m.dgRxSlots.Rows(0).Cells(m.colLink.Index).Value))
+            Assert.Equal("", m.txtErrors.Text)
+
+            Ui.Click(m.btnResetStats)
+            Assert.Equal(0UI, s.Neo.NeoConfig.aesRuntimeInfo.rxSlots(0).playerOutOfTime)
+            Ui.WaitUntil(Function() outOfTime() = 0, 2000)
+
+            Ui.Click(m.btnHwReset)
+            Ui.WaitUntil(Function() status() <> "MASTER" AndAlso m.txtErrors.Text.Contains("ERROR_LINK_PTP"), 2000)
+            Ui.WaitUntil(Function() status() = "MASTER" AndAlso outOfTime() > 2000, 6000)
         End Using
     End Sub
 

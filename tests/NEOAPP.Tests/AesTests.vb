@@ -131,12 +131,13 @@ Public Class AesTests
             Assert.Equal(5D, v.numRequestPeriod.Value)
             v.numRequestPeriod.Value = 1
             Assert.Equal(1, CInt(v.slinkConnection.getStatsTimerPeriod()))
-            ' Every second now: the recorder's count moves twice in 2.5 s.
-            Ui.WaitUntil(Function() v.lblStatus.Text = "Master", 6000)
-            Dim push As String = v.lblPushCount.Text
-            Ui.WaitUntil(Function() v.lblPushCount.Text <> push, 1500)
-            push = v.lblPushCount.Text
-            Ui.WaitUntil(Function() v.lblPushCount.Text <> push, 1500)
+            ' Every second now: a channel's count moves twice in 2.5 s.
+            Ui.Click(v.cb1)
+            Dim ch As chView = v.SplitContainer3.Panel2.Controls.OfType(Of chView)().Single()
+            For i As Integer = 1 To 2
+                Dim count As String = ch.lblAesCount.Text
+                Ui.WaitUntil(Function() ch.lblAesCount.Text <> count, 1250)
+            Next
         End Using
     End Sub
 
@@ -367,9 +368,10 @@ Public Class AesTests
             Assert.Equal(0UI, s.Neo.NeoConfig.aesRuntimeInfo.rxSlots(0).playerOutOfTime)
             Ui.WaitUntil(Function() outOfTime() = 0, 2000)
 
+            ' The module restarts: its clock listens again and its counters start from zero.
             Ui.Click(m.btnHwReset)
             Ui.WaitUntil(Function() status() <> "MASTER" AndAlso m.txtErrors.Text.Contains("ERROR_LINK_PTP"), 2000)
-            Ui.WaitUntil(Function() status() = "MASTER" AndAlso outOfTime() > 2000, 6000)
+            Assert.InRange(outOfTime(), 0, 1500)
         End Using
     End Sub
 

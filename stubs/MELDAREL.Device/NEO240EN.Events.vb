@@ -106,6 +106,8 @@ Namespace MELDAREL.Device
             Friend eventsEditBackup() As Byte
             ''' <summary>Events launched by hand and still running: uiid and start on the device clock.</summary>
             Friend eventsLaunched As New Dictionary(Of UShort, Date)
+            ''' <summary>Reads the changed event tables back into the linked drivers (EventsChanged).</summary>
+            Friend eventsReadBack As Timer
         End Class
 
         ''' <summary>The factory tables: empty.</summary>
@@ -1023,21 +1025,24 @@ Namespace MELDAREL.Device
 
         ''' <summary>
         ''' The event tables changed on the device: ids, in_use and counts are set again and the
-        ''' device's eventInfo version goes up now; the driver reads the tables back a moment later,
-        ''' from another thread, as with the real device (OnDate(eventInfo) is False meanwhile, then
-        ''' data_On_Date is raised on every linked driver).
+        ''' device's eventInfo version goes up now; the driver reads the tables back a moment after the
+        ''' last change, from another thread, as with the real device (OnDate(eventInfo) is False
+        ''' meanwhile, then data_On_Date is raised on every linked driver).
         ''' </summary>
         Private Function EventsChanged() As Collection
             Recount(NeoConfig.events)
             Dim cfg As NEO_CONFIG = NeoConfig
             cfg.versions(NEO_DATA_VERSIONS.eventInfo) += 1S
             cfg.versions(NEO_DATA_VERSIONS.NEO_CFG_VERSION) += 1S
-            ThreadPool.QueueUserWorkItem(Sub(state)
-                                             Thread.Sleep(EVENTS_READ_BACK_MS)
-                                             For Each link As NEO240EN In cfg.links.ToArray()
-                                                 link.TakeVersions()
-                                             Next
-                                         End Sub)
+            ' One read-back, a moment after the last of several changes.
+            If cfg.eventsReadBack Is Nothing Then
+                cfg.eventsReadBack = New Timer(Sub(state)
+                                                   For Each link As NEO240EN In cfg.links.ToArray()
+                                                       link.TakeVersions()
+                                                   Next
+                                               End Sub, Nothing, Timeout.Infinite, Timeout.Infinite)
+            End If
+            cfg.eventsReadBack.Change(EVENTS_READ_BACK_MS, Timeout.Infinite)
             Return Result(NEO_RESULT.NEO_SUCCESS)
         End Function
 

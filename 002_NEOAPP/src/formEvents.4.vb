@@ -490,7 +490,8 @@ Partial Public Class formEvents
             If (lbActionsSequence.Items.Count > 1 And lbActionsSequence.SelectedIndex > 0) Then
                 Dim Index As Integer = lbActionsSequence.SelectedIndex - 1
                 lbActionsSequence.Items.Insert(Index, lbActionsSequence.SelectedItem)
-                lbActionsSequence.Items.RemoveAt(lbActionsSequence.SelectedIndex)
+                ' The original is now two places below the copy (Mono's selection does not follow the insert).
+                lbActionsSequence.Items.RemoveAt(Index + 2)
                 lbActionsSequence.SelectedIndex = Index
             Else
                 'do nothing

@@ -238,7 +238,6 @@ Public Class formETXCommTool
         ' Actualizamos los campos dinámicos
         If (addrs Is Nothing Or regVal Is Nothing) Then Exit Sub
         If addrs.Length <> regVal.Length Then Exit Sub
-        Automatico = True
         Dim i As Integer
         Dim j As Integer
 
@@ -250,6 +249,16 @@ Public Class formETXCommTool
         ReDim lastReadbackAddrs(addrs.Length - 1)
         Array.Copy(addrs, lastReadbackAddrs, addrs.Length)
 
+        ' The driver raises this on its own thread: the grid is written on the UI thread, so a
+        ' user's edit never meets Automatico raised here.
+        If InvokeRequired Then
+            Try
+                BeginInvoke(New Action(Of Byte(), Byte())(AddressOf registerValuesReceived), addrs, regVal)
+            Catch ex As InvalidOperationException
+            End Try
+            Exit Sub
+        End If
+        Automatico = True
         For i = 0 To addrs.Length - 1
             j = getRegisterTableIndex(addrs(i))
             If j >= 0 Then
@@ -483,6 +492,8 @@ nop:
             dgVLANTable.Rows(e.RowIndex).Cells(colVLAN.Index).Style.ForeColor = Color.Red
             dgVLANTable.Rows(e.RowIndex).Cells(colVLAN.Index).Style.SelectionForeColor = Color.Red
         End If
+        ' The port panels offer the edited id as a default VLAN.
+        UpdateVlanList()
         changesDone = True
         groupChanges.Enabled = True
         btnApply.Enabled = CheckValidConfigurationOnForm()

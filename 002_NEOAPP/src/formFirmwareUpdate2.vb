@@ -89,6 +89,9 @@ Public Class formFirmwareUpdate2
 
         Me.Location = parentLoc + New Size(220, 100)
         Me.BringToFront()
+        ' Again now the grid has its handle: Mono's grid makes its first row current when it gets
+        ' one, which loses the default version chosen in New.
+        PopulateFirmwareList()
 
         ' The reply comes back through evCommToolRegValReceived and sets micrelVer.
         neo.foGetETXCommReadRegisters(etxRegAddrs)

@@ -614,6 +614,7 @@ Namespace MELDAREL.Device
             Friend version(3) As Byte
         End Class
 
+        Private Const FW_FINISH_MS As Integer = 1000
         Private Shared ReadOnly FW_MAGIC() As Byte = Encoding.ASCII.GetBytes("NEOFWIMG")
 
         Private Shared Function Crc32(ByVal data() As Byte, ByVal count As Integer) As UInteger
@@ -776,6 +777,9 @@ Namespace MELDAREL.Device
             AppendLog(LOG_ERR, LOG_CODES.FW_UPDATE, name & " (" & VersionText(v) & ")")
             Changed(NEO_DATA_VERSIONS.deviceInfo)
             RaiseEvent firmware_update_result(True)
+            ' The device takes a while to finish the update before it restarts or asks to be unplugged.
+            Threading.Thread.Sleep(FW_FINISH_MS)
+            If Not _connected Then Return
             If Not NeoConfig.deviceInfo.isNeoPlus AndAlso (img.kind = FW_KINDS.FRONTAL OrElse img.kind = FW_KINDS.BUNDLE) Then
                 RaiseEvent unplug_to_finish_fw_update()
             Else

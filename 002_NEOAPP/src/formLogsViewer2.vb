@@ -133,7 +133,8 @@ Public Class formLogsViewer2
         dlg.Filter = "Log files (*.txt)|*.txt|All files (*.*)|*.*"
         dlg.FilterIndex = 1
 
-        If dgViewer.Rows.Count < 1 Then GoTo SALIR
+        ' An undecodable file leaves only its "<file error>" row: nothing to save.
+        If dgViewer.Rows.Count < 1 OrElse entries Is Nothing Then GoTo SALIR
 
         If dlg.ShowDialog() = DialogResult.OK Then
             ' These are the same codes loadNewLogEntries maps from (11 FLT, 22 EMG, 33 DIS, 44

@@ -386,6 +386,7 @@ Public Class FirmwareFilesTests
             Assert.StartsWith("AES Module firmware update: ", confirm())
             Assert.Equal("Info: Firmware update received OK", AwaitBox("OK"))
             Assert.Equal("v01.00.03.02", s.Neo.NeoConfig.deviceInfo.mipaudInfo.fwVer)
+            Ui.WaitUntil(Function() Not f.getFirmwareUpdateRunning())
             IO.File.Delete(other)
         End Using
     End Sub
@@ -465,22 +466,26 @@ Public Class FirmwareFilesTests
             Ui.Click(f.btnReadNEOcBackup)
             Assert.Equal("There is no backup NEOc project on internal memory", f.labelInfo.Text)
 
-            ' Images the device can't take: garbage, a NEO series image, another model's (not sent when not confirmed).
+            ' Images the device can't take: garbage, a NEO series image; another model's, which the
+            ' expert may send anyway, and the device refuses.
             Dim file As String = Path.Combine(Path.GetTempPath(), "a13 image.bin")
             Dim images As New Dictionary(Of Byte(), String) From {
                 {New Byte() {1, 2, 3, 4, 5, 6, 7, 8}, "Invalid firmware file: "},
                 {NEOAPP.My.Resources.ResourcesFW.neo_update_bundle_v02_42_01_42, "Firmware not compatible: "},
                 {NEOAPP.My.Resources.ResourcesFWPlus.etx_NEO8060plus_v03_06_01_06_update, "Model Missmatch: "}}
+            Dim last As String = Nothing
             For Each image As KeyValuePair(Of Byte(), String) In images
                 IO.File.WriteAllBytes(file, image.Key)
                 Ui.AnswerNextDialog("Open", file)
-                Dim box As Func(Of String) = MessageBoxes.Answer(If(image.Value.StartsWith("Model"), "Cancel", "OK"))
+                Dim box As Func(Of String) = MessageBoxes.Answer("OK")
                 Ui.Click(f.btnSendFwFile)
                 Ui.WaitUntil(Function() box() IsNot Nothing)
                 Assert.StartsWith(image.Value, box())
-                Ui.Pump(300)
-                Assert.Equal("Update From Local File", f.btnSendFwFile.Text)
+                last = box()
             Next
+            Assert.EndsWith("Continue anyway?", last)
+            Assert.Equal("Error: Firmware update error occurred", AwaitBox("OK"))
+            Ui.WaitUntil(Function() Not f.getFirmwareUpdateRunning())
             Assert.Equal("v03.06.06.01", s.Neo.NeoConfig.deviceInfo.ap_ver)
             IO.File.Delete(file)
         End Using
@@ -514,6 +519,159 @@ Public Class FirmwareFilesTests
             Assert.Equal("Info: Firmware update received OK", AwaitBox("OK"))
             Assert.StartsWith("Info: File sent succesfully. Please, wait 30 seconds and then disconnect", AwaitBox("OK"))
             Assert.Equal("v02.42.42.01", s.Neo.NeoConfig.deviceInfo.ap_ver)
+            Assert.False(f.getFirmwareUpdateRunning())
+        End Using
+    End Sub
+
+End Class
+
+''' <summary>
+''' The logs screen (MainForm's btnLogs, one instance kept): the device's logs read, saved and
+''' cleared, log files dropped on the grid, pages, the live errors tab.
+''' </summary>
+Public Class LogsViewerTests
+
+    Private Const IP As String = "127.0.0.13"
+
+    ''' <summary>Answers the next log dialog (formLogViewer): picks the log with this tag and presses the button.</summary>
+    Private Shared Sub ChooseLog(ByVal tag As String, ByVal buttonText As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim dlg As formLogViewer = Application.OpenForms.OfType(Of formLogViewer)().FirstOrDefault(Function(d) d.Modal)
+                               If dlg Is Nothing Then Return
+                               t.Stop()
+                               dlg.comboLog.SelectedIndex = dlg.comboLog.Items.Cast(Of String)().ToList().FindIndex(Function(i) i.StartsWith(tag))
+                               Assert.Equal(buttonText, dlg.btnOk.Text)
+                               dlg.btnOk.PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Shared Sub Read(ByVal f As formLogsViewer2, ByVal tag As String)
+        ChooseLog(tag, "Read")
+        Ui.Click(f.btnReadErrorLog)
+    End Sub
+
+    Private Shared Function Texts(ByVal f As formLogsViewer2) As String()
+        Return f.dgViewer.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(f.colDescription.Index).Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ReadsSavesAndClearsTheDeviceLogs()
+        Using s As New AppSession(61330, ip:=IP)
+            ' The device logs a fault going on and off.
+            s.Neo.foSetForcedFailureOnAmplifier(1, True)
+            s.Neo.foSetForcedFailureOnAmplifier(1, False)
+            Dim f As formLogsViewer2 = s.Open(Of formLogsViewer2)(s.Main.btnLogs)
+            Read(f, "FLT")
+            Assert.Equal({"Fault deactivated", "Fault activated"}, Texts(f))
+            Assert.Equal("002", CStr(f.dgViewer.Rows(0).Cells(f.colId.Index).Value))
+            Assert.Equal("Showing log: FLT       Total entries: 2", f.lblShowingLog.Text)
+
+            Dim file As String = Path.Combine(Path.GetTempPath(), "a13 log.txt")
+            If IO.File.Exists(file) Then IO.File.Delete(file)
+            Ui.AnswerNextDialog("Save", file)
+            Assert.Equal("Info: Log has been successfully written to file.", ClickAnswering(f.btnSaveErrorLog, "OK"))
+            Dim saved As String = IO.File.ReadAllText(file)
+            Assert.Contains("Log: FLT (faults)", saved)
+            Assert.Contains("Device: NEO8060plus", saved)
+            Assert.Matches("#002 -> .+ -> Fault deactivated\r\n#001 -> .+ -> Fault activated", saved)
+            IO.File.Delete(file)
+
+            ' Cleared: the log starts again empty, and the system events log tells it.
+            Dim confirm As Func(Of String) = MessageBoxes.Answer("OK")
+            ChooseLog("FLT", "Clear")
+            Ui.Click(f.btnClearErrorLog)
+            Assert.StartsWith("Clear log: The device's FLT - Faults log will be cleared.", confirm())
+            Read(f, "FLT")
+            Assert.Equal({"<log is empty>"}, Texts(f))
+            Read(f, "ERR")
+            Assert.Equal("Log FLT (faults) cleared", Texts(f)(0))
+            Assert.Contains("Settings changed: SUPERVISION", Texts(f))
+        End Using
+    End Sub
+
+    Private Shared Sub Drop(ByVal f As formLogsViewer2, ByVal file As String)
+        Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
+        GetType(Control).GetMethod("OnDragEnter", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.dgViewer, New Object() {e})
+        Assert.Equal(DragDropEffects.Copy, e.Effect)
+        GetType(Control).GetMethod("OnDragDrop", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.dgViewer, New Object() {e})
+    End Sub
+
+    <Fact>
+    Public Sub PagesLongLogsAndDecodesDroppedLogFiles()
+        Using s As New AppSession(61331, ip:=IP)
+            For i As Integer = 1 To 260
+                s.Neo.foSetForcedFailureOnAmplifier(1, True)
+                s.Neo.foSetForcedFailureOnAmplifier(1, False)
+            Next
+            Dim f As formLogsViewer2 = s.Open(Of formLogsViewer2)(s.Main.btnLogs)
+            Read(f, "FLT")
+            ' 520 entries: two pages, the newest shown first.
+            Assert.True(f.comboLogPagination.Visible)
+            Assert.Equal({"Show entries from 1 to 500", "Show entries from 501 to 520"}, f.comboLogPagination.Items.Cast(Of String)().ToArray())
+            Assert.Equal(20, f.dgViewer.RowCount)
+            Assert.Equal("520", CStr(f.dgViewer.Rows(0).Cells(f.colId.Index).Value))
+            f.comboLogPagination.SelectedIndex = 0
+            Assert.Equal(500, f.dgViewer.RowCount)
+            Assert.Equal("500", CStr(f.dgViewer.Rows(0).Cells(f.colId.Index).Value))
+
+            ' The same log as a file dropped on the grid; a connections log by its name.
+            Read(f, "CON")
+            Dim work As String = s.Neo.NEOLDAWorkingPath
+            Dim flt As String = Path.Combine(Path.GetTempPath(), "a13 faults.log")
+            Dim con As String = Path.Combine(Path.GetTempPath(), "a13 LogCon copy.bin")
+            IO.File.Copy(Path.Combine(work, "LOGFLT.LOG"), flt, True)
+            IO.File.Copy(Path.Combine(work, "LOGCON.LOG"), con, True)
+            Drop(f, flt)
+            Assert.Equal("Showing log: FLT       Total entries: 520", f.lblShowingLog.Text)
+            Assert.Equal("Fault deactivated", Texts(f)(0))
+            Drop(f, con)
+            Assert.StartsWith("Connection from NEOAPP", Texts(f).Last())
+
+            ' A file that is no log: the grid says so, and there is nothing to save.
+            Dim bad As String = Path.Combine(Path.GetTempPath(), "a13 bad.bkp")
+            IO.File.WriteAllBytes(bad, New Byte() {1, 2, 3})
+            Drop(f, bad)
+            Assert.Equal({"<file error>"}, Texts(f))
+            Assert.False(f.comboLogPagination.Visible)
+            Dim opened As Boolean = False
+            Dim t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   Dim dlg As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(d) d.Modal)
+                                   If dlg Is Nothing Then Return
+                                   opened = True
+                                   Ui.AllControls(dlg).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Cancel").PerformClick()
+                               End Sub
+            t.Start()
+            Ui.Click(f.btnSaveErrorLog)
+            Ui.Pump(200)
+            t.Stop()
+            Assert.False(opened)
+            For Each file As String In {flt, con, bad}
+                IO.File.Delete(file)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LiveErrorsTabFollowsTheDeviceAndTheMainWindowOpensIt()
+        Using s As New AppSession(61332, ip:=IP)
+            ' The device in fault: the main window counts a live error; a click on it opens the live tab.
+            s.Neo.foSetForcedFailureOnAmplifier(3, True)
+            Ui.WaitUntil(Function() s.Main.lblLocalErrors.Text = "Live Errors: 1", 8000)
+            Ui.Click(s.Main.lblLocalErrors)
+            Dim f As formLogsViewer2 = CType(s.Panel, formLogsViewer2)
+            Assert.Same(f.TabPage2, f.TabControl1.SelectedTab)
+            Ui.WaitUntil(Function() f.listBoxErrors.Items.Contains("Fault active"))
+            Assert.Equal(1, f.listBoxErrors.Items.Count)
+
+            ' Kept while another screen is shown: the same screen comes back and still follows the device.
+            s.Open(Of Form)(s.Main.btnSystem)
+            Assert.False(f.IsDisposed)
+            Assert.Same(f, s.Open(Of formLogsViewer2)(s.Main.btnLogs))
+            s.Neo.foSetForcedFailureOnAmplifier(3, False)
+            Ui.WaitUntil(Function() f.listBoxErrors.Items.Count = 0)
         End Using
     End Sub
 

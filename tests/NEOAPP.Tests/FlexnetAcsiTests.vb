@@ -396,6 +396,12 @@ Public Class AcsiNetTests
         Return b.dgDevices.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CStr(r.Cells(b.colAcsiAddr.Index).Value) = addr.ToString())
     End Function
 
+    ''' <summary>The context menus shown now (Mono keeps every tool strip in ToolStripManager).</summary>
+    Private Shared Function OpenMenus() As List(Of ContextMenuStrip)
+        Dim strips As List(Of WeakReference) = CType(GetType(ToolStripManager).GetField("toolstrips", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing), List(Of WeakReference))
+        Return strips.Select(Function(w) w.Target).OfType(Of ContextMenuStrip)().Where(Function(m) m.Visible).ToList()
+    End Function
+
     ''' <summary>A device-side value the driver keeps to itself (what the device was told to do).</summary>
     Private Shared Function DeviceField(ByVal neo As NEO240EN, ByVal name As String) As Object
         Return GetType(NEO240EN.NEO_CONFIG).GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(neo.NeoConfig)
@@ -574,9 +580,21 @@ Public Class AcsiNetTests
             Ui.WaitUntil(Function() f.acsinetAddrBtn.Enabled)
             Dim rows As List(Of String()) = Nothing
             Dim title As String = Nothing
+            Dim clips As New List(Of String)
             OnNextModal(Of formAcsinetAddr)(Sub(d)
                                                 title = d.dataGridTitleLabel.Text
                                                 rows = d.dataGridViewAddr.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Cells(r)).ToList()
+                                                ' Right-click opens the menu; its Copy item copies the selected address.
+                                                Clipboard.SetText("before")
+                                                d.dataGridViewAddr.ClearSelection()
+                                                d.dataGridViewAddr.Rows(2).Cells(1).Selected = True
+                                                Invoke(d.dataGridViewAddr, "OnMouseClick", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+                                                clips.Add(Clipboard.GetText())
+                                                Dim menu As ContextMenuStrip = OpenMenus().Last()
+                                                clips.Add(menu.Items(0).Text)
+                                                menu.Items(0).PerformClick()
+                                                menu.Close()
+                                                clips.Add(Clipboard.GetText())
                                                 d.Close()
                                             End Sub)
             Ui.Click(f.acsinetAddrBtn)
@@ -584,6 +602,7 @@ Public Class AcsiNetTests
             Assert.Equal(17, rows.Count)
             Assert.Equal({"Control", "239.192.7.0"}, rows(0))
             Assert.Equal({"Audio Stream 16", "239.192.7.16"}, rows(16))
+            Assert.Equal({"before", "Copy", "239.192.7.2"}, clips)
         End Using
     End Sub
 
@@ -756,6 +775,24 @@ Public Class AcsiNetTests
             Ui.AnswerNextDialog("OK")
             RowMenu(b, 9, "Send firmware update")
             Ui.WaitUntil(Function() CStr(BusRow(b, 9).Cells(b.colMicStatus.Index).Value).StartsWith("Updating to 4.00"))
+        End Using
+    End Sub
+
+    ''' <summary>formAcsiCustomUpdate is built but opened by nothing: it hands back the typed file name, or none on Back.</summary>
+    <Fact>
+    Public Sub CustomUpdateFormGivesTheTypedFileName()
+        Using f As New formAcsiCustomUpdate(Nothing, Point.Empty)
+            f.Show()
+            f.txtBoxFilename.Text = "mic.bin"
+            Ui.Click(f.buttonSend)
+            Assert.Equal("mic.bin", f.filename)
+        End Using
+        Using f As New formAcsiCustomUpdate(Nothing, Point.Empty)
+            f.Show()
+            f.txtBoxFilename.Text = "mic.bin"
+            Ui.Click(f.btnBack)
+            Assert.Null(f.filename)
+            Assert.False(f.Visible)
         End Using
     End Sub
 

@@ -48,6 +48,8 @@ Public Class formAddAesStream
 
         'Form already loaded
         Iniciado = True
+        ' The designer's stream address text stands for another stream: show the selected one's.
+        If Not CobranetMode Then numStreamId_ValueChanged(numStreamId, EventArgs.Empty)
 
     End Sub
 

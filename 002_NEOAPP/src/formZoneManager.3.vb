@@ -716,6 +716,9 @@ Partial Public Class formZoneManager
 
         ' When no non-backup row is checked, out_channels is empty and is sent as an empty array.
         neo.foSetZoneComposition(zone_number, out_channels)
+        ' Nothing left to confirm: the builder shows the device's assignation again on the next refresh.
+        btnConfirmAssignation.Enabled = False
+        btnUndoChanges.Enabled = False
 
         dgOutputsBuilder.ClearSelection()
 

@@ -296,6 +296,11 @@ L0:
         btnExportGroupsConf.Enabled = enable
         btnImportGroupsConf.Enabled = enable
         dgGroups.ReadOnly = Not enable
+        ' The designer's column flags were set while the grid was read-only, so they follow the grid
+        ' (Mono keeps them otherwise).
+        For Each col As DataGridViewColumn In dgGroups.Columns
+            col.ReadOnly = Not enable
+        Next
         labelEditMode.Visible = enable
 
         'Update contents of groups editor
@@ -840,7 +845,11 @@ L0:
                 If Not NEO240EN.fbDecodeGroupsConfiguration(File.ReadAllBytes(openDialog.FileName), groups) Then
                     AddMessage("Could not load configuration. Invalid file format?", Color.Red)
                 Else
+                    ' Rows are written whole before they are checked (Mono raises CellValueChanged for
+                    ' each cell of a row being added).
+                    Automatico = True
                     WriteGroupsToForm(groups)
+                    Automatico = False
                     ' This recomputes recursivity levels and the warning label for the imported
                     ' rows.
                     validateGroupsConfigOnForm()

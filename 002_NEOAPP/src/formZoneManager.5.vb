@@ -182,6 +182,8 @@ Partial Public Class formZoneManager
                 dgCobranetSources.Rows(i).SetValues(cn_source.id, cn_source.cn_bundle, cn_source.cn_channel, preLinked, name, details)
             Next
             labelCnSourcesCount.Text = "Count = " & count.ToString
+            ' Disabled in the designer: there is something to remove once the device has a network source.
+            btnClearCobranetSource.Enabled = (count > 0)
 
             ' Tx: combo index 0 = disabled, 1 = enabled dynamic, 2 = enabled always; a checked
             ' source box is a source sent (not in disabledSources).

@@ -750,12 +750,12 @@ Namespace MELDAREL.Device
         Public Function foSaveZoneManagerValues() As Collection
             Dim r As Collection = Checked(True)
             If r("state") <> NEO_RESULT.NEO_SUCCESS Then Return r
-            With NeoConfig.zm
-                NeoConfig.zmSaved = New sNEO240EN_ZONE_MANAGER With {
-                    .sources = CType(.sources.Clone(), sNEO240EN_ZM_SOURCE()), .outputs = CType(.outputs.Clone(), sNEO240EN_ZM_OUTPUT()),
-                    .zones = CType(.zones.Clone(), sNEO240EN_ZM_ZONE()), .groups = CType(.groups.Clone(), stGROUP_CONFIG()),
-                    .sources_cn = CType(.sources_cn.Clone(), sT_SOURCE_CN_STATUS()), .cnBroadcast = .cnBroadcast}
-            End With
+            ' Inside the initializer "." is the new value, so the current one is named.
+            Dim zm As sNEO240EN_ZONE_MANAGER = NeoConfig.zm
+            NeoConfig.zmSaved = New sNEO240EN_ZONE_MANAGER With {
+                .sources = CType(zm.sources.Clone(), sNEO240EN_ZM_SOURCE()), .outputs = CType(zm.outputs.Clone(), sNEO240EN_ZM_OUTPUT()),
+                .zones = CType(zm.zones.Clone(), sNEO240EN_ZM_ZONE()), .groups = CType(zm.groups.Clone(), stGROUP_CONFIG()),
+                .sources_cn = CType(zm.sources_cn.Clone(), sT_SOURCE_CN_STATUS()), .cnBroadcast = zm.cnBroadcast}
             Return r
         End Function
 
@@ -775,7 +775,8 @@ Namespace MELDAREL.Device
             If r("state") <> NEO_RESULT.NEO_SUCCESS Then Return r
             NeoConfig.zm.sources(s).gain = gain
             ZoneManagerChanged()
-            NotifySources(New UShort() {source})
+            ' The Sime listeners know the local sources only (network sources come after them).
+            If source <= LOCAL_SOURCES Then NotifySources(New UShort() {source})
             Return r
         End Function
 
@@ -795,7 +796,7 @@ Namespace MELDAREL.Device
             If r("state") <> NEO_RESULT.NEO_SUCCESS Then Return r
             NeoConfig.zm.sources(s).mute = mute
             ZoneManagerChanged()
-            NotifySources(New UShort() {source})
+            If source <= LOCAL_SOURCES Then NotifySources(New UShort() {source})
             Return r
         End Function
 

@@ -176,14 +176,38 @@ Public Class GpioTests
     End Sub
 
     <Fact>
-    Public Sub BackClosesTheScreenAndItsTimer()
-        Using s As New AppSession(60909, ip:=Ip)
+    Public Sub OnAFourChannelExtensionTheGpioPortAndChannels5To8AreHidden()
+        Using s As New AppSession(60910, ip:=Ip, deviceOptions:={"--master", "0", "--model-code", "12"})
             Dim f As formGPIO = s.Open(Of formGPIO)(s.Main.btnGPIO)
-            Assert.False(f.btnBack.Visible)
-            Ui.Click(f.btnBack)
-            Ui.Pump(300)
-            Assert.True(f.IsDisposed)
-            Assert.False(f.TimerRefresco.Enabled)
+            ' The fire panel inputs move up into the GPIO port's place, once, not on every redraw.
+            Ui.WaitUntil(Function() Not f.GroupBoxGPIO.Visible AndAlso Math.Abs(f.GroupCIE.Top - f.GroupBoxGPIO.Top) <= 2)
+            Assert.False(f.panelOv5to8.Visible)
+            Assert.False(f.cieStatus_Z5.Visible)
+            Assert.True(f.cieStatus_Z4.Visible)
+            Dim top As Integer = f.GroupCIE.Top
+            Ui.Pump(2000)
+            Assert.Equal(top, f.GroupCIE.Top)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BackIsForTheScreensOutsideTheMainWindowAndClosesThem()
+        Using s As New AppSession(60909, ip:=Ip)
+            Dim panel As formGPIO = s.Open(Of formGPIO)(s.Main.btnGPIO)
+            Assert.False(panel.btnBack.Visible)
+            Dim gpio As New formGPIO(s.Neo, Point.Empty)
+            Dim zm As New formZoneManager(s.Neo, Point.Empty)
+            Dim zmEx As New formZoneManagerEx(s.Neo, Point.Empty)
+            For Each back As KeyValuePair(Of Form, Button) In New Dictionary(Of Form, Button) From {{gpio, gpio.btnBack}, {zm, zm.btnBack}, {zmEx, zmEx.btnBack}}
+                back.Key.Show()
+                Ui.Pump(300)
+                Assert.True(back.Value.Visible, back.Key.Name)
+                Ui.Click(back.Value)
+                Ui.Pump(100)
+                Assert.True(back.Key.IsDisposed, back.Key.Name)
+            Next
+            Assert.False(gpio.TimerRefresco.Enabled)
+            Assert.False(zm.Timer1.Enabled)
         End Using
     End Sub
 End Class
@@ -274,7 +298,7 @@ Public Class ZoneManagerTests
     End Sub
 
     <Fact>
-    Public Sub OutputsGridSetsVolumesFlagsNameAndVaGains()
+    Public Sub OutputsGridSetsVolumesFlagsAndName()
         Using s As New AppSession(60912, ip:=Ip)
             Dim f As formZoneManager = s.Open(Of formZoneManager)(s.Main.btnZoneManager)
             f.TabControlMain.SelectedTab = f.TabPageOutputs
@@ -305,18 +329,12 @@ Public Class ZoneManagerTests
             End With
             Ui.WaitUntil(Function() Cell(dg, f.colOutputMute.Index, 0) = "True" AndAlso Cell(dg, f.colOutputEq.Index, 1) = "True")
             Assert.Equal("Hall", Cell(dg, f.colOutputName.Index, 4))
-
-            ' The VA gain buttons: enable all, clone PA to VA, disable all.
-            Ui.Click(f.btnEnableAllVaVolumes)
-            Assert.All(s.Neo.NeoConfig.zm.zones, Sub(z) Assert.True(z.gainVaEnable))
-            Ui.Click(f.btnClonePa2Va)
-            Assert.Equal(-10, CInt(s.Neo.NeoConfig.zm.zones(2).gainVA))
-            Ui.Click(f.btnDisableAllVaVolumes)
-            Assert.All(s.Neo.NeoConfig.zm.sources, Sub(x) Assert.False(x.gainVaEnable))
+            ' Outputs have no VA gain: the VA buttons show on the sources and zones tabs only.
+            Assert.False(f.btnEnableAllVaVolumes.Visible)
         End Using
     End Sub
     <Fact>
-    Public Sub ZonesGridSetsRouteVolumesNameMuteAndDisarm()
+    Public Sub ZonesGridSetsRouteVolumesNameMuteDisarmAndAllVaGains()
         Using s As New AppSession(60913, ip:=Ip)
             Dim f As formZoneManager = s.Open(Of formZoneManager)(s.Main.btnZoneManager)
             Dim dg As DataGridView = f.dgZones
@@ -350,6 +368,17 @@ Public Class ZoneManagerTests
             Assert.Equal(12, CInt(s.Neo.NeoConfig.zm.zones(1).route))
             Assert.Equal(-40, CInt(s.Neo.NeoConfig.zm.zones(1).gain))
             Ui.WaitUntil(Function() Cell(dg, f.colZoneSource.Index, 1) = "12" AndAlso Cell(dg, f.colZoneGain.Index, 1) = "-40")
+
+            ' The VA gain buttons: enable all, clone PA to VA (where enabled), disable all.
+            Assert.True(f.btnEnableAllVaVolumes.Visible)
+            Ui.Click(f.btnEnableAllVaVolumes)
+            Assert.All(s.Neo.NeoConfig.zm.zones, Sub(z) Assert.True(z.gainVaEnable))
+            Ui.Click(f.btnClonePa2Va)
+            Assert.Equal(-40, CInt(s.Neo.NeoConfig.zm.zones(1).gainVA))
+            Ui.WaitUntil(Function() Cell(dg, f.colZoneGainVA.Index, 1) = "-40" AndAlso Cell(dg, f.colZoneGainVaEn.Index, 5) = "True")
+            Ui.Click(f.btnDisableAllVaVolumes)
+            Assert.All(s.Neo.NeoConfig.zm.sources, Sub(x) Assert.False(x.gainVaEnable))
+            Ui.WaitUntil(Function() Cell(dg, f.colZoneGainVaEn.Index, 5) = "False")
         End Using
     End Sub
 
@@ -779,6 +808,28 @@ Public Class ZoneManagerTests
             Assert.True(s.Neo.NeoConfig.zm.sources(9).mute)
             Assert.Equal(11, CInt(s.Neo.NeoConfig.zm.sources(9).id))
             Ui.WaitUntil(Function() Cell(f.dgSources, f.colSourceGain.Index, 14) = "-8")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OnACobranetDeviceSourcesComeFromBundles()
+        Using s As New AppSession(60925, ip:=Ip, deviceOptions:={"--plus", "0"})
+            Dim f As formZoneManager = s.Open(Of formZoneManager)(s.Main.btnZoneManager)
+            f.TabControlMain.SelectedTab = f.TabPageCobranet
+            Ui.WaitUntil(Function() f.dgCobranetSources.Rows.Count = 8)
+            Assert.Equal("Cobranet Audio", f.TabPageCobranet.Text)
+            Assert.False(f.colPreLink.Visible)
+            Dim dialog As String = Nothing
+            AnswerAddStream(Sub(d)
+                                dialog = d.Text & "|" & d.PanelModeSelection.Visible & "|" & d.LabelStreamID.Text & "|" & d.LabelStreamIP.Text
+                                d.numStreamId.Value = 1000
+                                d.numChannel.Value = 8
+                            End Sub)
+            Ui.Click(f.btnAddCobranetSource)
+            Assert.Equal("Add new Cobranet source|False|Bundle|", dialog)
+            Assert.Equal(1000, CInt(s.Neo.NeoConfig.zm.sources_cn.Last().cn_bundle))
+            Ui.WaitUntil(Function() f.dgCobranetSources.Rows.Count = 9)
+            Assert.Equal("1000", Cell(f.dgCobranetSources, f.colBundle.Index, 8))
         End Using
     End Sub
 

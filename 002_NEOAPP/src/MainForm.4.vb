@@ -439,6 +439,8 @@ Partial Public Class MainForm
                         ' and the device info for the new connection.
                         reconnectStep = MainForm.ReconnectSteps.RECONNECT_STEP_IDLE
                         needToUpdatePanel = True
+                        ' As after a connect, the check is new for the new link, so its end enables the side buttons again.
+                        fwCompatibilityCheckDone = False
 
                     Case Else
                         reconnectStep += 1

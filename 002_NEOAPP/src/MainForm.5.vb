@@ -368,9 +368,9 @@ Partial Public Class MainForm
     Private Sub ProcessUdpPassword()
 
         If (Me.UserPasswordIsProccessing = False) Then
-            ' Values below 9999 count as a known password and are resent without asking. 65535
-            ' marks it unknown. D4 zero-pads, e.g. 42 is sent as "0042".
-            If (Me.UdpAccessPassword < 9999) Then
+            ' Values up to 9999 (passwords are 0000 to 9999) count as a known password and are resent
+            ' without asking. 65535 marks it unknown. D4 zero-pads, e.g. 42 is sent as "0042".
+            If (Me.UdpAccessPassword <= 9999) Then
                 'Password and state already known, verificar
                 neo.foSetUserUdpPassAccess(Me.UdpAccessPassword.ToString("D4"), False)
             Else

@@ -113,6 +113,11 @@ Namespace MELDAREL.Device
                 (number = NeoConfig.deviceInfo.passL2 OrElse number = NeoConfig.deviceInfo.passL3)
             udpPassGranted = valid
             udpPassRequested = Not valid
+            ' The device's client list shows the level the password opened for this link.
+            If valid AndAlso NeoConfig.deviceInfo.enableUdpPassAccess Then
+                clientLevel = If(number = NeoConfig.deviceInfo.passL3, CByte(3), CByte(2))
+                Changed(NEO_DATA_VERSIONS.REMOTE_APPS)
+            End If
             PostDeviceAnswer(Sub() RaiseEvent evUdpPassAccessValid(valid))
             If waitAnswer Then Return Result(NEO_RESULT.NEO_SUCCESS, "valid", valid)
             Return Result(NEO_RESULT.NEO_SUCCESS)

@@ -83,6 +83,14 @@ Public Class MainWindowTests
         Return d
     End Function
 
+    ''' <summary>The access level the device's client list gives this link.</summary>
+    Private Shared Function ClientLevel(ByVal neo As NEO240EN) As Integer
+        neo.foGetRemoteAppStatus()
+        With neo.NeoConfig.remoteAppInfo
+            Return .udpClients(.localIndex).levelAccess
+        End With
+    End Function
+
     Private Shared Function DeviceTimeError(ByVal d As NEO240EN) As Double
         Dim t As Date
         d.foGetDeviceTime(t, 1000)
@@ -269,6 +277,164 @@ Public Class MainWindowTests
             Assert.Contains("Date-time mismatch", seen)
             Assert.True(DeviceTimeError(d) < 5)
             d.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UdpPasswordIsAskedCheckedResentAfterARestartAndExitDisconnects()
+        Using s As New AppSession(60510, connect:=False, ip:=IP)
+            Dim m As MainForm = s.Main
+            Dim d As NEO240EN = OtherClient(s)
+            d.foSetPassL2("9999", False)
+            d.foSetPassUDPEnable(True)
+            Dim refused As Boolean = False
+            OnNext(Of formUdpPassAccess)(Sub(f)
+                                             f.txtPass.Text = "1111"
+                                             f.btnSend.PerformClick()
+                                             WhenTrue(Function() f.lblPassState.Text = "Invalid Password!", Sub() refused = True)
+                                             WhenTrue(Function() refused AndAlso f.txtPass.Enabled, Sub()
+                                                                                                     f.txtPass.Text = "9999"
+                                                                                                     f.btnSend.PerformClick()
+                                                                                                 End Sub)
+                                         End Sub)
+            m.textIP.Text = IP & ":60510"
+            Ui.Click(m.btnConnect)
+            Ui.WaitUntil(Function() CUShort(Field(m, "UdpAccessPassword")) = 9999US, 20000)
+            Ui.WaitUntil(Function() Not Application.OpenForms.OfType(Of formUdpPassAccess)().Any())
+            Assert.True(refused)
+            Assert.True(m.btnSystem.Enabled)
+            Assert.Equal(2, ClientLevel(s.Neo))
+
+            ' After a restart the device asks the new link again: the accepted password answers, no dialog.
+            Dim asked As Boolean = False
+            OnNext(Of formUdpPassAccess)(Sub(f)
+                                             asked = True
+                                             f.btnExit.PerformClick()
+                                         End Sub, ms:=8000)
+            Dim old As NEO240EN = s.Neo
+            ClickMenu(m.NEOToolStripMenuItem)
+            Ui.WaitUntil(Function() s.Neo IsNot Nothing AndAlso s.Neo IsNot old AndAlso m.btnSystem.Enabled, 15000)
+            Ui.WaitUntil(Function() ClientLevel(s.Neo) = 2)
+            Assert.False(asked)
+
+            ' Disconnecting forgets it; on the next link EXIT leaves the device.
+            Ui.Click(m.btnConnect)
+            Assert.Equal(65535US, CUShort(Field(m, "UdpAccessPassword")))
+            OnNext(Of formUdpPassAccess)(Sub(f) f.btnExit.PerformClick())
+            Ui.Click(m.btnConnect)
+            Ui.WaitUntil(Function() m.btnConnect.Text = "Connect" AndAlso s.Neo Is Nothing, 10000)
+            d.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RestartsReconnectAndTheDeviceOrdersReachTheDevice()
+        Using s As New AppSession(60511, ip:=IP)
+            Dim m As MainForm = s.Main
+            Dim cfg As NEO240EN.NEO_CONFIG = s.Neo.NeoConfig
+            Dim old As NEO240EN = s.Neo
+            ClickMenu(m.NEOToolStripMenuItem)
+            Assert.True(cfg.lastNeoRestart > Date.Now.AddSeconds(-5))
+            Assert.Equal("Restarting", m.labelConnected.Text)
+            Assert.False(old.Connected)
+            Ui.WaitUntil(Function() m.lblGlobalInfo.Text = "Device reset occured")
+            Ui.WaitUntil(Function() s.Neo IsNot Nothing AndAlso s.Neo IsNot old AndAlso s.Neo.Connected, 10000)
+            Ui.WaitUntil(Function() m.btnSystem.Enabled AndAlso m.labelConnected.Text = "Ready")
+
+            ' The front panel restarts alone: the link stays.
+            Dim neo As NEO240EN = s.Neo
+            ClickMenu(m.FrontalToolStripMenuItem)
+            Assert.True(cfg.lastFrontRestart > Date.Now.AddSeconds(-5))
+            Assert.Equal("Reset Command Sent To Frontal", m.lblGlobalInfo.Text)
+            Ui.Pump(600)
+            Assert.Same(neo, s.Neo)
+            Assert.True(neo.Connected)
+
+            ClickMenu(m.ScreenCalibrationToolStripMenuItem)
+            Assert.True(cfg.screenCalibrationPending)
+
+            ' EMG debug keeps every action allowed during EMG while enabled.
+            ClickMenu(m.EnableToolStripMenuItem)
+            Ui.WaitUntil(Function() cfg.emgAllActionsUntil > Date.Now)
+            ClickMenu(m.DisableToolStripMenuItem)
+            Ui.Pump(600)
+            Dim last As Date = cfg.emgAllActionsUntil
+            Ui.Pump(1100)
+            Assert.Equal(last, cfg.emgAllActionsUntil)
+
+            ' The network board's restart drops the link too and starts the reconnect.
+            ClickMenu(m.ETXToolStripMenuItem)
+            Assert.True(cfg.lastEtxRestart > Date.Now.AddSeconds(-5))
+            Assert.Equal("Restarting", m.labelConnected.Text)
+            Assert.False(neo.Connected)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnExtensionShowsItsMasterAndUnlinksFromIt()
+        Using s As New AppSession(60512, connect:=False, ip:=IP, deviceOptions:={"--master", "0", "--extension", "1"})
+            Dim m As MainForm = s.Main
+            ' The extension was linked to its master (at 10.1.2.3) before the program links to it.
+            Dim d As NEO240EN = OtherClient(s)
+            d.NeoConfig.flexnetSlaveConfig = New NEO240EN.sNEO240EN_FLEXNET_SLAVE_CONFIG With {.linkedToAMaster = True, .linkActive = True, .masterIP = {10, 1, 2, 3}}
+            s.Connect()
+            Ui.WaitUntil(Function() m.labelExtensionUnlink.Visible)
+            Assert.True(m.panelExtensionTag.Visible)
+            Assert.False(m.panelStatusLabels.Visible)
+            Assert.Equal("Linked to master 10.1.2.3", m.LabelExtensionInfo.Text)
+            Assert.Equal("Connected", m.LabelExtensionConnection.Text)
+
+            m.labelExtensionUnlink.GetType().GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m.labelExtensionUnlink, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
+            Assert.False(d.NeoConfig.flexnetSlaveConfig.linkedToAMaster)
+            Ui.WaitUntil(Function() Not m.labelExtensionUnlink.Visible)
+            Assert.Equal(" (no master link)", m.LabelExtensionInfo.Text)
+            d.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LiveErrorsAreCountedAndTheirClickOpensTheLogsLiveTab()
+        Using s As New AppSession(60513, ip:=IP)
+            Dim m As MainForm = s.Main
+            Assert.True(m.lblLocalErrors.Visible)
+            s.Neo.NeoConfig.systemStatus.FLT_Active = True
+            Ui.WaitUntil(Function() m.lblLocalErrors.Text = "Live Errors: 1", 8000)
+            Assert.True(m.lblLocalErrors.Font.Bold)
+            Ui.Click(m.lblLocalErrors)
+            Ui.Pump(300)
+            Dim logs As formLogsViewer2 = Assert.IsType(Of formLogsViewer2)(s.Panel)
+            Assert.Equal(1, logs.TabControl1.SelectedIndex)
+            Assert.False(m.lblLocalErrors.Font.Bold)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PanelsPopOutIntoAtMostThreeFramesAndTheSingleOnesComeBack()
+        Using s As New AppSession(60514, ip:=IP)
+            Dim m As MainForm = s.Main
+            Dim logs As Form = s.Open(Of Form)(m.btnLogs)
+            For Each b As Button In {m.btnLogs, m.btnFileTransfer, m.btnPresets}
+                s.Open(Of Form)(b)
+                Assert.True(m.btnExtract.Visible)
+                Ui.Click(m.btnExtract)
+                Ui.Pump(200)
+            Next
+            Dim frames As List(Of formAuxFrame) = Application.OpenForms.OfType(Of formAuxFrame)().ToList()
+            Assert.Equal(3, frames.Count)
+            Assert.Contains(frames, Function(f) f.Controls.Contains(logs) AndAlso f.Text = logs.Text)
+            Assert.All(frames, Sub(f) Assert.StartsWith("Connected to: NEO8060plus", f.lblConected.Text))
+
+            ' A fourth panel stays in the main window.
+            s.Open(Of Form)(m.btnMeasurements)
+            Assert.False(m.btnExtract.Visible)
+
+            ' The logs panel comes back from its frame, which closes.
+            Ui.Click(m.btnLogs)
+            Ui.Pump(300)
+            Assert.Same(logs, s.Panel)
+            Assert.Same(m.SplitContainerMain.Panel2, logs.Parent)
+            Assert.Equal(2, Application.OpenForms.OfType(Of formAuxFrame)().Count())
+            Assert.True(m.btnExtract.Visible)
         End Using
     End Sub
 

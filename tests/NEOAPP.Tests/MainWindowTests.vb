@@ -31,7 +31,7 @@ Public Class MainWindowTests
         tm.Start()
     End Sub
 
-    ''' <summary>Answers the next message box with this caption by its button; the captions answered are added to seen.</summary>
+    ''' <summary>Answers the next message box with this caption by its button; its caption and text are added to seen.</summary>
     Private Shared Sub Answer(ByVal caption As String, ByVal button As String, ByVal seen As List(Of String), Optional ByVal ms As Integer = 15000)
         Dim tm As New Timer With {.Interval = 100}
         Dim until As Date = Date.Now.AddMilliseconds(ms)
@@ -43,6 +43,8 @@ Public Class MainWindowTests
                                                 tm.Stop()
                                                 tm.Dispose()
                                                 seen.Add(caption)
+                                                Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                                If text IsNot Nothing Then seen.Add(CStr(text.GetValue(f)))
                                                 b.PerformClick()
                                                 Return
                                             End If
@@ -104,8 +106,8 @@ Public Class MainWindowTests
             Dim seen As New List(Of String)
             Using s As New AppSession(60502, connect:=False, ip:=IP)
                 Dim m As MainForm = s.Main
-                ' Level 6 lists the level passwords.
-                Assert.True(m.ShowPasswordsToolStripMenuItem1.Available)
+                ' Level 6 lists the level passwords (the menu shows its items from the window's next refresh).
+                Ui.WaitUntil(Function() m.ShowPasswordsToolStripMenuItem1.Available)
                 OnNext(Of formLogin)(Sub(f)
                                          listed = f.txtPasswords.Text
                                          f.btnOK.PerformClick()
@@ -151,7 +153,7 @@ Public Class MainWindowTests
             Try
                 Assert.True(main.Visible)
                 Assert.Contains("(Access level: L4)", main.Text)
-                Assert.True(main.ForgetPasswordToolStripMenuItem1.Enabled)
+                Ui.WaitUntil(Function() main.ForgetPasswordToolStripMenuItem1.Enabled)
                 ' Forget removes it from the configuration file.
                 Answer("Warning", "OK", seen)
                 ClickMenu(main.ForgetPasswordToolStripMenuItem1)
@@ -180,6 +182,7 @@ Public Class MainWindowTests
             Assert.Equal("AP: v03.06.06.01", m.labelAP.Text)
             Assert.True(neo.disableVAEventsRestrictions)
             Assert.Contains("dev_ip=" & IP, File.ReadAllLines(ConfigFile))
+            Assert.Contains("windowSize=" & m.Width & ";" & m.Height, File.ReadAllLines(ConfigFile))
 
             Ui.Click(m.btnConnect)
             Ui.Pump(700)
@@ -254,7 +257,7 @@ Public Class MainWindowTests
         Using s As New AppSession(60508, password:="level5", connect:=False, ip:=IP, deviceOptions:={"--etxfw", "305"})
             Answer("Firmware Version Warning", "OK", seen)
             s.Connect()
-            Assert.Equal(1, seen.Count)
+            Assert.Equal({"Firmware Version Warning", "A new firmware is available for this Neo device. Please update to the latest version."}, seen)
             Assert.False(s.Main.panelNotCompatible.Visible)
         End Using
     End Sub
@@ -412,6 +415,7 @@ Public Class MainWindowTests
     Public Sub PanelsPopOutIntoAtMostThreeFramesAndTheSingleOnesComeBack()
         Using s As New AppSession(60514, ip:=IP)
             Dim m As MainForm = s.Main
+            s.Neo.foSetPreset(1, "Morning", {9})
             Dim logs As Form = s.Open(Of Form)(m.btnLogs)
             For Each b As Button In {m.btnLogs, m.btnFileTransfer, m.btnPresets}
                 s.Open(Of Form)(b)
@@ -424,6 +428,14 @@ Public Class MainWindowTests
             Assert.Contains(frames, Function(f) f.Controls.Contains(logs) AndAlso f.Text = logs.Text)
             Assert.All(frames, Sub(f) Assert.StartsWith("Connected to: NEO8060plus", f.lblConected.Text))
 
+            ' A popped-out panel tells its own frame, not the main window.
+            Dim presets As formPresets = Application.OpenForms.OfType(Of formPresets)().Single()
+            Dim presetsFrame As formAuxFrame = frames.Single(Function(f) f.Controls.Contains(presets))
+            presets.dgPresets.Rows(0).Selected = True
+            Ui.Click(presets.btnRecall)
+            Assert.Equal("Preset 1 recalled", presetsFrame.lblGlobalInfo.Text)
+            Assert.NotEqual("Preset 1 recalled", m.lblGlobalInfo.Text)
+
             ' A fourth panel stays in the main window.
             s.Open(Of Form)(m.btnMeasurements)
             Assert.False(m.btnExtract.Visible)
@@ -435,6 +447,183 @@ Public Class MainWindowTests
             Assert.Same(m.SplitContainerMain.Panel2, logs.Parent)
             Assert.Equal(2, Application.OpenForms.OfType(Of formAuxFrame)().Count())
             Assert.True(m.btnExtract.Visible)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Picks the file in the next file dialog, as the user types its path. The dialog opens in the
+    ''' file's folder: Mono's dialog stops on a message box when the folder it would open is gone.
+    ''' </summary>
+    ''' <summary>A folder of its own for the files the tests give the program (small, so file dialogs list it at once).</summary>
+    Private Shared Function TestFiles() As String
+        Return Directory.CreateDirectory(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "testfiles-main")).FullName
+    End Function
+
+    Private Shared Sub PickFile(ByVal dialog As FileDialog, ByVal file As String)
+        dialog.InitialDirectory = Path.GetDirectoryName(file)
+        Ui.AnswerNextDialog("Open", fileName:=file)
+    End Sub
+
+    ''' <summary>A small WAV file (RIFF/WAVE header and a few samples) in the temp folder.</summary>
+    Private Shared Function WaveFile(ByVal name As String) As String
+        Dim file As String = Path.Combine(TestFiles(), name & ".wav")
+        Dim data As New List(Of Byte)
+        data.AddRange(Text.Encoding.ASCII.GetBytes("RIFF"))
+        data.AddRange(BitConverter.GetBytes(36 + 8))
+        data.AddRange(Text.Encoding.ASCII.GetBytes("WAVEfmt "))
+        data.AddRange(BitConverter.GetBytes(16))
+        data.AddRange({1, 0, 1, 0})
+        data.AddRange(BitConverter.GetBytes(8000))
+        data.AddRange(BitConverter.GetBytes(16000))
+        data.AddRange({2, 0, 16, 0})
+        data.AddRange(Text.Encoding.ASCII.GetBytes("data"))
+        data.AddRange(BitConverter.GetBytes(8))
+        data.AddRange(New Byte(7) {})
+        IO.File.WriteAllBytes(file, data.ToArray())
+        Return file
+    End Function
+
+    <Fact>
+    Public Sub PresetsAreListedRecalledImportedUnderAChosenIdAndDeleted()
+        Dim file As String = Path.Combine(TestFiles(), "Evening.preset")
+        IO.File.WriteAllBytes(file, {1, 2, 3, 4})
+        Dim seen As New List(Of String)
+        Using s As New AppSession(60515, ip:=IP)
+            Dim m As MainForm = s.Main
+            Dim d As NEO240EN = OtherClient(s)
+            d.foSetPreset(1, "Morning", {9, 9})
+            Dim p As formPresets = s.Open(Of formPresets)(m.btnPresets)
+            Assert.Equal(1, p.dgPresets.Rows.Count)
+            Assert.Equal("Morning", p.dgPresets.Rows(0).Cells(p.colName.Index).Value)
+
+            p.dgPresets.Rows(0).Selected = True
+            Ui.Click(p.btnRecall)
+            Assert.Equal(1, d.NeoConfig.activePreset)
+            Assert.Equal("Preset 1 recalled", m.lblGlobalInfo.Text)
+            Ui.WaitUntil(Function() CBool(p.dgPresets.Rows(0).Cells(p.colActive.Index).Value))
+
+            ' Import: the file goes to the device under the ID chosen in the import dialog.
+            PickFile(p.OpenFileDialog1, file)
+            OnNext(Of formImportPreset)(Sub(f)
+                                            f.customID.Value = 2
+                                            f.btnOK.PerformClick()
+                                        End Sub)
+            Ui.Click(p.btnImport)
+            Assert.Equal("Evening", d.NeoConfig.presets(1).name)
+            Assert.Equal({1, 2, 3, 4}, d.NeoConfig.presets(1).data)
+            Assert.Equal("Preset 2 imported", m.lblGlobalInfo.Text)
+            Ui.WaitUntil(Function() p.dgPresets.Rows.Count = 2)
+
+            ' An ID in use asks first; Cancel keeps the stored preset.
+            PickFile(p.OpenFileDialog1, file)
+            OnNext(Of formImportPreset)(Sub(f)
+                                            f.customID.Value = 1
+                                            Answer("Import Preset", "Cancel", seen)
+                                            f.btnOK.PerformClick()
+                                        End Sub)
+            Ui.Click(p.btnImport)
+            Assert.Contains("Import Preset", seen)
+            Assert.Equal("Morning", d.NeoConfig.presets(0).name)
+
+            ' Delete, confirmed.
+            p.dgPresets.Rows(0).Selected = True
+            Ui.AnswerNextDialog("OK")
+            Ui.Click(p.btnDelete)
+            Assert.False(d.NeoConfig.presets(0).used)
+            Assert.Equal(0, d.NeoConfig.activePreset)
+            Ui.WaitUntil(Function() p.dgPresets.Rows.Count = 1)
+            Assert.Equal("2", CStr(p.dgPresets.Rows(0).Cells(p.colId.Index).Value))
+            d.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AudioMessagesAreAddedAndDeletedOnTheDeviceAndWithoutItInTheLocalFolder()
+        Dim wav As String = WaveFile("Welcome")
+        Dim notWav As String = Path.Combine(TestFiles(), "notes.wav")
+        IO.File.WriteAllText(notWav, "not audio")
+        Using s As New AppSession(60516, ip:=IP)
+            Dim m As MainForm = s.Main
+            Dim a As formAudioMessages = s.Open(Of formAudioMessages)(m.btnAudioMessages)
+            PickFile(a.OpenFileDialog1, wav)
+            Ui.Click(a.btnAdd)
+            Dim records() As NEO240EN.sT_AUDIO_RECORD = s.Neo.NeoConfig.audioRecords
+            Assert.Equal(1, records.Length)
+            Assert.Equal("01", records(0).id)
+            Assert.Equal("Welcome", records(0).name)
+            Assert.Equal(New FileInfo(wav).Length, s.Neo.NeoConfig.audioRecordsData("01").Length)
+            Ui.WaitUntil(Function() a.dgMessages.Rows.Count = 1)
+            Assert.Equal("Welcome", a.dgMessages.Rows(0).Cells(a.colName.Index).Value)
+
+            ' A file that is not WAV audio is refused.
+            PickFile(a.OpenFileDialog1, notWav)
+            Ui.Click(a.btnAdd)
+            Assert.Equal("The file is not WAV audio", m.lblGlobalInfo.Text)
+            Assert.Equal(1, s.Neo.NeoConfig.audioRecords.Length)
+
+            a.dgMessages.Rows(0).Selected = True
+            Ui.AnswerNextDialog("OK")
+            Ui.Click(a.btnDelete)
+            Assert.Empty(s.Neo.NeoConfig.audioRecords)
+            Ui.WaitUntil(Function() a.dgMessages.Rows.Count = 0)
+        End Using
+
+        Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "work", "messages")
+        Try
+            Using s As New AppSession(60517, connect:=False, ip:=IP)
+                Dim m As MainForm = s.Main
+                Assert.True(m.btnAudioMessages.Enabled)
+                Dim a As formAudioMessages = s.Open(Of formAudioMessages)(m.btnAudioMessages)
+                PickFile(a.OpenFileDialog1, wav)
+                Ui.Click(a.btnAdd)
+                Assert.True(IO.File.Exists(Path.Combine(folder, "01_Welcome.wav")))
+                Ui.WaitUntil(Function() a.dgMessages.Rows.Count = 1)
+                a.dgMessages.Rows(0).Selected = True
+                Ui.AnswerNextDialog("OK")
+                Ui.Click(a.btnDelete)
+                Assert.Empty(Directory.GetFiles(folder))
+                Ui.WaitUntil(Function() a.dgMessages.Rows.Count = 0)
+            End Using
+        Finally
+            If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MeasurementsAndVumetersShowWhatTheDeviceMeasures()
+        Using s As New AppSession(60518, ip:=IP)
+            Dim m As MainForm = s.Main
+            s.Neo.NeoConfig.ampMeasurements(0) = New NEO240EN.sNEO240EN_AMP_MEASUREMENT With {.voltage = 100.04F, .current = 0.5F, .impedance = 200}
+            Dim f As formMeasurements = s.Open(Of formMeasurements)(m.btnMeasurements)
+            Assert.Equal(8, f.dgMeasurements.Rows.Count)
+            Dim row As DataGridViewRow = f.dgMeasurements.Rows(0)
+            Assert.Equal({"OUT 1", "100.0", "0.50", "200.0"}, {row.Cells(0).Value, row.Cells(1).Value, row.Cells(2).Value, row.Cells(3).Value})
+            s.Neo.NeoConfig.ampMeasurements(7).voltage = 70
+            Ui.WaitUntil(Function() CStr(f.dgMeasurements.Rows(7).Cells(f.colVoltage.Index).Value) = "70.0")
+
+            s.Neo.NeoConfig.vumeters.inputs(2) = -20
+            Dim v As formVumeters = s.Open(Of formVumeters)(m.btnVumeters)
+            Assert.Equal("-20 dB", v.tlpInputs.GetControlFromPosition(2, 2).Text)
+            Assert.Equal(40, CType(v.tlpInputs.GetControlFromPosition(1, 2), ProgressBar).Value)
+            Assert.Equal("---", v.tlpInputs.GetControlFromPosition(2, 0).Text)
+            Assert.Equal(8, v.tlpOutputs.Controls.OfType(Of ProgressBar)().Count())
+            s.Neo.NeoConfig.vumeters.outputs(0) = -3
+            Ui.WaitUntil(Function() v.tlpOutputs.GetControlFromPosition(2, 0).Text = "-3 dB")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeviceEventsAreShownInMessageBoxes()
+        Dim file As String = Path.Combine(TestFiles(), "event.txt")
+        IO.File.WriteAllText(file, "event")
+        Dim seen As New List(Of String)
+        Using s As New AppSession(60519, ip:=IP)
+            Answer("Info", "OK", seen)
+            Assert.Equal(1, CInt(s.Neo.foUdpFileWriteToETXSD(file)("state")))
+            Ui.WaitUntil(Function() seen.Contains("File transfer success"))
+            Answer("Error", "OK", seen)
+            s.Neo.foUdpFileWriteToETXSD(Path.Combine(TestFiles(), "missing-file.txt"))
+            Ui.WaitUntil(Function() seen.Contains("File transfer denied: read error"))
         End Using
     End Sub
 

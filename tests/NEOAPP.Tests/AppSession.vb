@@ -15,7 +15,9 @@ Public Class AppSession
 
     Public Sub New(ByVal port As Integer, Optional ByVal password As String = "level6", Optional ByVal connect As Boolean = True, Optional ByVal deviceOptions() As String = Nothing, Optional ByVal ip As String = "127.0.0.1")
         Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory)
-        If File.Exists("config.txt") Then File.Delete("config.txt")
+        ' The program's config file (work/config.txt): no address, size or remembered password from an earlier run.
+        Dim config As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "work", "config.txt")
+        If File.Exists(config) Then File.Delete(config)
         Device = New DeviceProcess(ip, port, If(deviceOptions, New String() {}))
         Ui.AnswerNextDialog("OK", typed:=password)
         Main = NEOAPP.My.MyProject.Forms.MainForm

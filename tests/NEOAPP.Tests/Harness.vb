@@ -86,7 +86,10 @@ Public Module Ui
     ''' </summary>
     Public Sub AnswerNextDialog(ByVal buttonText As String, Optional ByVal fileName As String = Nothing, Optional ByVal typed As String = Nothing)
         Dim t As New Timer With {.Interval = 100}
+        Dim expires As Date = Date.Now.AddSeconds(30)
         AddHandler t.Tick, Sub()
+                               ' An answer no dialog took is dropped, so it can't answer a later test's dialog.
+                               If Date.Now > expires Then t.Stop() : Return
                                For Each f As Form In Application.OpenForms
                                    If f.Modal Then
                                        If fileName IsNot Nothing Then AllControls(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName

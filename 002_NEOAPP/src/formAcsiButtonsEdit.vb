@@ -1,5 +1,4 @@
 ' The button editor of one ACSI profile (formAcsiNet's profiles grid), written for the missing form.
-Imports MELDAREL.Device
 
 ''' <summary>
 ''' Shows the buttons of one ACSI address: what each button is assigned to and whether it works in

@@ -1,6 +1,4 @@
 ' The audio messages panel: lists, adds (WAV files) and deletes the audio messages of the connected device; without a device, those of the local message folder (work\messages, files "<id>_<name>.wav").
-Imports System.IO
-Imports MELDAREL.Device
 
 Public Class formAudioMessages
     Private WithEvents neo As MELDAREL.Device.NEO240EN

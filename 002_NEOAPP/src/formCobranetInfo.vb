@@ -1,6 +1,5 @@
 ' CobraNet information panel of the debug tools: shows the device's CobraNet (CM2) state from
 ' NeoConfig.cm2 (slot bundles and submaps, advanced supervision) and the CM2 runtime counters.
-Imports MELDAREL.Device
 
 Public Class formCobranetInfo
 

@@ -1,5 +1,4 @@
 ' formEvents: the handlers of the view's controls (tabs, trigger and condition add/edit, the panel of each type, command checks, keys).
-Imports MELDAREL.Device
 
 Partial Public Class formEvents
     Inherits System.Windows.Forms.Form

@@ -1,7 +1,4 @@
 ' The login dialog: gives the user's access level from a password (the level passwords live in AccessLevels.txt next to the exe), changes the level, remembers a password (the hash= line of work\config.txt) and shows the passwords.
-Imports System.IO
-Imports System.Security.Cryptography
-Imports System.Text
 
 Public Class formLogin
 

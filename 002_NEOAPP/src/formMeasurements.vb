@@ -1,5 +1,4 @@
 ' The measurements panel: what the amplifier of each output of the device measures (voltage, current, line impedance), refreshed while it is open.
-Imports MELDAREL.Device
 
 Public Class formMeasurements
     Private WithEvents neo As MELDAREL.Device.NEO240EN

@@ -1,5 +1,4 @@
 ' The presets panel: lists the presets the device keeps, recalls or deletes one, and imports a preset file under an ID chosen in formImportPreset.
-Imports MELDAREL.Device
 
 Public Class formPresets
     Private WithEvents neo As MELDAREL.Device.NEO240EN

@@ -1,5 +1,4 @@
 ' The vumeters panel: the signal level of each input and output of the device (dBFS, bars from -60 to 0 dB), refreshed while it is open.
-Imports MELDAREL.Device
 
 Public Class formVumeters
     Private WithEvents neo As MELDAREL.Device.NEO240EN

@@ -235,31 +235,11 @@ Public Class UdpClientsTests
 
 End Class
 
-''' <summary>Answers the next message box as Ui.AnswerNextDialog does, and keeps its caption and text.</summary>
+''' <summary>Message boxes answered with Ui.AnswerNextDialog, giving their "caption: text".</summary>
 Friend Module MessageBoxes
-    ''' <summary>Arms the answer; the function gives "caption: text" once answered, Nothing before.</summary>
-    Public Function Answer(ByVal buttonText As String) As Func(Of String)
-        Dim seen As String = Nothing
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms
-                                   If Not f.Modal Then Continue For
-                                   Dim b As Button = Ui.AllControls(f).OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = buttonText)
-                                   If b Is Nothing Then Continue For
-                                   t.Stop()
-                                   Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                                   seen = f.Text & ": " & If(text Is Nothing, "", CStr(text.GetValue(f)))
-                                   b.PerformClick()
-                                   Return
-                               Next
-                           End Sub
-        t.Start()
-        Return Function() seen
-    End Function
-
     ''' <summary>Clicks, answering the message box it opens; gives "caption: text".</summary>
     Public Function ClickAnswering(ByVal ctrl As Object, ByVal buttonText As String) As String
-        Dim box As Func(Of String) = Answer(buttonText)
+        Dim box As Func(Of String) = Ui.AnswerNextDialog(buttonText)
         Ui.Click(ctrl)
         Ui.WaitUntil(Function() box() IsNot Nothing)
         Return box()
@@ -267,7 +247,7 @@ Friend Module MessageBoxes
 
     ''' <summary>Waits for a message box the program opens by itself, answers it; gives "caption: text".</summary>
     Public Function AwaitBox(ByVal buttonText As String, Optional ByVal ms As Integer = 5000) As String
-        Dim box As Func(Of String) = Answer(buttonText)
+        Dim box As Func(Of String) = Ui.AnswerNextDialog(buttonText)
         Ui.WaitUntil(Function() box() IsNot Nothing, ms)
         Return box()
     End Function
@@ -359,7 +339,7 @@ Public Class FirmwareFilesTests
             Dim f As formFirmwareUpdate2 = Open(s)
             Dim big As String = Path.Combine(Path.GetTempPath(), "a13 mipaud big.bin")
             IO.File.WriteAllBytes(big, Enlarged(NEOAPP.My.Resources.ResourcesFWPlus.mipaud_v01_01_01_01_update, 1024 * 1024))
-            Dim confirm As Func(Of String) = MessageBoxes.Answer("OK")
+            Dim confirm As Func(Of String) = Ui.AnswerNextDialog("OK")
             Ui.AnswerNextDialog("Open", big)
             Ui.Click(f.btnSendFwFile)
             Ui.WaitUntil(Function() confirm() IsNot Nothing)
@@ -381,7 +361,7 @@ Public Class FirmwareFilesTests
             ' A file dropped on the update group.
             Dim other As String = Path.Combine(Path.GetTempPath(), "a13 mipaud_v01.00.03.02.bin")
             IO.File.WriteAllBytes(other, NEOAPP.My.Resources.ResourcesFWPlusOEM.mipaud_v01_00_03_02_update)
-            confirm = MessageBoxes.Answer("OK")
+            confirm = Ui.AnswerNextDialog("OK")
             Drop(f.GroupFwUpdate, other)
             Assert.StartsWith("AES Module firmware update: ", confirm())
             Assert.Equal("Info: Firmware update received OK", AwaitBox("OK"))
@@ -477,7 +457,7 @@ Public Class FirmwareFilesTests
             For Each image As KeyValuePair(Of Byte(), String) In images
                 IO.File.WriteAllBytes(file, image.Key)
                 Ui.AnswerNextDialog("Open", file)
-                Dim box As Func(Of String) = MessageBoxes.Answer("OK")
+                Dim box As Func(Of String) = Ui.AnswerNextDialog("OK")
                 Ui.Click(f.btnSendFwFile)
                 Ui.WaitUntil(Function() box() IsNot Nothing)
                 Assert.StartsWith(image.Value, box())
@@ -498,7 +478,7 @@ Public Class FirmwareFilesTests
             Dim file As String = Path.Combine(Path.GetTempPath(), "a13 image.bin")
             IO.File.WriteAllBytes(file, NEOAPP.My.Resources.ResourcesFWPlus.etx_NEO8060plus_v03_06_01_06_update)
             Ui.AnswerNextDialog("Open", file)
-            Dim box As Func(Of String) = MessageBoxes.Answer("OK")
+            Dim box As Func(Of String) = Ui.AnswerNextDialog("OK")
             Ui.Click(f.btnSendFwFile)
             Ui.WaitUntil(Function() box() IsNot Nothing)
             Assert.StartsWith("Model Missmatch: ", box())
@@ -579,7 +559,7 @@ Public Class LogsViewerTests
             IO.File.Delete(file)
 
             ' Cleared: the log starts again empty, and the system events log tells it.
-            Dim confirm As Func(Of String) = MessageBoxes.Answer("OK")
+            Dim confirm As Func(Of String) = Ui.AnswerNextDialog("OK")
             ChooseLog("FLT", "Clear")
             Ui.Click(f.btnClearErrorLog)
             Assert.StartsWith("Clear log: The device's FLT - Faults log will be cleared.", confirm())

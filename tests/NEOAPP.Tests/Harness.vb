@@ -82,9 +82,11 @@ Public Module Ui
 
     ''' <summary>
     ''' Answers the next modal dialog by clicking its button with this text; for a file dialog,
-    ''' fileName is typed into its file name box first.
+    ''' fileName is typed into its file name box first. The function it gives tells the dialog's
+    ''' "caption: text" once it is answered, Nothing before.
     ''' </summary>
-    Public Sub AnswerNextDialog(ByVal buttonText As String, Optional ByVal fileName As String = Nothing, Optional ByVal typed As String = Nothing)
+    Public Function AnswerNextDialog(ByVal buttonText As String, Optional ByVal fileName As String = Nothing, Optional ByVal typed As String = Nothing) As Func(Of String)
+        Dim seen As String = Nothing
         Dim t As New Timer With {.Interval = 100}
         Dim expires As Date = Date.Now.AddSeconds(30)
         AddHandler t.Tick, Sub()
@@ -97,6 +99,8 @@ Public Module Ui
                                        For Each b As Button In AllControls(f).OfType(Of Button)()
                                            If b.Text.Replace("&", "") = buttonText Then
                                                t.Stop()
+                                               Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                               seen = f.Text & ": " & If(text Is Nothing, "", CStr(text.GetValue(f)))
                                                b.PerformClick()
                                                Return
                                            End If
@@ -105,7 +109,8 @@ Public Module Ui
                                Next
                            End Sub
         t.Start()
-    End Sub
+        Return Function() seen
+    End Function
 
     Public Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
         Dim all As New List(Of Control)

@@ -14,23 +14,10 @@ Public Class SystemTests
         Return f
     End Function
 
-    ''' <summary>Answers the next modal dialog with this button (as Ui.AnswerNextDialog) and tells whether one came.</summary>
+    ''' <summary>Answers the next modal dialog with this button and tells whether one came.</summary>
     Friend Shared Function Answer(ByVal buttonText As String) As Func(Of Boolean)
-        Dim seen As Boolean = False
-        Dim tm As New Timer With {.Interval = 100}
-        AddHandler tm.Tick, Sub()
-                                For Each f As Form In Application.OpenForms
-                                    If Not f.Modal Then Continue For
-                                    Dim b As Button = Ui.AllControls(f).OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = buttonText)
-                                    If b Is Nothing Then Continue For
-                                    tm.Stop()
-                                    seen = True
-                                    b.PerformClick()
-                                    Return
-                                Next
-                            End Sub
-        tm.Start()
-        Return Function() seen
+        Dim box As Func(Of String) = Ui.AnswerNextDialog(buttonText)
+        Return Function() box() IsNot Nothing
     End Function
 
     ''' <summary>Runs the action on the next modal form of type T once it is shown.</summary>

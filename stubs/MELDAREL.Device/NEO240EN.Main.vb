@@ -12,6 +12,10 @@ Namespace MELDAREL.Device
         Public Const VUMETER_CHANNELS As Integer = 8
         ''' <summary>The level a vumeter reports without signal.</summary>
         Public Const VUMETER_SILENCE As SByte = SByte.MinValue
+        ''' <summary>An amplifier's output voltage at 0 dBFS: a 100 V line.</summary>
+        Public Const AMP_FULL_SCALE_V As Single = 100
+        ''' <summary>The level the audio test (DSP page) plays on every output, dBFS.</summary>
+        Public Const AUDIO_TEST_LEVEL As Integer = -20
 
         ''' <summary>A preset slot: a configuration the device keeps under an ID (its content is the device's own format).</summary>
         Public Structure sNEO240EN_PRESET
@@ -43,9 +47,28 @@ Namespace MELDAREL.Device
             Public activePreset As Integer = 0
             ''' <summary>The audio of each message of audioRecords, by message ID.</summary>
             Public audioRecordsData As New Dictionary(Of String, Byte())
-            ''' <summary>Measurements of each output, index = output - 1.</summary>
-            Public ampMeasurements() As sNEO240EN_AMP_MEASUREMENT = New sNEO240EN_AMP_MEASUREMENT(VUMETER_CHANNELS - 1) {}
-            Public vumeters As sNEO240EN_VUMETERS = SilentVumeters()
+            ''' <summary>Measurements of each output, index = output - 1: the voltage follows the output's level (AMP_FULL_SCALE_V at 0 dBFS; silence, -128 dBFS, reads 0.0 V), the current is that voltage over the line's impedance (Supervision).</summary>
+            Public ReadOnly Property ampMeasurements As sNEO240EN_AMP_MEASUREMENT()
+                Get
+                    Dim m(VUMETER_CHANNELS - 1) As sNEO240EN_AMP_MEASUREMENT
+                    For i As Integer = 0 To VUMETER_CHANNELS - 1
+                        m(i).impedance = ampSupervisionConfig.zNominal(i)
+                        m(i).voltage = CSng(AMP_FULL_SCALE_V * 10 ^ (OutputLevel(i) / 20))
+                        m(i).current = If(m(i).impedance > 0, m(i).voltage / m(i).impedance, 0)
+                    Next
+                    Return m
+                End Get
+            End Property
+            ''' <summary>The inputs stay silent (nothing reaches them here); each output shows its level.</summary>
+            Public ReadOnly Property vumeters As sNEO240EN_VUMETERS
+                Get
+                    Dim v As sNEO240EN_VUMETERS = SilentVumeters()
+                    For i As Integer = 0 To VUMETER_CHANNELS - 1
+                        v.outputs(i) = OutputLevel(i)
+                    Next
+                    Return v
+                End Get
+            End Property
             ''' <summary>Password that allows every action while EMG is active (EMG debug).</summary>
             Public emgDebugPassword As String = "EMG_PASSWORD_PLACEHOLDER"
             ''' <summary>Until when every action is allowed while EMG is active.</summary>
@@ -63,6 +86,15 @@ Namespace MELDAREL.Device
                     v.outputs(i) = VUMETER_SILENCE
                 Next
                 Return v
+            End Function
+
+            ''' <summary>An output's level, dBFS: what it plays (its tone generator at the mixer's tone level, or the audio test) through its volume; silent when muted or playing nothing.</summary>
+            Private Function OutputLevel(ByVal i As Integer) As SByte
+                With adau.outProc(i)
+                    Dim plays As Integer = Math.Max(If(.toneGenerator.enabled, .toneMixer.toneLevel, VUMETER_SILENCE), If(audioTestMode, AUDIO_TEST_LEVEL, VUMETER_SILENCE))
+                    If .mute OrElse plays = VUMETER_SILENCE Then Return VUMETER_SILENCE
+                    Return CSByte(Math.Max(VUMETER_SILENCE, Math.Min(0, plays + .volume_dB)))
+                End With
             End Function
         End Class
 

@@ -593,22 +593,33 @@ Public Class MainWindowTests
     Public Sub MeasurementsAndVumetersShowWhatTheDeviceMeasures()
         Using s As New AppSession(60518, ip:=IP)
             Dim m As MainForm = s.Main
-            s.Neo.NeoConfig.ampMeasurements(0) = New NEO240EN.sNEO240EN_AMP_MEASUREMENT With {.voltage = 100.04F, .current = 0.5F, .impedance = 200}
-            Dim f As formMeasurements = s.Open(Of formMeasurements)(m.btnMeasurements)
-            Assert.Equal(8, f.dgMeasurements.Rows.Count)
-            Dim row As DataGridViewRow = f.dgMeasurements.Rows(0)
-            Assert.Equal({"OUT 1", "100.0", "0.50", "200.0"}, {row.Cells(0).Value, row.Cells(1).Value, row.Cells(2).Value, row.Cells(3).Value})
-            s.Neo.NeoConfig.ampMeasurements(7).voltage = 70
-            Ui.WaitUntil(Function() CStr(f.dgMeasurements.Rows(7).Cells(f.colVoltage.Index).Value) = "70.0")
-
-            s.Neo.NeoConfig.vumeters.inputs(2) = -20
-            Dim v As formVumeters = s.Open(Of formVumeters)(m.btnVumeters)
-            Assert.Equal("-20 dB", v.tlpInputs.GetControlFromPosition(2, 2).Text)
-            Assert.Equal(40, CType(v.tlpInputs.GetControlFromPosition(1, 2), ProgressBar).Value)
-            Assert.Equal("---", v.tlpInputs.GetControlFromPosition(2, 0).Text)
-            Assert.Equal(8, v.tlpOutputs.Controls.OfType(Of ProgressBar)().Count())
-            s.Neo.NeoConfig.vumeters.outputs(0) = -3
-            Ui.WaitUntil(Function() v.tlpOutputs.GetControlFromPosition(2, 0).Text = "-3 dB")
+            SupervisionTests.OpenSupervision(s).numNomImp2.Value = 100
+            ' Output 2's tone generator on at -10 dB, then -20 dB, then muted: OUT 2 follows, the other channels stay silent.
+            Dim d As New formOutputConfig(s.Neo, 2, Point.Empty)
+            d.Show()
+            Ui.WaitUntil(Function() d.labelToneLevel.Text = "-100")
+            Ui.Click(d.rbToneOn)
+            Dim toneLevel = Sub(db As Integer)
+                                d.scrollToneLevel.Value = db
+                                GetType(TrackBar).GetMethod("OnScroll", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(d.scrollToneLevel, {EventArgs.Empty})
+                            End Sub
+            Dim shows = Sub(voltage As String, current As String, level As String)
+                            Dim f As formMeasurements = s.Open(Of formMeasurements)(m.btnMeasurements)
+                            Dim row = Function(r As Integer) Enumerable.Range(0, 4).Select(Function(c) CStr(f.dgMeasurements.Rows(r).Cells(c).Value)).ToArray()
+                            Ui.WaitUntil(Function() row(1).SequenceEqual({"OUT 2", voltage, current, "100.0"}))
+                            Assert.Equal({"OUT 1", "0.0", "0.00", "0.0"}, row(0))
+                            Dim v As formVumeters = s.Open(Of formVumeters)(m.btnVumeters)
+                            Assert.Equal(level, v.tlpOutputs.GetControlFromPosition(2, 1).Text)
+                            Assert.All({v.tlpOutputs.GetControlFromPosition(2, 0), v.tlpOutputs.GetControlFromPosition(2, 7), v.tlpInputs.GetControlFromPosition(2, 1)}, Sub(l) Assert.Equal("---", l.Text))
+                        End Sub
+            toneLevel(-10)
+            shows("31.6", "0.32", "-10 dB")
+            Assert.Equal(50, CType(CType(s.Panel, formVumeters).tlpOutputs.GetControlFromPosition(1, 1), ProgressBar).Value)
+            toneLevel(-20)
+            shows("10.0", "0.10", "-20 dB")
+            Ui.Click(d.btnMuteON)
+            shows("0.0", "0.00", "---")
+            d.Close()
         End Using
     End Sub
 

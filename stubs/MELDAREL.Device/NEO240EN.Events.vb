@@ -710,7 +710,7 @@ Namespace MELDAREL.Device
                 Select Case CType(r.ReadByte(), EV_ACTION)
                     Case EV_ACTION.ROUTE
                         Dim x As New sT_Action_Route With {.name = a.name, .desc = a.desc, .source = r.ReadUInt16(), .zones = ReadList(r)}
-                        x.info = "Route source " & x.source & " to zones " & ListText(x.zones)
+                        x.info = "Route source " & x.source & " to zones " & ZonesText(x.zones)
                         result = x
                     Case EV_ACTION.VOLUME
                         Dim x As New sT_Action_Volume With {.name = a.name, .desc = a.desc, .vol = r.ReadInt16(), .sources = ReadList(r), .zones = ReadList(r)}
@@ -758,15 +758,15 @@ Namespace MELDAREL.Device
                         result = New sT_Action_Exit_EMG With {.name = a.name, .desc = a.desc, .info = "Exit emergency"}
                     Case EV_ACTION.EVAC_ZONE
                         Dim x As New sT_Action_Evac_Zone With {.name = a.name, .desc = a.desc, .enable = r.ReadBoolean(), .zones = ReadList(r)}
-                        x.info = "Evac " & If(x.enable, "on", "off") & " in zones " & ListText(x.zones)
+                        x.info = "Evac " & If(x.enable, "on", "off") & " in zones " & ZonesText(x.zones)
                         result = x
                     Case EV_ACTION.ALERT_ZONE
                         Dim x As New sT_Action_Alert_Zone With {.name = a.name, .desc = a.desc, .enable = r.ReadBoolean(), .zones = ReadList(r)}
-                        x.info = "Alert " & If(x.enable, "on", "off") & " in zones " & ListText(x.zones)
+                        x.info = "Alert " & If(x.enable, "on", "off") & " in zones " & ZonesText(x.zones)
                         result = x
                     Case EV_ACTION.SET_ZONE_EMG
                         Dim x As New sT_Action_Set_Zone_EMG With {.name = a.name, .desc = a.desc, .enable = r.ReadBoolean(), .zones = ReadList(r)}
-                        x.info = "Emergency " & If(x.enable, "on", "off") & " in zones " & ListText(x.zones)
+                        x.info = "Emergency " & If(x.enable, "on", "off") & " in zones " & ZonesText(x.zones)
                         result = x
                     Case EV_ACTION.SET_EXTERNAL_FAULT
                         Dim x As New sT_Action_Set_External_Fault With {.name = a.name, .desc = a.desc, .enable = r.ReadBoolean(), .errors = ReadList(r)}
@@ -786,10 +786,15 @@ Namespace MELDAREL.Device
             Return String.Join(",", list)
         End Function
 
+        ''' <summary>Zones go from 0 in an action and show from 1, as the screen lists them.</summary>
+        Private Shared Function ZonesText(ByVal zones() As UShort) As String
+            Return String.Join(",", zones.Select(Function(z) z + 1))
+        End Function
+
         Private Shared Function TargetsText(ByVal sources() As UShort, ByVal zones() As UShort) As String
             Dim parts As New List(Of String)
             If sources.Length > 0 Then parts.Add("sources " & ListText(sources))
-            If zones.Length > 0 Then parts.Add("zones " & ListText(zones))
+            If zones.Length > 0 Then parts.Add("zones " & ZonesText(zones))
             Return String.Join(", ", parts)
         End Function
 

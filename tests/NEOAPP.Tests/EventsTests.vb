@@ -272,7 +272,7 @@ Public Class EventsTests
             f.txtActionName.Text = "Route"
             Ui.Click(f.btnAddAction)
             Ui.WaitUntil(Function() f.datagridActions.Rows.Count = 1)
-            Assert.Equal("Route source 1 to zones 0,2", f.datagridActions.Rows(0).Cells(5).Value)
+            Assert.Equal("Route source 1 to zones 1,3", f.datagridActions.Rows(0).Cells(5).Value)
 
             ' A delay of 1 min 30 s.
             f.lbAAvailable.SelectedIndex = 8

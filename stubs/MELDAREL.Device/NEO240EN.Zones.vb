@@ -246,8 +246,9 @@ Namespace MELDAREL.Device
             Friend statusOutTest As Boolean
             Friend statusOutTestEmg As Boolean
             Friend statusOutTestFlt As Boolean
-            ''' <summary>Ends the override test when the screen stops refreshing it.</summary>
+            ''' <summary>End the override test and the system test when the screen stops refreshing them.</summary>
             Friend overrideTestTimer As Timer
+            Friend systemTestTimer As Timer
             Friend customAesStreams As New List(Of sCUSTOM_AES_STREAM)
             ''' <summary>The zone manager values saved as the device's power-up values.</summary>
             Friend zmSaved As sNEO240EN_ZONE_MANAGER
@@ -1359,16 +1360,24 @@ Namespace MELDAREL.Device
             If changedAny AndAlso cfg Is NeoConfig Then Changed(NEO_DATA_VERSIONS.GPIO)
         End Sub
 
-        ''' <summary>Turns the device's LED / system test on or off.</summary>
+        ''' <summary>Turns the device's LED / system test on or off; on holds while it is sent again within OVERRIDE_TEST_TIMEOUT_MS, as the override test.</summary>
         Public Function foSetSystemTest(ByVal active As Boolean) As Collection
             Dim r As Collection = Checked(True)
             If r("state") <> NEO_RESULT.NEO_SUCCESS Then Return r
-            If NeoConfig.systemStatus.Test_Mode <> active Then
-                NeoConfig.systemStatus.Test_Mode = active
-                Changed(NEO_DATA_VERSIONS.SYSTEM_STATUS)
-            End If
+            Dim cfg As NEO_CONFIG = NeoConfig
+            SyncLock cfg
+                If cfg.systemTestTimer Is Nothing Then cfg.systemTestTimer = New Timer(Sub(c) SetSystemTest(CType(c, NEO_CONFIG), False), cfg, Timeout.Infinite, Timeout.Infinite)
+                cfg.systemTestTimer.Change(If(active, OVERRIDE_TEST_TIMEOUT_MS, Timeout.Infinite), Timeout.Infinite)
+            End SyncLock
+            SetSystemTest(cfg, active)
             Return r
         End Function
+
+        Private Sub SetSystemTest(ByVal cfg As NEO_CONFIG, ByVal active As Boolean)
+            If cfg.systemStatus.Test_Mode = active Then Return
+            cfg.systemStatus.Test_Mode = active
+            If cfg Is NeoConfig Then Changed(NEO_DATA_VERSIONS.SYSTEM_STATUS)
+        End Sub
 
         ''' <summary>Tests the status outputs: while active, the EMG and FLT outputs take the given levels.</summary>
         Public Function foSetStatusOutTest(ByVal active As Boolean, ByVal emgOn As Boolean, ByVal fltOn As Boolean) As Collection

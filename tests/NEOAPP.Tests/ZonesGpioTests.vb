@@ -125,6 +125,11 @@ Public Class GpioTests
             Ui.WaitUntil(Function() s.Neo.NeoConfig.systemStatus.Test_Mode)
             f.rbTestLedsOff.Checked = True
             Ui.WaitUntil(Function() Not s.Neo.NeoConfig.systemStatus.Test_Mode)
+            ' On, then the panel is left: the device's test lapses once the screen stops resending it.
+            f.rbTestLedsON.Checked = True
+            Ui.WaitUntil(Function() s.Neo.NeoConfig.systemStatus.Test_Mode)
+            Dim sys As formSystem = s.Open(Of formSystem)(s.Main.btnSystem)
+            Ui.WaitUntil(Function() sys.labelTestMode.Text = "False")
         End Using
     End Sub
 

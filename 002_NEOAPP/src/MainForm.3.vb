@@ -10,12 +10,12 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' A single handler serves every panel button. Nothing happens before initialisation, or when
-    ''' the same button is pressed again while its form is still embedded.
+    ''' the same button is pressed again while its form is still embedded and open.
     ''' </summary>
     Private Sub btnZoneManager_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEvents.Click, btnSystem.Click, btnZoneManager.Click, btnSerialPorts.Click, btnFlexnet.Click, btnAcsinet.Click, btnFileTransfer.Click, btnPresets.Click, btnGPIO.Click, btnETXComm.Click, btnMeasurements.Click, btnVumeters.Click, btnSupervision.Click, btnAudioMessages.Click, btnUdpClients.Click, btnDSPMonitor.Click, btnLogs.Click, btnDebugTools.Click, btnAesModule.Click, btnAesMonitor.Click
         Dim tempBool As Boolean = False
         If Not Iniciado Then Exit Sub
-        If sender.Equals(lastPressedButton) And (embeddedForm IsNot Nothing) Then Exit Sub
+        If sender.Equals(lastPressedButton) And (embeddedForm IsNot Nothing AndAlso Not embeddedForm.IsDisposed) Then Exit Sub
 
         If sender.Equals(btnZoneManager) Then
             If neo.NeoConfig.deviceInfo.master Then

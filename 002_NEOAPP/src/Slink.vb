@@ -122,7 +122,11 @@ Public Class Slink
         ' socket does not arm a new receive.
         socketIsConnected = False
         If udpSocket IsNot Nothing Then
-            udpSocket.Shutdown(SocketShutdown.Both)
+            ' After a 'port unreachable' reply the socket may refuse the shutdown; it is closed all the same.
+            Try
+                udpSocket.Shutdown(SocketShutdown.Both)
+            Catch ex As SocketException
+            End Try
             udpSocket.Close()
             udpSocket = Nothing
         End If

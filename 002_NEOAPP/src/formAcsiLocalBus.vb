@@ -644,6 +644,11 @@ Public Class formAcsiLocalBus
             dgDevices.Columns(colLinkStatus.Index).ReadOnly = True
             dgDevices.Columns(colMicStatus.Index).ReadOnly = True
             dgDevices.Columns(colFwVer.Index).ReadOnly = True
+            ' The editable columns: the designer sets them read-only too.
+            colInstalled.ReadOnly = False
+            colSupervision.ReadOnly = False
+            colAcsiType.ReadOnly = False
+            colAcsiDescription.ReadOnly = False
 
             ' Installed can be changed only in edit mode, so the column is shown only then.
             colInstalled.Visible = editModeActive 'solo se muestra en modo edicion

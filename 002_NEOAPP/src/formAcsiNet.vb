@@ -350,7 +350,10 @@ Public Class formAcsiNet
             UpdateACSINetSenderInfoOnDatagrid(senderId + 1)
         Next
 
-        ' only enable edit while the config is in edition
+        ' only enable edit while the config is in edition: read-only by cell, so that edit mode
+        ' can open the senders' cells alone (the designer's column setting would keep them all shut).
+        colDevSupervision.ReadOnly = False
+        colLock.ReadOnly = False
         For senderId As Integer = 0 To dgAcsinetDevices.RowCount - 1
             dgAcsinetDevices.Rows(senderId).Cells(colDevSupervision.Index).ReadOnly = True
             dgAcsinetDevices.Rows(senderId).Cells(colLock.Index).ReadOnly = True
@@ -779,6 +782,9 @@ Public Class formAcsiNet
         colDevInfo.ReadOnly = True
         colDevStatus.ReadOnly = True
         colDevTalking.ReadOnly = True
+        colDevPrio.ReadOnly = False
+        colDevVAvol.ReadOnly = False
+        colDevPAvol.ReadOnly = False
 
         For row = 0 To dgProfiles.RowCount - 1
             If editMode Then

@@ -14,6 +14,10 @@ Public Class formCustomTime
         ' This call is required by the designer.
         InitializeComponent()
 
+        ' Mono makes a day's cell as high as the font's height and leaves out a day whose line
+        ' is taller, as at the default 8.25 pt: at 8 pt every day shows and can be clicked.
+        calendar.Font = New Font(calendar.Font.FontFamily, 8)
+
         ' Neo
         neo = neoRef
 

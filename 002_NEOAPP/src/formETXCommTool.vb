@@ -609,6 +609,8 @@ nop:
             port_forms(i).GetPortConfig(ports_cfgs(i))
         Next
 
+        ' A tick still being edited counts.
+        dgVLANTable.EndEdit()
         ReDim vlans_cfg(dgVLANTable.Rows.Count - 1)
         For i = 0 To dgVLANTable.Rows.Count - 1
             dgrow = dgVLANTable.Rows(i)
@@ -1060,8 +1062,8 @@ nop:
     End Sub
 
     Private Sub formETXCommTool_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
-        ' Keeps 100 px below the register table and puts the dump button 4 px under it.
-        groupRegisterTable.Height = (Me.Height - groupRegisterTable.Location.Y - 100)
+        ' Keeps 100 px of its tab page below the register table and puts the dump button 4 px under it.
+        groupRegisterTable.Height = (TabPageRegisterAccess.Height - groupRegisterTable.Location.Y - 100)
         btnDumpRegisters.Location = New Point(btnDumpRegisters.Location.X, groupRegisterTable.Location.Y + groupRegisterTable.Height + 4)
     End Sub
 

@@ -108,7 +108,7 @@ Public Class formInputConfig
     '
     Private Sub Salir() Handles btnBack.Click
         On Error Resume Next
-        Me.Hide()
+        Me.Close()
         ' The form is disposed here. Handlers that still run afterwards must not rely on
         ' ControlesEQ.
         ControlesEQ = Nothing

@@ -105,6 +105,7 @@ Public Class formLogin
                 ' The level stays; the user may try again or cancel.
                 lblState.Text = "Invalid password"
                 txtPass.Clear()
+                txtPass.Focus()
             End If
         Else
             TryLogin(txtPass.Text)

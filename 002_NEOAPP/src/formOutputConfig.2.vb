@@ -84,7 +84,7 @@ Partial Public Class formOutputConfig
 
     Private Sub Salir() Handles btnBack.Click
         On Error Resume Next
-        Me.Hide()
+        Me.Close()
         ControlesEQ = Nothing
         Me.Dispose()
     End Sub

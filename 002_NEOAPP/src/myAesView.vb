@@ -229,10 +229,11 @@ Public Class myAesView
         If indexOfChViewToDelete.Equals(-1) Then
             Return False
         Else
-            ' The view is closed before it leaves the list. Controls.Clear in DrawChViews only
-            ' detaches it.
-            chViews.ElementAt(indexOfChViewToDelete).Close()
+            ' The view leaves the list before it is closed: closing it takes it out of its panel,
+            ' which resizes this view, and the redraw that follows must not put it back.
+            Dim view As chView = chViews.ElementAt(indexOfChViewToDelete)
             chViews.RemoveAt(indexOfChViewToDelete)
+            view.Close()
             Return True
         End If
     End Function
@@ -307,8 +308,9 @@ Public Class myAesView
         If indexOfChViewToDelete.Equals(-1) Then
             Return False
         Else
-            txChViews.ElementAt(indexOfChViewToDelete).Close()
+            Dim view As aesTxChView = txChViews.ElementAt(indexOfChViewToDelete)
             txChViews.RemoveAt(indexOfChViewToDelete)
+            view.Close()
             Return True
         End If
     End Function

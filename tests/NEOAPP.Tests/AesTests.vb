@@ -99,7 +99,11 @@ Public Class AesTests
         Using s As New AppSession(60121, ip:=IP)
             Dim v As myAesView = OpenView(s)
             Dim panel As Control = v.SplitContainer3.Panel2
+            Ui.Click(v.cb1)
             Ui.Click(v.cb3)
+            ' Channel 1 unticked: the redraw that follows shows channel 3 alone.
+            Ui.Click(v.cb1)
+            Ui.Pump(300)
             Dim ch As chView = panel.Controls.OfType(Of chView)().Single()
             Assert.Equal(3, ch.id)
             Ui.WaitUntil(Function() CLng(ch.lblAesCount.Text) > 0 AndAlso ch.lblAesLink.Text = "LINKED")
@@ -118,8 +122,21 @@ Public Class AesTests
             Assert.Equal({1, 2}, tx.Select(Function(t) CInt(t.id)))
             Ui.WaitUntil(Function() tx(0).lblTxEnable.Text = "ENABLED" AndAlso tx(1).lblTxEnable.Text = "DISABLED")
             Assert.Single(panel.Controls.OfType(Of aesTxChViewLabel)())
-            Ui.Click(v.cbTx2)
-            Assert.Equal(1, panel.Controls.OfType(Of aesTxChView)().Single().id)
+            Ui.Click(v.cbTx1)
+            Ui.Pump(300)
+            Assert.Equal(2, panel.Controls.OfType(Of aesTxChView)().Single().id)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MonitorKeepsAViewOfAnAddressWhereNothingAnswers()
+        Using s As New AppSession(60128, ip:=IP)
+            Dim f As formAesMonitor = s.Open(Of formAesMonitor)(s.Main.btnAesMonitor)
+            Dim v As myAesView = AddView(f, "127.0.0.14")
+            ' The link is tried again after 5 s; the view stays, with no link.
+            Ui.Pump(7000)
+            Assert.Same(v, f.SplitContainer1.Panel2.Controls.OfType(Of myAesView)().Single())
+            Assert.Equal("-", v.lblStatus.Text)
         End Using
     End Sub
 
@@ -247,6 +264,13 @@ Public Class AesTests
             Ui.Click(f.btnMonitor)
             Assert.False(f.SplitContainer1.Panel2.Visible)
             Assert.True(m.IsDisposed)
+
+            ' Back closes the panel; its side button opens it again.
+            Ui.Click(f.btnBack)
+            Assert.True(f.IsDisposed)
+            Dim again As Form = s.Open(Of Form)(s.Main.btnAesModule)
+            Assert.IsType(Of formAesModule)(again)
+            Assert.False(again.IsDisposed)
         End Using
     End Sub
 

@@ -214,6 +214,8 @@ Public Class DspTests
                     Ui.Click(d.btnBack)
                     Assert.True(d.IsDisposed)
                 End Sub)
+            ' The main window takes clicks again.
+            Assert.True(s.Main.Enabled)
         End Using
     End Sub
 
@@ -264,6 +266,7 @@ Public Class DspTests
                     d.GetType().GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(d, {New KeyEventArgs(Keys.Escape)})
                     Assert.True(d.IsDisposed)
                 End Sub)
+            Assert.True(s.Main.Enabled)
         End Using
     End Sub
 

@@ -37,11 +37,15 @@ Public Class EtxCommToolTests
             Assert.False(p(1).chkEnabled.Checked)
             f.dgVLANTable.Rows(1).Cells(f.colVLAN.Index).Value = "20"
             p(0).comboDefVlan.SelectedItem = CUShort(20)
+            ' Port B leaves VLAN 20 by a click on its tick, right before Apply.
+            Ui.ClickCell(f.dgVLANTable, 1, f.colPortB.Index)
             Assert.True(f.btnApply.Enabled)
             Ui.Click(f.btnApply)
             Dim etx As NEO240EN.sNEO240EN_ETX_COMM = s.Neo.NeoConfig.etx_comm
             Assert.Equal(2, etx.vlans.Length)
             Assert.Equal(20, CInt(etx.vlans(1).vlan_id))
+            Assert.False(etx.vlans(1).port_B_member)
+            Assert.True(etx.vlans(1).port_A_member)
             Assert.Equal(20, CInt(etx.ports(0).def_vlan))
             Assert.False(etx.ports(1).enabled)
             Assert.True(etx.ports(2).enabled)
@@ -132,6 +136,8 @@ Public Class EtxCommToolTests
             Dim f As formETXCommTool = Open(s)
             Dim regs As DataGridView = f.dgRegistersTable
             f.TopTabControl.SelectedTab = f.TabPageRegisterAccess
+            ' The dump button sits under the table, inside the tab page.
+            Assert.InRange(f.btnDumpRegisters.Bottom, f.groupRegisterTable.Bottom, f.TabPageRegisterAccess.ClientSize.Height)
             Ui.WaitUntil(Function() CStr(regs.Rows(0).Cells(f.colValue.Index).Value) = "0x95")
             Assert.Equal("0x00", CStr(regs.Rows(&H10).Cells(f.colValue.Index).Value))
 

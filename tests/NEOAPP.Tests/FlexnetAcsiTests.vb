@@ -442,10 +442,13 @@ Public Class AcsiNetTests
             Assert.Equal("Sender 2", f.dgAcsinetDevices.Rows(2).Cells(0).Value)
             Assert.Equal("Link Error", f.dgAcsinetDevices.Rows(2).Cells(f.colStatus.Index).Value)
 
-            ' The next edit starts from the device's values (UID 128 included); sender 2 loses its supervision.
+            ' The next edit starts from the device's values (UID 128 included); a click takes sender 2's
+            ' supervision off, while the receiver's tick takes no click.
             Ui.Click(f.MeldarelEditBarDomain.btnEdit)
             Assert.Equal(128D, f.numDomainUid.Value)
-            f.dgAcsinetDevices.Rows(2).Cells(f.colDevSupervision.Index).Value = False
+            Ui.ClickCell(f.dgAcsinetDevices, 2, f.colDevSupervision.Index)
+            Ui.ClickCell(f.dgAcsinetDevices, 0, f.colDevSupervision.Index)
+            Assert.False(CBool(f.dgAcsinetDevices.Rows(0).Cells(f.colDevSupervision.Index).Value))
             Ui.Click(f.MeldarelEditBarDomain.btnConfirm)
             Assert.Equal({1, 0}, s.Neo.NeoConfig.acsinetConfig.senderCfgFlagsList.Select(Function(b) CInt(b)))
             Ui.WaitUntil(Function() "<no-link>".Equals(f.dgAcsinetDevices.Rows(2).Cells(f.colStatus.Index).Value))
@@ -468,9 +471,9 @@ Public Class AcsiNetTests
             Ui.Click(f.MeldarelEditBarProfiles.btnEdit)
             Assert.False(f.dgProfiles.ReadOnly)
             Dim row As DataGridViewRow = f.dgProfiles.Rows(2)
-            row.Cells(f.colDevPrio.Index).Value = "40"
-            row.Cells(f.colDevPAvol.Index).Value = "-10"
-            row.Cells(f.colDevVAvol.Index).Value = "150"
+            Ui.TypeInCell(f.dgProfiles, 2, f.colDevPrio.Index, "40")
+            Ui.TypeInCell(f.dgProfiles, 2, f.colDevPAvol.Index, "-10")
+            Ui.TypeInCell(f.dgProfiles, 2, f.colDevVAvol.Index, "150")
 
             OnNextModal(Of formAcsiButtonsEdit)(Sub(d)
                                                      Assert.Equal(8, d.dgButtons.Rows.Count)
@@ -513,11 +516,11 @@ Public Class AcsiNetTests
             Assert.True(b.comboBusModes.Enabled)
             Assert.Equal(32, b.dgDevices.Rows.Count)
             Dim r As DataGridViewRow = BusRow(b, 3)
-            r.Cells(b.colInstalled.Index).Value = True
+            Ui.ClickCell(b.dgDevices, r.Index, b.colInstalled.Index)
             ' Installing turns supervision on and proposes a model.
             Assert.True(CBool(r.Cells(b.colSupervision.Index).Value))
             Assert.Equal("MPS8Z+", r.Cells(b.colAcsiType.Index).Value)
-            r.Cells(b.colAcsiDescription.Index).Value = "Desk"
+            Ui.TypeInCell(b.dgDevices, r.Index, b.colAcsiDescription.Index, "Desk")
             b.comboBusModes.SelectedIndex = 2
             b.chkDiscoverEnabled.Checked = False
             Ui.Click(f.MeldarelEditBarACSIBus.btnConfirm)
@@ -707,8 +710,8 @@ Public Class AcsiNetTests
             f.TabControl1.SelectedTab = f.TabPageLocalBus
             Dim b As formAcsiLocalBus = LocalBus(f)
             Ui.Click(f.MeldarelEditBarACSIBus.btnEdit)
-            BusRow(b, 4).Cells(b.colInstalled.Index).Value = True
-            BusRow(b, 6).Cells(b.colInstalled.Index).Value = True
+            Ui.ClickCell(b.dgDevices, BusRow(b, 4).Index, b.colInstalled.Index)
+            Ui.ClickCell(b.dgDevices, BusRow(b, 6).Index, b.colInstalled.Index)
             ' While editing the menu offers nothing.
             b.ContextMenuStrip1.Show(b.dgDevices, New Point(5, 5))
             Assert.False(b.ContextMenuStrip1.Items(0).Enabled)

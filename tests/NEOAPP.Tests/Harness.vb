@@ -112,6 +112,23 @@ Public Module Ui
         Return Function() seen
     End Function
 
+    ''' <summary>Clicks a grid cell with the mouse: a check box cell ticks or unticks unless it is read-only.</summary>
+    Public Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As Integer)
+        Dim r As Rectangle = grid.GetCellDisplayRectangle(col, row, False)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        For Each m As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            grid.GetType().GetMethod(m, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, New Object() {e})
+        Next
+    End Sub
+
+    ''' <summary>Types into a grid cell as the user does: a click, F2 (refused on a read-only cell), the text, Enter.</summary>
+    Public Sub TypeInCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As Integer, ByVal text As String)
+        ClickCell(grid, row, col)
+        Assert.True(grid.BeginEdit(True), "the cell takes no typing")
+        grid.EditingControl.Text = text
+        grid.EndEdit()
+    End Sub
+
     Public Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
         Dim all As New List(Of Control)
         For Each c As Control In parent.Controls

@@ -116,11 +116,13 @@ Public Class MainWindowTests
                 Assert.Contains("L3: level3", listed)
                 Assert.Contains("L6: level6", listed)
 
-                ' A wrong password keeps the level.
+                ' A wrong password keeps the level; the box has the keyboard again for the next try.
                 OnNext(Of formLogin)(Sub(f)
                                          f.txtPass.Text = "nope"
+                                         ' The mouse's click on OK takes the focus there.
+                                         f.btnOK.Focus()
                                          f.btnOK.PerformClick()
-                                         listed = f.lblState.Text
+                                         listed = f.lblState.Text & If(f.ActiveControl Is f.txtPass, "", " (focus elsewhere)")
                                          f.btnCancel.PerformClick()
                                      End Sub)
                 ClickMenu(m.ChangeAccessLevelToolStripMenuItem)

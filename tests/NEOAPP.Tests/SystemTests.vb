@@ -121,6 +121,38 @@ Public Class SystemTests
         End Using
     End Sub
 
+    ''' <summary>The dark pixels of a control as the screen shows it.</summary>
+    Private Shared Function DarkPixels(ByVal c As Control) As Integer
+        Using bmp As New Bitmap(c.Width, c.Height)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.CopyFromScreen(c.PointToScreen(Point.Empty), Point.Empty, c.Size)
+            End Using
+            Dim n As Integer = 0
+            For x As Integer = 0 To bmp.Width - 1
+                For y As Integer = 0 To bmp.Height - 1
+                    If bmp.GetPixel(x, y).GetBrightness() < 0.3F Then n += 1
+                Next
+            Next
+            Return n
+        End Using
+    End Function
+
+    ''' <summary>Clicks the calendar with the mouse where its hit test finds what is wanted.</summary>
+    Private Shared Sub ClickCalendar(ByVal cal As MonthCalendar, ByVal wanted As Func(Of MonthCalendar.HitTestInfo, Boolean))
+        For y As Integer = 0 To cal.Height - 1 Step 2
+            For x As Integer = 0 To cal.Width - 1 Step 2
+                If wanted(cal.HitTest(x, y)) Then
+                    Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
+                    For Each m As String In {"OnMouseDown", "OnMouseUp"}
+                        GetType(MonthCalendar).GetMethod(m, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(cal, New Object() {e})
+                    Next
+                    Return
+                End If
+            Next
+        Next
+        Throw New Exception("nothing of the calendar to click")
+    End Sub
+
     <Fact>
     Public Sub ClockCustomTimeUpdateNowAndRtcAdjust()
         Using s As New AppSession(61004, ip:=Ip)
@@ -139,16 +171,23 @@ Public Class SystemTests
             s.Neo.foGetDeviceTime(t, 500)
             Assert.Equal(2020, t.Year)
 
-            ' Custom time: the day from the calendar, the time of day the device had.
+            ' Custom time: the day the user picks on the calendar (the 20th of next month), the time of
+            ' day the device had. The calendar shows its days: their digits darken it.
+            Dim picked As Date = New Date(Date.Today.Year, Date.Today.Month, 20).AddMonths(1)
+            Dim inked As Integer
             OnNextModal(Of formCustomTime)(Sub(d)
-                                               d.calendar.SetDate(New Date(2031, 6, 15))
+                                               Ui.Pump(300)
+                                               inked = DarkPixels(d.calendar)
+                                               ClickCalendar(d.calendar, Function(h) h.HitArea = MonthCalendar.HitArea.NextMonthButton)
+                                               ClickCalendar(d.calendar, Function(h) h.HitArea = MonthCalendar.HitArea.Date AndAlso h.Time = picked)
                                                Ui.Click(d.btnOK)
                                            End Sub)
             Ui.Click(f.btnCustomTime)
+            Assert.True(inked > 900, inked & " dark pixels")
             s.Neo.foGetDeviceTime(t, 500)
-            Assert.Equal(New Date(2031, 6, 15), t.Date)
+            Assert.Equal(picked, t.Date)
             Assert.Equal(10, t.Hour)
-            Ui.WaitUntil(Function() f.labelDateTime.Text.Contains("2031"))
+            Ui.WaitUntil(Function() f.labelDateTime.Text.Contains(picked.ToShortDateString()))
 
             ' Update now: the device takes this machine's time and the clock turns black.
             Ui.Click(f.btnUpdateDateTime)

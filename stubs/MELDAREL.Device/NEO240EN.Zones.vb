@@ -1334,13 +1334,18 @@ Namespace MELDAREL.Device
             Dim r As Collection = Checked(True)
             If r("state") <> NEO_RESULT.NEO_SUCCESS Then Return r
             Dim cfg As NEO_CONFIG = NeoConfig
-            SyncLock cfg
-                If cfg.overrideTestTimer Is Nothing Then cfg.overrideTestTimer = New Timer(AddressOf EndOverrideTest, cfg, Timeout.Infinite, Timeout.Infinite)
-                cfg.overrideTestTimer.Change(OVERRIDE_TEST_TIMEOUT_MS, Timeout.Infinite)
-            End SyncLock
+            ArmLapse(cfg, cfg.overrideTestTimer, AddressOf EndOverrideTest, True)
             SetRelays(cfg, mask)
             Return r
         End Function
+
+        ''' <summary>Arms (or stops) a test's lapse: unless sent again within OVERRIDE_TEST_TIMEOUT_MS, the test ends.</summary>
+        Private Shared Sub ArmLapse(ByVal cfg As NEO_CONFIG, ByRef timer As Timer, ByVal lapse As TimerCallback, ByVal armed As Boolean)
+            SyncLock cfg
+                If timer Is Nothing Then timer = New Timer(lapse, cfg, Timeout.Infinite, Timeout.Infinite)
+                timer.Change(If(armed, OVERRIDE_TEST_TIMEOUT_MS, Timeout.Infinite), Timeout.Infinite)
+            End SyncLock
+        End Sub
 
         Private Sub EndOverrideTest(ByVal state As Object)
             SetRelays(CType(state, NEO_CONFIG), 0)
@@ -1365,10 +1370,7 @@ Namespace MELDAREL.Device
             Dim r As Collection = Checked(True)
             If r("state") <> NEO_RESULT.NEO_SUCCESS Then Return r
             Dim cfg As NEO_CONFIG = NeoConfig
-            SyncLock cfg
-                If cfg.systemTestTimer Is Nothing Then cfg.systemTestTimer = New Timer(Sub(c) SetSystemTest(CType(c, NEO_CONFIG), False), cfg, Timeout.Infinite, Timeout.Infinite)
-                cfg.systemTestTimer.Change(If(active, OVERRIDE_TEST_TIMEOUT_MS, Timeout.Infinite), Timeout.Infinite)
-            End SyncLock
+            ArmLapse(cfg, cfg.systemTestTimer, Sub(c) SetSystemTest(CType(c, NEO_CONFIG), False), active)
             SetSystemTest(cfg, active)
             Return r
         End Function

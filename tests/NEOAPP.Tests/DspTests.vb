@@ -28,7 +28,7 @@ Public Class DspTests
     End Sub
 
     ''' <summary>Moves a slider as the user drags it: the value, then its Scroll event.</summary>
-    Private Shared Sub Drag(ByVal bar As TrackBar, ByVal value As Integer)
+    Friend Shared Sub Drag(ByVal bar As TrackBar, ByVal value As Integer)
         bar.Value = value
         Raise(bar, "OnScroll")
     End Sub

@@ -115,9 +115,14 @@ Public Module Ui
     ''' <summary>Clicks a grid cell with the mouse: a check box cell ticks or unticks unless it is read-only.</summary>
     Public Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As Integer)
         Dim r As Rectangle = grid.GetCellDisplayRectangle(col, row, False)
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        ClickAt(grid, r.X + r.Width \ 2, r.Y + r.Height \ 2)
+    End Sub
+
+    ''' <summary>A left click of the mouse at this point of the control: down, up, click.</summary>
+    Public Sub ClickAt(ByVal ctrl As Control, ByVal x As Integer, ByVal y As Integer)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
         For Each m As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
-            grid.GetType().GetMethod(m, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, New Object() {e})
+            ctrl.GetType().GetMethod(m, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctrl, New Object() {e})
         Next
     End Sub
 

@@ -601,10 +601,6 @@ Public Class MainWindowTests
             d.Show()
             Ui.WaitUntil(Function() d.labelToneLevel.Text = "-100")
             Ui.Click(d.rbToneOn)
-            Dim toneLevel = Sub(db As Integer)
-                                d.scrollToneLevel.Value = db
-                                GetType(TrackBar).GetMethod("OnScroll", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(d.scrollToneLevel, {EventArgs.Empty})
-                            End Sub
             Dim shows = Sub(voltage As String, current As String, level As String)
                             Dim f As formMeasurements = s.Open(Of formMeasurements)(m.btnMeasurements)
                             Dim row = Function(r As Integer) Enumerable.Range(0, 4).Select(Function(c) CStr(f.dgMeasurements.Rows(r).Cells(c).Value)).ToArray()
@@ -614,10 +610,10 @@ Public Class MainWindowTests
                             Assert.Equal(level, v.tlpOutputs.GetControlFromPosition(2, 1).Text)
                             Assert.All({v.tlpOutputs.GetControlFromPosition(2, 0), v.tlpOutputs.GetControlFromPosition(2, 7), v.tlpInputs.GetControlFromPosition(2, 1)}, Sub(l) Assert.Equal("---", l.Text))
                         End Sub
-            toneLevel(-10)
+            DspTests.Drag(d.scrollToneLevel, -10)
             shows("31.6", "0.32", "-10 dB")
             Assert.Equal(50, CType(CType(s.Panel, formVumeters).tlpOutputs.GetControlFromPosition(1, 1), ProgressBar).Value)
-            toneLevel(-20)
+            DspTests.Drag(d.scrollToneLevel, -20)
             shows("10.0", "0.10", "-20 dB")
             Ui.Click(d.btnMuteON)
             shows("0.0", "0.00", "---")

@@ -142,10 +142,7 @@ Public Class SystemTests
         For y As Integer = 0 To cal.Height - 1 Step 2
             For x As Integer = 0 To cal.Width - 1 Step 2
                 If wanted(cal.HitTest(x, y)) Then
-                    Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
-                    For Each m As String In {"OnMouseDown", "OnMouseUp"}
-                        GetType(MonthCalendar).GetMethod(m, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(cal, New Object() {e})
-                    Next
+                    Ui.ClickAt(cal, x, y)
                     Return
                 End If
             Next

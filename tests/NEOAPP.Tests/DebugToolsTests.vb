@@ -28,13 +28,6 @@ Public Class DebugToolsTests
         GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, New Object() {New DataGridViewCellEventArgs(col, row)})
     End Sub
 
-    Private Shared Sub SelectRows(ByVal grid As DataGridView, ByVal ParamArray rows() As Integer)
-        grid.ClearSelection()
-        For Each r As Integer In rows
-            grid.Rows(r).Selected = True
-        Next
-    End Sub
-
     <Fact>
     Public Sub PageOpensEachToolRunsDebugCommandsAndListsLogEntries()
         Using s As New AppSession(SIME_PORT, ip:=IP)
@@ -82,7 +75,7 @@ Public Class DebugToolsTests
             zones.Rows(0).Cells(1).Value = -20
             Assert.Equal(-20, CInt(s.Neo.NeoConfig.zm.zones(0).gain))
 
-            SelectRows(zones, 0, 1)
+            Ui.SelectRows(zones, 0, 1)
             Ui.Click(sime.btn1dBDown)
             Assert.Equal(-21, CInt(s.Neo.NeoConfig.zm.zones(0).gain))
             Assert.Equal(-1, CInt(s.Neo.NeoConfig.zm.zones(1).gain))
@@ -109,7 +102,7 @@ Public Class DebugToolsTests
             Ui.WaitUntil(Function() zones.RowCount > 3)
 
             ' A local source to zone 1, one route per call.
-            SelectRows(zones, 0)
+            Ui.SelectRows(zones, 0)
             sime.numNeoSource.Value = 12
             Ui.Click(sime.btnRouteNeoSource)
             Assert.True(sz(0).routed AndAlso sz(0).route.src_isLocalSrc)
@@ -118,7 +111,7 @@ Public Class DebugToolsTests
             Ui.WaitUntil(Function() CInt(zones.Rows(0).Cells(3).Value) = 12)
 
             ' A Sime source to zones 3 and 4 in one multi-route.
-            SelectRows(zones, 2, 3)
+            Ui.SelectRows(zones, 2, 3)
             sime.chkUseMultiRoute.Checked = True
             sime.numSimeId.Value = 77
             sime.numSourceChannel.Value = 2
@@ -128,7 +121,7 @@ Public Class DebugToolsTests
             Assert.Equal(2, CInt(sz(3).route.src_channel))
             Ui.WaitUntil(Function() CInt(zones.Rows(2).Cells(4).Value) = 77 AndAlso CInt(zones.Rows(3).Cells(4).Value) = 77)
 
-            SelectRows(zones, 0)
+            Ui.SelectRows(zones, 0)
             Ui.Click(sime.btnUnroute)
             Assert.False(sz(0).routed)
             Assert.True(sz(2).routed)
@@ -343,7 +336,7 @@ Public Class DebugToolsTests
             s.Neo.foSetRemoteMaintenance(True)
             Ui.WaitUntil(Function() sime.textEvents.Text.Contains("EMG Status Activated"))
             Assert.Equal(Color.Red, sime.LabelEMG.ForeColor)
-            SelectRows(sime.dgZones, 0)
+            Ui.SelectRows(sime.dgZones, 0)
             Ui.Click(sime.btnRouteNeoSource)
             Ui.Click(sime.btn1dBDown)
             sime.dgZones.Rows(1).Cells(1).Value = -10

@@ -21,13 +21,6 @@ Public Class EventsTests
         Ui.WaitUntil(Function() f.SplitContainerEventsTab.Panel1.Enabled)
     End Sub
 
-    Private Shared Sub SelectRows(ByVal grid As DataGridView, ByVal ParamArray rows() As Integer)
-        grid.ClearSelection()
-        For Each r As Integer In rows
-            grid.Rows(r).Selected = True
-        Next
-    End Sub
-
     ''' <summary>Clicks an item of a context menu (its ItemClicked, which PerformClick does not raise under Mono).</summary>
     Private Shared Sub MenuClick(ByVal strip As ContextMenuStrip, ByVal item As ToolStripItem)
         strip.GetType().GetMethod("OnItemClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(strip, New Object() {New ToolStripItemClickedEventArgs(item)})
@@ -192,7 +185,7 @@ Public Class EventsTests
             Assert.Equal({"T01", "Morning", "From 08:00:00 to 09:30:00"}, {f.datagridTriggers.Rows(1).Cells(1).Value, f.datagridTriggers.Rows(1).Cells(3).Value, f.datagridTriggers.Rows(1).Cells(5).Value})
 
             ' Edited into a single instant: read back into the panel with a double click, changed, saved.
-            SelectRows(f.datagridTriggers, 1)
+            Ui.SelectRows(f.datagridTriggers, 1)
             DoubleClick(f.datagridTriggers)
             Assert.True(f.rbTrigTimePeriod.Checked)
             Assert.Equal(30D, f.numTimeFinishMin.Value)
@@ -203,7 +196,7 @@ Public Class EventsTests
             Assert.Equal("T01", s.Neo.NeoConfig.events.tInstalled(1).code)
 
             ' Auto-conditions from the grid menu: one OR condition of both triggers.
-            SelectRows(f.datagridTriggers, 0, 1)
+            Ui.SelectRows(f.datagridTriggers, 0, 1)
             Assert.True(MenuOpens(f.CommonContextMenuStrip))
             Assert.True(f.ToolStripMenuItemGenORCond.Enabled)
             MenuClick(f.CommonContextMenuStrip, f.ToolStripMenuItemGenORCond)
@@ -241,7 +234,7 @@ Public Class EventsTests
             Assert.Contains("G01 AND NOT G02", CStr(f.datagridConditions.Rows(0).Cells(3).Value).Replace("  ", " "))
 
             ' Read back into the editor, changed to G01 OR G02 and saved over it.
-            SelectRows(f.datagridConditions, 0)
+            Ui.SelectRows(f.datagridConditions, 0)
             DoubleClick(f.datagridConditions)
             Assert.Equal("G01 AND NOT G02", f.txtExprBuilding.Text)
             Ui.Click(f.btnExprReset)
@@ -289,14 +282,14 @@ Public Class EventsTests
             f.checkMsgLoop.Checked = True
             Assert.False(f.numMsgRepetitions.Enabled)
             f.txtActionName.Text = "Alarm"
-            SelectRows(f.datagridActions, 0)
+            Ui.SelectRows(f.datagridActions, 0)
             Ui.Click(f.btnEditAction)
             Ui.WaitUntil(Function() CStr(f.datagridActions.Rows(0).Cells(3).Value) = "Alarm")
             Assert.Equal("Play EM in a loop on player 1", f.datagridActions.Rows(0).Cells(5).Value)
             Assert.Equal(2, s.Neo.NeoConfig.events.aCount)
 
             ' The delay read back into its editor.
-            SelectRows(f.datagridActions, 1)
+            Ui.SelectRows(f.datagridActions, 1)
             DoubleClick(f.datagridActions)
             Assert.Equal(8, f.lbAAvailable.SelectedIndex)
             Assert.Equal({1D, 30D}, {f.numDelayMin.Value, f.numDelaySec.Value})
@@ -342,7 +335,7 @@ Public Class EventsTests
             f.cbEventRetType.SelectedItem = "Single"
             Assert.False(f.cbOutConditions.Enabled)
             f.chkEventSeqLoop.Checked = True
-            SelectRows(f.datagridEvents, 0)
+            Ui.SelectRows(f.datagridEvents, 0)
             Ui.Click(f.btnEditEvent)
             Ui.WaitUntil(Function() CStr(f.datagridEvents.Rows(0).Cells(9).Value) = "Single")
             Assert.Equal("Loop", f.datagridEvents.Rows(0).Cells(10).Value)
@@ -368,7 +361,7 @@ Public Class EventsTests
 
             ' Outside the editor: launch and stop the event.
             f.TabControl1.SelectedTab = f.TabPageEvents
-            SelectRows(f.datagridEvents, 0)
+            Ui.SelectRows(f.datagridEvents, 0)
             Assert.True(MenuOpens(menu))
             Assert.True(f.ToolStripMenuItemLaunch.Enabled AndAlso f.ToolStripMenuItemEnterEditMode.Enabled)
             Assert.False(f.ToolStripMenuItemClear.Enabled)
@@ -394,13 +387,13 @@ Public Class EventsTests
 
             ' Clear all conditions, then the trigger.
             f.TabControl1.SelectedTab = f.TabPageCond
-            SelectRows(f.datagridConditions, 0)
+            Ui.SelectRows(f.datagridConditions, 0)
             Assert.True(MenuOpens(menu))
             Assert.Equal("Clear All Conditions", f.ToolStripMenuItemClearAll.Text)
             MenuClick(menu, f.ToolStripMenuItemClearAll)
             Ui.WaitUntil(Function() f.datagridConditions.Rows.Count = 0)
             f.TabControl1.SelectedTab = f.TabPageTrig
-            SelectRows(f.datagridTriggers, 0)
+            Ui.SelectRows(f.datagridTriggers, 0)
             MenuClick(menu, f.ToolStripMenuItemClear)
             Ui.WaitUntil(Function() f.datagridTriggers.Rows.Count = 0)
             Assert.Equal({0, 0, 1, 0}, {s.Neo.NeoConfig.events.tCount, s.Neo.NeoConfig.events.cCount, s.Neo.NeoConfig.events.aCount, s.Neo.NeoConfig.events.eCount})
@@ -497,7 +490,7 @@ Public Class EventsTests
 
             ' One cleared from the grid: 99 are kept.
             f.TabControl1.SelectedTab = f.TabPageCond
-            SelectRows(f.datagridConditions, 99)
+            Ui.SelectRows(f.datagridConditions, 99)
             MenuClick(f.CommonContextMenuStrip, f.ToolStripMenuItemClear)
             Ui.WaitUntil(Function() f.txtConditionsCount.Text = "99")
             Assert.Equal(Color.Black, f.txtConditionsCount.ForeColor)
@@ -581,7 +574,7 @@ Public Class EventsTests
             Assert.Equal("ACSI type 2, address 3, button 5", f.datagridTriggers.Rows(0).Cells(5).Value)
 
             f.lbAcsiType.SelectedIndex = 0
-            SelectRows(f.datagridTriggers, 0)
+            Ui.SelectRows(f.datagridTriggers, 0)
             DoubleClick(f.datagridTriggers)
             Assert.Equal(BrandText("MPS8Z+"), f.lbAcsiType.SelectedItem)
             Assert.Equal(5, f.lbAcsiButton.SelectedIndex)
@@ -625,7 +618,7 @@ Public Class EventsTests
             ' Each read back into its panel (a blank panel first).
             Dim read = Sub(row As Integer)
                            f.lbTriggerType.SelectedIndex = 0
-                           SelectRows(f.datagridTriggers, row)
+                           Ui.SelectRows(f.datagridTriggers, row)
                            DoubleClick(f.datagridTriggers)
                        End Sub
             read(1)
@@ -686,7 +679,7 @@ Public Class EventsTests
             Dim read = Sub(row As Integer)
                            f.lbAAvailable.SelectedIndex = 9
                            f.lbOp2Index.ClearSelected()
-                           SelectRows(f.datagridActions, row)
+                           Ui.SelectRows(f.datagridActions, row)
                            DoubleClick(f.datagridActions)
                        End Sub
             read(0)

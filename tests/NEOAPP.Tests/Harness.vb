@@ -81,11 +81,11 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' Answers the next modal dialog by clicking its button with this text; for a file dialog,
+    ''' Answers the next modal dialog (with this caption, when given) by clicking its button with this text; for a file dialog,
     ''' fileName is typed into its file name box first. The function it gives tells the dialog's
     ''' "caption: text" once it is answered, Nothing before.
     ''' </summary>
-    Public Function AnswerNextDialog(ByVal buttonText As String, Optional ByVal fileName As String = Nothing, Optional ByVal typed As String = Nothing) As Func(Of String)
+    Public Function AnswerNextDialog(ByVal buttonText As String, Optional ByVal fileName As String = Nothing, Optional ByVal typed As String = Nothing, Optional ByVal caption As String = Nothing) As Func(Of String)
         Dim seen As String = Nothing
         Dim t As New Timer With {.Interval = 100}
         Dim expires As Date = Date.Now.AddSeconds(30)
@@ -93,7 +93,7 @@ Public Module Ui
                                ' An answer no dialog took is dropped, so it can't answer a later test's dialog.
                                If Date.Now > expires Then t.Stop() : Return
                                For Each f As Form In Application.OpenForms
-                                   If f.Modal Then
+                                   If f.Modal AndAlso (caption Is Nothing OrElse f.Text = caption) Then
                                        If fileName IsNot Nothing Then AllControls(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
                                        If typed IsNot Nothing Then AllControls(f).OfType(Of TextBox)().First(Function(c) c.Visible AndAlso c.Enabled).Text = typed
                                        For Each b As Button In AllControls(f).OfType(Of Button)()
@@ -116,6 +116,13 @@ Public Module Ui
     Public Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As Integer)
         Dim r As Rectangle = grid.GetCellDisplayRectangle(col, row, False)
         ClickAt(grid, r.X + r.Width \ 2, r.Y + r.Height \ 2)
+    End Sub
+
+    Public Sub SelectRows(ByVal grid As DataGridView, ByVal ParamArray rows() As Integer)
+        grid.ClearSelection()
+        For Each r As Integer In rows
+            grid.Rows(r).Selected = True
+        Next
     End Sub
 
     ''' <summary>A left click of the mouse at this point of the control: down, up, click.</summary>

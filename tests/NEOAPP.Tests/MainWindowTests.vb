@@ -31,31 +31,6 @@ Public Class MainWindowTests
         tm.Start()
     End Sub
 
-    ''' <summary>Answers the next message box with this caption by its button; its caption and text are added to seen.</summary>
-    Private Shared Sub Answer(ByVal caption As String, ByVal button As String, ByVal seen As List(Of String), Optional ByVal ms As Integer = 15000)
-        Dim tm As New Timer With {.Interval = 100}
-        Dim until As Date = Date.Now.AddMilliseconds(ms)
-        AddHandler tm.Tick, Sub()
-                                For Each f As Form In Application.OpenForms
-                                    If f.Modal AndAlso f.Text = caption Then
-                                        For Each b As Button In Ui.AllControls(f).OfType(Of Button)()
-                                            If b.Text.Replace("&", "") = button Then
-                                                tm.Stop()
-                                                tm.Dispose()
-                                                seen.Add(caption)
-                                                Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                                                If text IsNot Nothing Then seen.Add(CStr(text.GetValue(f)))
-                                                b.PerformClick()
-                                                Return
-                                            End If
-                                        Next
-                                    End If
-                                Next
-                                If Date.Now > until Then tm.Stop() : tm.Dispose()
-                            End Sub
-        tm.Start()
-    End Sub
-
     Private Shared Sub ClickMenu(ByVal item As ToolStripMenuItem)
         item.PerformClick()
         Ui.Pump(100)
@@ -103,7 +78,6 @@ Public Class MainWindowTests
     Public Sub AccessLevelMenuChangesRemembersForgetsAndShowsPasswords()
         Try
             Dim listed As String = Nothing
-            Dim seen As New List(Of String)
             Using s As New AppSession(60502, connect:=False, ip:=IP)
                 Dim m As MainForm = s.Main
                 ' Level 6 lists the level passwords (the menu shows its items from the window's next refresh).
@@ -135,9 +109,9 @@ Public Class MainWindowTests
                                          f.chkRemember.Checked = True
                                          f.btnOK.PerformClick()
                                      End Sub)
-                Answer("Information", "OK", seen)
+                Dim said As Func(Of String) = Ui.AnswerNextDialog("OK", caption:="Information")
                 ClickMenu(m.ChangeAccessLevelToolStripMenuItem)
-                Assert.Contains("Information", seen)
+                Assert.NotNull(said())
                 Assert.Contains("(Access level: L4)", m.Text)
                 Assert.Equal("User's access level changed to L4", m.lblGlobalInfo.Text)
                 Assert.True(m.btnUdpClients.Visible)
@@ -157,9 +131,9 @@ Public Class MainWindowTests
                 Assert.Contains("(Access level: L4)", main.Text)
                 Ui.WaitUntil(Function() main.ForgetPasswordToolStripMenuItem1.Enabled)
                 ' Forget removes it from the configuration file.
-                Answer("Warning", "OK", seen)
+                Dim warned As Func(Of String) = Ui.AnswerNextDialog("OK", caption:="Warning")
                 ClickMenu(main.ForgetPasswordToolStripMenuItem1)
-                Assert.Contains("Warning", seen)
+                Assert.NotNull(warned())
                 Assert.DoesNotContain(File.ReadAllLines(ConfigFile), Function(l) l.StartsWith("hash="))
                 Assert.True(main.RememberPasswordToolStripMenuItem.Enabled)
                 Assert.False(main.ForgetPasswordToolStripMenuItem1.Enabled)
@@ -247,39 +221,35 @@ Public Class MainWindowTests
             Assert.False(s.Main.btnSystem.Enabled)
         End Using
         ' Level 5 is asked; Yes connects anyway.
-        Dim seen As New List(Of String)
         Using s As New AppSession(60507, password:="level5", connect:=False, ip:=IP, deviceOptions:={"--etxfw", "307"})
-            Answer("Firmware Version Warning", "Yes", seen)
+            Dim said As Func(Of String) = Ui.AnswerNextDialog("Yes", caption:="Firmware Version Warning")
             s.Connect()
-            Assert.Contains("Firmware Version Warning", seen)
+            Assert.NotNull(said())
             Assert.False(s.Main.panelNotCompatible.Visible)
         End Using
         ' Level 5 on an older firmware is told once that a newer one exists.
-        seen.Clear()
         Using s As New AppSession(60508, password:="level5", connect:=False, ip:=IP, deviceOptions:={"--etxfw", "305"})
-            Answer("Firmware Version Warning", "OK", seen)
+            Dim said As Func(Of String) = Ui.AnswerNextDialog("OK", caption:="Firmware Version Warning")
             s.Connect()
-            Assert.Equal({"Firmware Version Warning", "A new firmware is available for this Neo device. Please update to the latest version."}, seen)
+            Assert.Equal("Firmware Version Warning: A new firmware is available for this Neo device. Please update to the latest version.", said())
             Assert.False(s.Main.panelNotCompatible.Visible)
         End Using
     End Sub
 
     <Fact>
     Public Sub DeviceDateTimeMismatchIsOfferedAndSetOnYes()
-        Dim seen As New List(Of String)
         Using s As New AppSession(60509, connect:=False, ip:=IP)
             Dim d As NEO240EN = OtherClient(s)
             d.foSetTime(Date.Now.AddHours(-3))
-            Answer("Date-time mismatch", "No", seen)
+            Dim said As Func(Of String) = Ui.AnswerNextDialog("No", caption:="Date-time mismatch")
             s.Connect()
-            Assert.Contains("Date-time mismatch", seen)
+            Assert.NotNull(said())
             Assert.True(DeviceTimeError(d) > 3000)
 
             Ui.Click(s.Main.btnConnect)
-            seen.Clear()
-            Answer("Date-time mismatch", "Yes", seen)
+            said = Ui.AnswerNextDialog("Yes", caption:="Date-time mismatch")
             s.Connect()
-            Assert.Contains("Date-time mismatch", seen)
+            Assert.NotNull(said())
             Assert.True(DeviceTimeError(d) < 5)
             d.Dispose()
         End Using
@@ -489,7 +459,7 @@ Public Class MainWindowTests
     Public Sub PresetsAreListedRecalledImportedUnderAChosenIdAndDeleted()
         Dim file As String = Path.Combine(TestFiles(), "Evening.preset")
         IO.File.WriteAllBytes(file, {1, 2, 3, 4})
-        Dim seen As New List(Of String)
+        Dim asked As Func(Of String) = Nothing
         Using s As New AppSession(60515, ip:=IP)
             Dim m As MainForm = s.Main
             Dim d As NEO240EN = OtherClient(s)
@@ -520,11 +490,11 @@ Public Class MainWindowTests
             PickFile(p.OpenFileDialog1, file)
             OnNext(Of formImportPreset)(Sub(f)
                                             f.customID.Value = 1
-                                            Answer("Import Preset", "Cancel", seen)
+                                            asked = Ui.AnswerNextDialog("Cancel", caption:="Import Preset")
                                             f.btnOK.PerformClick()
                                         End Sub)
             Ui.Click(p.btnImport)
-            Assert.Contains("Import Preset", seen)
+            Assert.NotNull(asked())
             Assert.Equal("Morning", d.NeoConfig.presets(0).name)
 
             ' Delete, confirmed.
@@ -625,14 +595,13 @@ Public Class MainWindowTests
     Public Sub DeviceEventsAreShownInMessageBoxes()
         Dim file As String = Path.Combine(TestFiles(), "event.txt")
         IO.File.WriteAllText(file, "event")
-        Dim seen As New List(Of String)
         Using s As New AppSession(60519, ip:=IP)
-            Answer("Info", "OK", seen)
+            Dim info As Func(Of String) = Ui.AnswerNextDialog("OK", caption:="Info")
             Assert.Equal(1, CInt(s.Neo.foUdpFileWriteToETXSD(file)("state")))
-            Ui.WaitUntil(Function() seen.Contains("File transfer success"))
-            Answer("Error", "OK", seen)
+            Ui.WaitUntil(Function() info() = "Info: File transfer success")
+            Dim [error] As Func(Of String) = Ui.AnswerNextDialog("OK", caption:="Error")
             s.Neo.foUdpFileWriteToETXSD(Path.Combine(TestFiles(), "missing-file.txt"))
-            Ui.WaitUntil(Function() seen.Contains("File transfer denied: read error"))
+            Ui.WaitUntil(Function() [error]() = "Error: File transfer denied: read error")
         End Using
     End Sub
 

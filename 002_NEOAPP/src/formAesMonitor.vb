@@ -137,10 +137,14 @@ Public Class formAesMonitor
     ''' </summary>
     Private Sub DrawAesViews() Handles Me.Resize
 
+        ' The panel's layout is held while the views are placed: it resizes them, and their Resize
+        ' would redraw again.
+        SplitContainer1.Panel2.SuspendLayout()
+
         'Clear all aes view
         Me.SplitContainer1.Panel2.Controls.Clear()
 
-        If AesViews Is Nothing Then Exit Sub
+        If AesViews Is Nothing Then SplitContainer1.Panel2.ResumeLayout(False) : Exit Sub
 
         ' Set spacing between each AES View.
         Dim spacing As Integer = 5
@@ -181,6 +185,8 @@ Public Class formAesMonitor
             SplitContainer1.Panel2.Controls.Add(aesView)
 
         Next
+
+        SplitContainer1.Panel2.ResumeLayout(False)
 
     End Sub
 

@@ -770,7 +770,7 @@ Namespace MELDAREL.Device
                         result = x
                     Case EV_ACTION.SET_EXTERNAL_FAULT
                         Dim x As New sT_Action_Set_External_Fault With {.name = a.name, .desc = a.desc, .enable = r.ReadBoolean(), .errors = ReadList(r)}
-                        x.info = "External faults " & ListText(x.errors) & If(x.enable, " on", " off")
+                        x.info = "External faults " & ZonesText(x.errors) & If(x.enable, " on", " off")
                         result = x
                     Case Else
                         Return Nothing
@@ -786,7 +786,7 @@ Namespace MELDAREL.Device
             Return String.Join(",", list)
         End Function
 
-        ''' <summary>Zones go from 0 in an action and show from 1, as the screen lists them.</summary>
+        ''' <summary>Zones and external faults go from 0 in an action and show from 1, as the screen lists them.</summary>
         Private Shared Function ZonesText(ByVal zones() As UShort) As String
             Return String.Join(",", zones.Select(Function(z) z + 1))
         End Function

@@ -141,6 +141,35 @@ Public Class AesTests
     End Sub
 
     <Fact>
+    Public Sub MonitorDrawsTwoViewsAndAThirdAfterOneIsRemoved()
+        Using s As New AppSession(60129, ip:=IP)
+            Dim f As formAesMonitor = s.Open(Of formAesMonitor)(s.Main.btnAesMonitor)
+            Dim panel As Control = f.SplitContainer1.Panel2
+            ' A redraw that keeps raising itself is stopped here, so the test fails instead of hanging.
+            Dim added As Integer = 0
+            AddHandler panel.ControlAdded, Sub()
+                                               added += 1
+                                               If added > 50 Then Throw New Exception("the views are redrawn without end")
+                                           End Sub
+            Dim views As New List(Of myAesView)
+            For Each address As String In {IP, "127.0.0.14", "127.0.0.15"}
+                f.textBoxIp.Text = address
+                Key(f.textBoxIp, Keys.D5, up:=True)
+                Ui.Click(f.btnIp)
+                Ui.Pump(300)
+                views.Add(panel.Controls.OfType(Of myAesView)().Last())
+                If views.Count = 2 Then Ui.Click(views(1).btnClose)
+            Next
+            Assert.Equal({views(0), views(2)}, panel.Controls.OfType(Of myAesView)())
+            ' Placed by the sizes they keep: the third view below the first, not over it.
+            Assert.True(views(2).Top > views(0).Bottom, views(0).Bounds.ToString() & " " & views(2).Bounds.ToString())
+            Assert.True(added < 10, added & " views added")
+            Dim count As String = views(0).lblPushCount.Text
+            Ui.WaitUntil(Function() views(0).lblPushCount.Text <> count, 7000)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MonitorPollsAtThePeriodChosen()
         Using s As New AppSession(60122, ip:=IP)
             Dim v As myAesView = AddView(s.Open(Of formAesMonitor)(s.Main.btnAesMonitor), IP)

@@ -673,7 +673,7 @@ Public Class EventsTests
             f.rbSlot2.Checked = True
             Ui.Click(f.btnAddAction)
             Ui.WaitUntil(Function() f.datagridActions.Rows.Count = 5)
-            Assert.Equal({"Volume -10 dB on sources 1,7", "Override 2 off", "Run actions 1,2", "External faults 2 on", "Play AL x3 on player 2"},
+            Assert.Equal({"Volume -10 dB on sources 1,7", "Override 2 off", "Run actions 1,2", "External faults 3 on", "Play AL x3 on player 2"},
                          Enumerable.Range(0, 5).Select(Function(r) CStr(f.datagridActions.Rows(r).Cells(5).Value)).ToArray())
 
             Dim read = Sub(row As Integer)

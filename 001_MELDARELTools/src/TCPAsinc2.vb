@@ -95,9 +95,11 @@ Public Class TCPAsinc2
         Dim Encoder As New ASCIIEncoding()
         Dim msj() As Byte = Encoder.GetBytes(Data)
 
+        Threading.Monitor.Enter(comandos)
         If Not comandos.Contains(Data) Then
             comandos.Add(msj, Data)
         End If
+        Threading.Monitor.Exit(comandos)
 
         msj = Nothing : Encoder = Nothing
     End Sub
@@ -111,9 +113,11 @@ Public Class TCPAsinc2
         If Not (Data Is Nothing) Then
             ' For example, bytes {1, 2, 10} get the key "01-02-0A". Strings and byte arrays share
             ' one key space, so SendData("01-02-0A") and those bytes count as duplicates.
+            Threading.Monitor.Enter(comandos)
             If Not comandos.Contains(BitConverter.ToString(Data)) Then
                 comandos.Add(Data, BitConverter.ToString(Data))
             End If
+            Threading.Monitor.Exit(comandos)
         End If
     End Sub
 
@@ -172,14 +176,14 @@ Public Class TCPAsinc2
         ' are set up either way.
         sckTCP2.EndConnect(ar)
 
-        ' The threads are created once per instance. If they have already exited, a later Connect
-        ' does not start them again.
-        If tReceive Is Nothing Then
+        ' The threads are created here, and created again by a later Connect if they have already
+        ' exited.
+        If tReceive Is Nothing OrElse Not tReceive.IsAlive Then
             tReceive = New Threading.Thread(AddressOf listener)
             tReceive.Start()
         End If
 
-        If tTransmit Is Nothing Then
+        If tTransmit Is Nothing OrElse Not tTransmit.IsAlive Then
             tTransmit = New Threading.Thread(AddressOf sender)
             tTransmit.Start()
         End If
@@ -263,6 +267,7 @@ Escuchar:
         Threading.Thread.Sleep(1)
         If Not (sckTCP Is Nothing) Then
             If sckTCP.Connected Then
+                bytesProcesados = -1
                 bytesProcesados = sckTCP.ReceiveFrom(bytesRecibidos, EndPoint)
                 If bytesProcesados > 0 Then
                     tamBufferTCP = CType(bytesProcesados, UInt16)
@@ -271,12 +276,12 @@ Escuchar:
                     BufferTCP = bytesRecibidos
                     RaiseEvent DataArrival(tamBufferTCP)
                 End If
-                GoTo Escuchar
+                If bytesProcesados <> 0 Then GoTo Escuchar
             End If
         End If
         bytesRecibidos = Nothing
 
-        ' This is reached only when the socket is gone or disconnected. Starting the timer reports
+        ' This is reached when the socket is gone, disconnected or closed by the peer. Starting the timer reports
         ' the loss through Disconnected.
         If Not (tmrDisconnect Is Nothing) Then
             tmrDisconnect.Start()
@@ -292,10 +297,12 @@ Enviar:
                 ' Collection indices start at 1, so item 1 is the oldest message and the queue is
                 ' sent first in, first out. The item is removed right after SendTo, whether or not
                 ' the send succeeded.
+                Threading.Monitor.Enter(comandos)
                 If comandos.Count > 0 Then
                     sckTCP.SendTo(CType(comandos(1), Byte()), comandos(1).Length, SocketFlags.None, EndPoint)
                     comandos.Remove(1)
                 End If
+                Threading.Monitor.Exit(comandos)
                 GoTo Enviar
             End If
         End If

@@ -101,7 +101,8 @@ Public Class UDPBroadcast
         sckUDP.Close()
         sckUDP = Nothing
         sckUDP = New Socket(AddressFamily.InterNetwork, SocketType.Dgram, ProtocolType.Udp)
-        sckUDP.Bind(LocalPoint)
+        sckUDP.Bind(New Net.IPEndPoint(Net.IPAddress.Any, EndPoint.Port))
+        sckUDP.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.Broadcast, True)
     End Sub
 
     '''<summary>Cierre de socket y liberación de la memoria usada por el servidor UDP</summary>

@@ -295,6 +295,7 @@ Partial Public Class MainForm
             MessageBox.Show("An error occurred during the saving process!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Me.gotSavedPassword = False
         End If
+        passForm.Dispose()
 
         UpdateFormLayout()
         Return
@@ -338,6 +339,7 @@ Partial Public Class MainForm
 
             accessChanged = True
         End If
+        passForm.Dispose()
         passForm = Nothing
         Me.Enabled = True
 
@@ -608,7 +610,7 @@ Err_MD1EMGEJEC_Tick:
         newFontStyle = CType(If(bold, FontStyle.Bold, FontStyle.Regular), FontStyle)
 
         lblGlobalInfo.ForeColor = color
-        lblGlobalInfo.Font = New Font(lblGlobalInfo.Font, newFontStyle)
+        SetLabelFontStyle(lblGlobalInfo, newFontStyle)
         lblGlobalInfo.Text = text
 
         Me.lastMessageT = DateTime.Now
@@ -617,6 +619,13 @@ Err_MD1EMGEJEC_Tick:
 
     Private Sub clearMessage()
         addMessage(String.Empty)
+    End Sub
+
+    Private Sub SetLabelFontStyle(ByVal lbl As Label, ByVal style As FontStyle)
+        Dim oldFont As Font = lbl.Font
+        If oldFont.Style = style Then Return
+        lbl.Font = New Font(oldFont, style)
+        If lbl.Parent IsNot Nothing AndAlso oldFont IsNot lbl.Parent.Font Then oldFont.Dispose()
     End Sub
 
     ''' <summary>
@@ -721,9 +730,9 @@ Err_MD1EMGEJEC_Tick:
 
             'Refresh notificatio state
             If Me.notifyLocalErrors = True Then
-                Me.lblLocalErrors.Font = New Font(Me.lblLocalErrors.Font, FontStyle.Bold)
+                SetLabelFontStyle(Me.lblLocalErrors, FontStyle.Bold)
             Else
-                Me.lblLocalErrors.Font = New Font(Me.lblLocalErrors.Font, FontStyle.Regular)
+                SetLabelFontStyle(Me.lblLocalErrors, FontStyle.Regular)
             End If
 
             'Refresh error count

@@ -390,6 +390,7 @@ Partial Public Class MainFormOld
 
             Dim CFG_FORM As New formInputConfig(neo, btnID, Me.Location, userAccessLevel)
             CFG_FORM.ShowDialog()
+            CFG_FORM.Dispose()
         End If
     End Sub
 
@@ -418,6 +419,7 @@ Partial Public Class MainFormOld
             ' Output IDs go out as 1 to 8 with no offset, unlike the input buttons.
             Dim CFG_FORM As New formOutputConfig(neo, btnID, Me.Location, userAccessLevel)
             CFG_FORM.ShowDialog()
+            CFG_FORM.Dispose()
         End If
     End Sub
 
@@ -615,6 +617,7 @@ Partial Public Class MainFormOld
             If closeBeforeOpen Then
                 formAudioMsg = New formAudioMessages(Me.Location, False)
                 formAudioMsg.ShowDialog()
+                formAudioMsg.Dispose()
                 formAudioMsg = Nothing
             Else
                 ' debo tener en cuenta que el controlador está configurado como MASTER porque he creado el audiomessages con neo

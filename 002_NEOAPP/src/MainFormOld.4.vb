@@ -35,6 +35,7 @@ Partial Public Class MainFormOld
                 If secundario Or (neo.NeoConfig.deviceInfo.extension And neo.NeoConfig.zm_ex.prioInActive) Then
                     lineas(i).Visible = True
                     lineas(i).StartPoint = CType(entradas(prioInputLocation).Location, Point) + margenInput
+                    conexiones(i) = -1
                 ElseIf PrioInputActive And neo.NeoConfig.deviceInfo.extension Then
                     lineas(i).Visible = False
                     lineas(i).StartPoint = CType(entradas(i + 8).Location, Point) + margenInput
@@ -62,19 +63,19 @@ Partial Public Class MainFormOld
                         End If
 
                         ' conexiones caches the input each line was last drawn from, with -1
-                        ' meaning none. Start point and colour are rewritten only when that input
+                        ' meaning none. The start point is rewritten only when that input
                         ' changes and is within 0 to 15.
                         If conexiones(i) <> j And (j >= 0 And j <= 15) Then
                             lineas(i).StartPoint = CType(entradas(j).Location, Point) + margenInput
                             conexiones(i) = j
-                            If j = prioInput Then
-                                salidas(i).Checked = True
-                                lineas(i).BorderColor = colorOn
-                            Else
-                                salidas(i).Checked = False
-                                lineas(i).BorderColor = colorOff
+                        End If
+                        If j = prioInput Then
+                            salidas(i).Checked = True
+                            lineas(i).BorderColor = colorOn
+                        Else
+                            salidas(i).Checked = False
+                            lineas(i).BorderColor = colorOff
 
-                            End If
                         End If
                         lineas(i).Visible = True
                         lineas(i).BringToFront()
@@ -144,7 +145,11 @@ Partial Public Class MainFormOld
         End If
 
         If last_event <> NEO_EVENTS.NONE Then
-            Select Case last_event
+            ' Taken and cleared before reporting, so an event stored while a dialog is open is
+            ' kept for a later tick and the same event is not shown again.
+            Dim ev = last_event
+            last_event = NEO_EVENTS.NONE
+            Select Case ev
                 Case NEO_EVENTS.TRANSFER_OK_UNPLUG_NEO
                     MessageBox.Show("File sent succesfully. Please, wait 30 seconds and then disconnect and connect NEO device from power supply to complete firmware update", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Case NEO_EVENTS.TRANSFER_SUCCESS
@@ -168,8 +173,6 @@ Partial Public Class MainFormOld
                 Case NEO_EVENTS.FIRMWARE_UPDATE_ERROR
                     MessageBox.Show("Firmware update error occurred", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Select
-            ' Cleared after reporting so the next tick does not show the same event again.
-            last_event = NEO_EVENTS.NONE
         End If
 
 L0:

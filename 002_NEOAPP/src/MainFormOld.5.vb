@@ -17,6 +17,7 @@ Partial Public Class MainFormOld
         Dim newErrrorsAvailable As Boolean = False
 
         Static tickCount As Byte = 0
+        Static lastOutputsOver4 As Boolean = False
         Static lastRemoteControlUpdate As DateTime = New DateTime
         Dim neoDateTime As DateTime
 
@@ -159,9 +160,11 @@ Partial Public Class MainFormOld
                         ' or live-source flag no longer matches. It is not rebuilt on every tick.
                         If Me.form_Master_Mode = True Then
                             SwitchFormMode(False, neo.NeoConfig.deviceInfo.outputsCount > 4, liveSources)
+                            lastOutputsOver4 = neo.NeoConfig.deviceInfo.outputsCount > 4
                         Else
-                            If (neo.NeoConfig.deviceInfo.outputsCount > 4) <> Me.form_Master_Mode Then
+                            If (neo.NeoConfig.deviceInfo.outputsCount > 4) <> lastOutputsOver4 Then
                                 SwitchFormMode(False, neo.NeoConfig.deviceInfo.outputsCount > 4, liveSources)
+                                lastOutputsOver4 = neo.NeoConfig.deviceInfo.outputsCount > 4
                             Else
                                 If Me.form_Mode_Live_Sources <> liveSources Then
                                     SwitchFormMode(False, neo.NeoConfig.deviceInfo.outputsCount > 4, liveSources)

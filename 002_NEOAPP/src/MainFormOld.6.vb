@@ -328,9 +328,9 @@ Partial Public Class MainFormOld
             End If
         End If
 
-' Reached on a runtime error and also on every tick that skips the master path (not started, no
-' device, disconnected, EMG active or extension unit), so any of these drops the test sequence
-' back to state 0 and abandons a pending restore.
+        Exit Sub
+' Reached only on a runtime error, which drops the test sequence back to state 0 and abandons a
+' pending restore.
 L0:
         cntControl = 0
     End Sub
@@ -355,7 +355,7 @@ L0:
             panelHiddenFeatures.Visible = True
             panelHiddenFeatures.Location = New Point(5, 5)
         Else
-            If tabInfoPanel.TabPages.Count >= 4 Then
+            If (tabInfoPanel.TabPages.Count >= 4) AndAlso (userAccessLevel < 6) Then
                 tabInfoPanel.TabPages.RemoveAt(3)
                 panelHiddenFeatures.Visible = False
             End If
@@ -491,6 +491,7 @@ L0:
             If tmpLogin.savePassRequest Then RememberPasswordToolStripMenuItem_Click(Nothing, Nothing)
             changeCompleted = True
         End If
+        tmpLogin.Dispose()
         tmpLogin = Nothing
 
         Me.Enabled = True

@@ -114,6 +114,7 @@ Partial Public Class MainFormTALDEZA
         End If
         Dim formulario As New formInputConfig(neo, nro, Me.Location)
         formulario.ShowDialog()
+        formulario.Dispose()
         formulario = Nothing
     End Sub
 
@@ -141,6 +142,7 @@ Partial Public Class MainFormTALDEZA
 
         Dim formulario As New formOutputConfig(neo, nro, Me.Location, 3)
         formulario.ShowDialog()
+        formulario.Dispose()
 
     End Sub
 
@@ -162,6 +164,7 @@ Partial Public Class MainFormTALDEZA
     Private Sub btnSupervision_Click(sender As Object, e As EventArgs) Handles btnSupervision.Click
         Dim formulario As New formSupervisionConfig(neo, Me.Location, False, 3)
         formulario.ShowDialog()
+        formulario.Dispose()
     End Sub
 
     Private Sub recordOutConfig(sender As Object, e As EventArgs) Handles btnOutConf9.Click
@@ -222,6 +225,7 @@ Partial Public Class MainFormTALDEZA
 
         Dim formAudioMessages As New formAudioMessages(neo, Me.Location, False)
         formAudioMessages.ShowDialog()
+        formAudioMessages.Dispose()
 
     End Sub
 
@@ -285,6 +289,7 @@ Partial Public Class MainFormTALDEZA
     Private Sub btnSerialPorts_Click(sender As Object, e As EventArgs) Handles btnSerialPorts.Click
         Dim formulario As New formSerialPorts(neo, Me.Location, False, 3)
         formulario.ShowDialog()
+        formulario.Dispose()
     End Sub
 
 #End Region

@@ -10,6 +10,8 @@ Public Class formAcsiCustomUpdate
     Private Iniciado As Boolean = False
     Private Automatico As Boolean = False
 
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+
     ' Whatever filename is specified in the box will be placed in here upon exit
     Public filename As String = Nothing
 
@@ -19,7 +21,13 @@ Public Class formAcsiCustomUpdate
 
         ' Add any initialization after the InitializeComponent() call.
 
-        Me.Icon = Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone
+        Using bmpLogo As Bitmap = My.Resources.LOGO_MELDAREL64X
+            Dim hLogo As IntPtr = bmpLogo.GetHicon()
+            Using tmpIcon As Icon = Icon.FromHandle(hLogo)
+                Me.Icon = CType(tmpIcon.Clone(), Icon)
+            End Using
+            If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hLogo)
+        End Using
 
         ' colocado el icono y el texto centrado
         Call BrandTextHelper.BrandTextControl(Me)

@@ -318,7 +318,7 @@ Public Class formAcsiLocalBus
         Dim errmsg As String = String.Empty
 
         ' El selector de archivos
-        Dim oOFD As New OpenFileDialog
+        Using oOFD As New OpenFileDialog
 
         ' Seteos del selector de arhcivos
         oOFD.FileName = String.Empty
@@ -391,6 +391,7 @@ Public Class formAcsiLocalBus
                 neo.foSendAcsiFirmware(oOFD.FileName, mDevsID, False)
             End If
         End If
+        End Using
     End Sub
 
 #End Region ' CONTEXT MENU
@@ -572,6 +573,8 @@ Public Class formAcsiLocalBus
                 update_data_grid = True
             ElseIf Not pvAcsiRuntime = neo.pvdll(NeoSystem.enumSYSTEM_DATA_ID.acsi_bus_mode_runtime) Then
                 update_data_grid = True
+            ElseIf needToUpdatePanel Then
+                update_data_grid = True
             End If
 
             ' While editing, refreshes are held back and the cached values are left alone. The
@@ -609,6 +612,7 @@ Public Class formAcsiLocalBus
                 If UpdateDataGrid() Then
                     pvAcsiConfig = new_acsi_config
                     pvAcsiRuntime = new_acsi_runtime
+                    needToUpdatePanel = False
                 End If
                 Automatico = False
             End If

@@ -8,6 +8,7 @@ Public Class formAddAesStream
     Private neo As NEO240EN
     Private Iniciado As Boolean = False
     Private Automatico As Boolean = False
+    Private isCobranet As Boolean = False
     Private parentLoc As New Point(0, 0)
 
     Public result_ok As Boolean = False
@@ -29,6 +30,7 @@ Public Class formAddAesStream
 
         'Set visible mode
         PanelModeSelection.Visible = Not CobranetMode
+        isCobranet = CobranetMode
         ' Both panels share the same spot on the form, and only the one in front is seen.
         PanelStandard.BringToFront()
 
@@ -189,7 +191,7 @@ Public Class formAddAesStream
         Dim streamMac As String
         Dim streamPort As UShort
 
-        If Not Iniciado Then Exit Sub
+        If Not Iniciado OrElse isCobranet Then Exit Sub
 
         'Get info of the selected stream
         neo.fbGetAesStreamInfoAdv(numStreamId.Value, streamIp, streamMac, streamPort)

@@ -19,13 +19,21 @@ Public Class formAesMonitor
 
     Private AesViews As List(Of myAesView)
 
+    <System.Runtime.InteropServices.DllImport("user32.dll")>
+    Private Shared Function DestroyIcon(hIcon As IntPtr) As Boolean
+    End Function
+
     ' Constructor
     Public Sub New(ByRef neoRef As NEO240EN, ByVal loc As Point, accessLevel As Byte, _
                    Optional embedded As Boolean = False)
 
         ' This call is required by the designer.
         InitializeComponent()
-        Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone
+        Dim hIcon As IntPtr = My.Resources.LOGO_MELDAREL64X.GetHicon()
+        Using tmpIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
+            Me.Icon = CType(tmpIcon.Clone(), System.Drawing.Icon)
+        End Using
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
         ' Add any initialization after the InitializeComponent() call.
         BrandTextHelper.BrandTextControl(Me)
 
@@ -191,8 +199,8 @@ Public Class formAesMonitor
     End Sub
 
     ''' <summary>
-    ''' The pattern is not anchored, so any text holding four dotted octets between word boundaries
-    ''' passes; the two excluded addresses are caught only as exact strings.
+    ''' The pattern is anchored, so the whole text must be four dotted octets; the two excluded
+    ''' addresses are caught only as exact strings.
     ''' </summary>
     Private Function IPv4_IsValid(ByRef inputStr As String) As Boolean
 
@@ -200,7 +208,7 @@ Public Class formAesMonitor
         If inputStr.Equals("0.0.0.0") Or inputStr.Equals("255.255.255.255") Then Return False
 
         ' from http://www.regular-expressions.info/ip.html
-        Static regIpv4 As Regex = New Regex("\b(25[0-5]|2[0-4][0-9]|[01]?[0-9][0-9]?)\.(25[0-5]|2[0-4][0-9]|[01]?[0-9][0-9]?)\.(25[0-5]|2[0-4][0-9]|[01]?[0-9][0-9]?)\.(25[0-5]|2[0-4][0-9]|[01]?[0-9][0-9]?)\b")
+        Static regIpv4 As Regex = New Regex("^(25[0-5]|2[0-4][0-9]|[01]?[0-9][0-9]?)\.(25[0-5]|2[0-4][0-9]|[01]?[0-9][0-9]?)\.(25[0-5]|2[0-4][0-9]|[01]?[0-9][0-9]?)\.(25[0-5]|2[0-4][0-9]|[01]?[0-9][0-9]?)\z")
 
         ' Validate
         Return (regIpv4.IsMatch(inputStr))

@@ -84,6 +84,10 @@ Public Class AesTests
             Key(f.textBoxIp, Keys.D0, up:=True)
             Assert.False(f.btnIp.Enabled)
             Assert.Equal(Color.OrangeRed, f.textBoxIp.ForeColor)
+            ' Four octets followed by a fifth group are no address.
+            f.textBoxIp.Text = IP & ".5"
+            Key(f.textBoxIp, Keys.D5, up:=True)
+            Assert.False(f.btnIp.Enabled)
             Dim v As myAesView = AddView(f, IP)
             Assert.Equal("Device with IP " & IP & " is already being monitored.", MessageAfter(Sub() AddView(f, IP)))
             Assert.Single(f.SplitContainer1.Panel2.Controls.OfType(Of myAesView)())

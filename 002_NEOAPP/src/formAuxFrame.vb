@@ -12,9 +12,22 @@ Public Class formAuxFrame
     'Form control variables
     Private lastMessageT As Date = Date.MinValue
 
+    <System.Runtime.InteropServices.DllImport("user32.dll")>
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
+
     Public Sub New(ByVal appTag As String, Optional ByVal model As String = Nothing, Optional ByVal ip As String = Nothing)
         Me.InitializeComponent()
-        Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone
+        Using bmp As System.Drawing.Bitmap = My.Resources.LOGO_MELDAREL64X
+            Dim hIcon As IntPtr = bmp.GetHicon
+            Try
+                Using tmpIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
+                    Me.Icon = CType(tmpIcon.Clone, System.Drawing.Icon)
+                End Using
+            Finally
+                If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
+            End Try
+        End Using
 
         BrandTextHelper.BrandTextControl(Me)
         'Load App tag

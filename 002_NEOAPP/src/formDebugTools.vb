@@ -24,10 +24,20 @@ Public Class formDebugTools
     Private SideButtonBorderColor As Color = Color.Black
     Private SideButtonBorderColorSelected As Color = Color.LightGray
 
+    <System.Runtime.InteropServices.DllImport("user32.dll")>
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
+
     Public Sub New(ByRef neoRef As NEO240EN, ByVal loc As Drawing.Point, ByVal accessLevel As Byte, Optional ByVal embedded As Boolean = False)
         ' Llamada necesaria para el diseñador.
         InitializeComponent()
-        Icon = Drawing.Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone()
+        Using logoBmp As Bitmap = My.Resources.LOGO_MELDAREL64X
+            Dim hLogoIcon As IntPtr = logoBmp.GetHicon()
+            Using tmpIcon As Icon = Drawing.Icon.FromHandle(hLogoIcon)
+                Icon = CType(tmpIcon.Clone(), Icon)
+            End Using
+            If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hLogoIcon)
+        End Using
         BrandTextHelper.BrandTextControl(Me)
 
         ' Todo el código de inicialización se agrega después de la llamada a InitializeComponent().

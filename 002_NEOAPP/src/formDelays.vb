@@ -1,3 +1,5 @@
+Imports System.Runtime.InteropServices
+
 Public Class formDelays
     '//////////////////////////////////////////////////////////////////
     '////////////////////// CLASS PROPERTIES //////////////////////////
@@ -32,7 +34,13 @@ Public Class formDelays
     Public Sub New(ByRef neoRef As MELDAREL.Device.NEO240EN, loc As Point, Optional embedded As Boolean = False)
 
         InitializeComponent()
-        Me.Icon = CType(Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone, Icon)
+        Using logoBmp As Bitmap = My.Resources.LOGO_MELDAREL64X
+            Dim hIcon As IntPtr = logoBmp.GetHicon
+            Using tmpIcon As Icon = Icon.FromHandle(hIcon)
+                Me.Icon = CType(tmpIcon.Clone, Icon)
+            End Using
+            If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
+        End Using
         BrandTextHelper.BrandTextControl(Me)
         Me.parentLoc = loc
         Me.neo = neoRef
@@ -56,6 +64,10 @@ Public Class formDelays
 
 
     End Sub
+
+    <DllImport("user32.dll")>
+    Private Shared Function DestroyIcon(hIcon As IntPtr) As Boolean
+    End Function
 
     Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
         Me.Close()
@@ -141,7 +153,7 @@ Public Class formDelays
     Private Sub btnEditMode_Click(sender As Object, e As EventArgs) Handles btnEditMode.Click
 
         edit_in_progress = True
-        btnConfirmChanges.Enabled = True
+        btnConfirmChanges.Enabled = MELDAREL.Device.NEO240EN.checkOutputsDelaysParam(outpuDelayValueMs)
         btnDiscardChanges.Enabled = True
         btnEditMode.Enabled = False
 

@@ -44,6 +44,8 @@ Public Class formDsp
     Private margenInput, margenOutput As Point
     Private formDelays As formDelays = Nothing
 
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+
 
 
     Public Sub New(ByRef neoRef As NEO240EN, ByVal loc As System.Drawing.Point, ByVal userAccess As UInt16, Optional ByVal embedded As Boolean = False)
@@ -51,7 +53,9 @@ Public Class formDsp
         neo = New NEO240EN
         ' Llamada necesaria para el diseñador.
         InitializeComponent()
-        Me.Icon = Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone
+        Dim hIcon As IntPtr = My.Resources.LOGO_MELDAREL64X.GetHicon
+        Me.Icon = Icon.FromHandle(hIcon).Clone
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
 
         BrandTextControl(Me)
 

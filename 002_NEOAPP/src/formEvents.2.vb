@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Threading
 Imports System.Globalization
+Imports System.Runtime.InteropServices
 Partial Public Class formEvents
     Inherits System.Windows.Forms.Form
 
@@ -20,6 +21,11 @@ Partial Public Class formEvents
     ''' holds the caller's UI culture for the restore on closing.
     ''' </summary>
     Dim currentCultureInfo As CultureInfo = Thread.CurrentThread.CurrentUICulture
+    Dim currentFormatCultureInfo As CultureInfo = Thread.CurrentThread.CurrentCulture
+
+    <DllImport("user32.dll")>
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
 
     Public Sub New(ByRef neoRef As MELDAREL.Device.NEO240EN, ByVal loc As Drawing.Point, Optional ByVal embedded As Boolean = False)
         InitializeComponent()
@@ -28,7 +34,9 @@ Partial Public Class formEvents
         Dim culture As New System.Globalization.CultureInfo(MainForm.LANGUAGE)
         Thread.CurrentThread.CurrentUICulture = culture
         Thread.CurrentThread.CurrentCulture = culture
-        Me.Icon = CType(System.Drawing.Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone(), System.Drawing.Icon)
+        Dim hIcon As IntPtr = My.Resources.LOGO_MELDAREL64X.GetHicon
+        Me.Icon = CType(System.Drawing.Icon.FromHandle(hIcon).Clone(), System.Drawing.Icon)
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
         BrandTextControl(Me)
         parentLoc = loc
         neo = neoRef
@@ -145,8 +153,10 @@ Partial Public Class formEvents
             End If
         End If
 
-        Thread.CurrentThread.CurrentUICulture = currentCultureInfo
-        Thread.CurrentThread.CurrentCulture = currentCultureInfo
+        If Not e.Cancel Then
+            Thread.CurrentThread.CurrentUICulture = currentCultureInfo
+            Thread.CurrentThread.CurrentCulture = currentFormatCultureInfo
+        End If
 
     End Sub
 

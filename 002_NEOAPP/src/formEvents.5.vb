@@ -60,7 +60,7 @@ Partial Public Class formEvents
             Case 1 'conditions
                 If Not datagridConditions.SelectedRows Is Nothing AndAlso datagridConditions.SelectedRows.Count > 0 AndAlso datagridConditions.Rows.Count > 0 AndAlso neo.NeoConfig.events.cInstalled IsNot Nothing Then
                     ' Enable, Disable and Clear apply to every selected row; Read Config calls
-                    ' ReadSelectedItem once per selected row.
+                    ' ReadSelectedItem once, for the first entry of SelectedRows.
                     For i As Integer = 0 To datagridConditions.SelectedRows.Count - 1
                         ' Cell 0 must hold a value that converts to Byte (0-255); CByte throws
                         ' otherwise.
@@ -77,6 +77,7 @@ Partial Public Class formEvents
                             Exit For
                         ElseIf e.ClickedItem.Equals(ToolStripMenuItemReadConfig) Then
                             ReadSelectedItem()
+                            Exit For
                         End If
                     Next
                 End If
@@ -141,7 +142,7 @@ Partial Public Class formEvents
         ' ignored.
         If e.KeyData = Keys.Enter Then
             e.Handled = True
-            If Not neo Is Nothing Then
+            If Not neo Is Nothing AndAlso neo.Connected Then
                 If neo.EventManagerEditModeActive Then
                     ReadSelectedItem()
                 Else

@@ -19,7 +19,7 @@ Partial Public Class formEvents
         Dim cc As String = String.Empty
 
         If neo Is Nothing Then Exit Sub
-        If neo.EventManagerEditModeActive = False OrElse datagridTriggers.SelectedRows Is Nothing Then Exit Sub
+        If neo.EventManagerEditModeActive = False OrElse datagridTriggers.SelectedRows Is Nothing OrElse datagridTriggers.SelectedRows.Count = 0 Then Exit Sub
 
         ' Generate condition
         Select Case mode

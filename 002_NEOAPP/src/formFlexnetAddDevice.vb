@@ -11,6 +11,7 @@ Public Class formFlexnetAddDevice
     Private Iniciado As Boolean = False
     Private Automatico As Boolean = False
     Private parentLoc As New Point(0, 0)
+    Private Declare Function DestroyIcon Lib "user32" (hIcon As IntPtr) As Boolean
 
     Public Sub New(ByRef neoRef As MELDAREL.Device.NEO240EN,
                    loc As Point)
@@ -19,7 +20,11 @@ Public Class formFlexnetAddDevice
         InitializeComponent()
 
         ' Establecer icono
-        Me.Icon = Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone
+        Dim hIcon As IntPtr = My.Resources.LOGO_MELDAREL64X.GetHicon
+        Using tmpIcon As Icon = Icon.FromHandle(hIcon)
+            Me.Icon = tmpIcon.Clone
+        End Using
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
 
         ' default white-label
         BrandTextControl(Me)

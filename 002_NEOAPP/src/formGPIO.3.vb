@@ -17,7 +17,9 @@ Partial Public Class formGPIO
             ' twice or the layout would drift.
             Dim dPos As Integer
             ' Example: a GPIO box 120 high gives +128 for master and -128 otherwise.
-            If master Then
+            If formModeMaster = master Then
+                dPos = 0
+            ElseIf master Then
                 dPos = Me.GroupBoxGPIO.Size.Height + 8
             Else
                 dPos = 0 - Me.GroupBoxGPIO.Size.Height - 8

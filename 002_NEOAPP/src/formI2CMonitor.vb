@@ -41,6 +41,11 @@ Public Class formI2CMonitor
         Me.Close()
     End Sub
 
+    Private Sub form_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        ' Detach from the shared device so its events no longer reach this form
+        neo = Nothing
+    End Sub
+
     Private Sub form_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' Just close the panel when user press ESC key
         If ((e.KeyCode = Keys.Escape) And (embedded_mode = False)) Then

@@ -29,6 +29,10 @@ Public Class formMELDARELDiscover
     'Direct connect IP 
     Private connectIp As String = String.Empty
 
+    <DllImport("user32.dll")>
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
+
     Public ReadOnly Property DirectConnectIp() As String
         Get
             ' Stays empty unless the form was closed through a connect action.
@@ -45,7 +49,9 @@ Public Class formMELDARELDiscover
         'Init
         InitializeComponent()
         ' The icon is cloned from a handle made from the resource bitmap.
-        Icon = Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon()).Clone()
+        Dim hIcon As IntPtr = My.Resources.LOGO_MELDAREL64X.GetHicon()
+        Icon = Icon.FromHandle(hIcon).Clone()
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
         BrandTextControl(Me)
         BrandTextToolStrip(ContextMenuStrip1)
 
@@ -553,6 +559,10 @@ Salir:
     End Sub
 
     Private Sub dgDevices_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgDevices.CellDoubleClick
+
+        If Not btnConnect.Visible Then
+            Return
+        End If
 
         ToolStripMenuItemConnect_Click(sender, Nothing)
     End Sub

@@ -10,6 +10,8 @@ Public Class formMonitorConfig
     Private Iniciado As Boolean = False
     Private Automatico As Boolean = False
 
+    Private Declare Auto Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+
 #End Region
 
     '********************************************************************************************
@@ -22,7 +24,16 @@ Public Class formMonitorConfig
         InitializeComponent()
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
-        Me.Icon = CType(System.Drawing.Icon.FromHandle(My.Resources.Resources.LOGO_MELDAREL64X.GetHicon()).Clone(), System.Drawing.Icon)
+        Using bmpLogo As System.Drawing.Bitmap = My.Resources.Resources.LOGO_MELDAREL64X
+            Dim hIcon As IntPtr = bmpLogo.GetHicon()
+            Try
+                Using tmpIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
+                    Me.Icon = CType(tmpIcon.Clone(), System.Drawing.Icon)
+                End Using
+            Finally
+                If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
+            End Try
+        End Using
         BrandTextHelper.BrandTextControl(Me)
         parentLoc = loc
         neo = neoRef

@@ -29,6 +29,8 @@ Partial Public Class formNeoTrace
 
     Private embedded_mode As Boolean
 
+    Private Declare Function DestroyIcon Lib "user32" (ByVal hIcon As IntPtr) As Boolean
+
     Private Sub DestroySockets()
         For i As Integer = 0 To sockets.Length - 1
             If sockets(i) IsNot Nothing Then
@@ -45,7 +47,11 @@ Partial Public Class formNeoTrace
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone()
+        Dim hIcon As IntPtr = My.Resources.LOGO_MELDAREL64X.GetHicon
+        Using tmpIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
+            Me.Icon = tmpIcon.Clone()
+        End Using
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
 
         BrandTextHelper.BrandTextControl(Me)
 
@@ -157,7 +163,7 @@ Partial Public Class formNeoTrace
 
     Private Sub btnAddDevice_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddDevice.Click
 
-        ReDim sockets(sockets.Length)
+        ReDim Preserve sockets(sockets.Length)
         sockets(sockets.Length - 1) = New MELDAREL.Tools.UDP
         With sockets(sockets.Length - 1)
             .LocalPort = 10000

@@ -434,8 +434,8 @@ Partial Public Class formOutputConfig
     End Sub
 
     Private Sub TimerRefresco_Tick(sender As System.Object, e As System.EventArgs) Handles TimerRefresco.Tick
-        ' An error raised inside SendPendingActions skips its Remove. That action stays first in
-        ' the queue and is retried on every later tick.
+        ' An error raised inside SendPendingActions still removes that action, so it is not
+        ' retried on later ticks.
         On Error Resume Next
         If Not Iniciado Then Exit Sub
         If neo Is Nothing Then Exit Sub
@@ -478,6 +478,7 @@ Partial Public Class formOutputConfig
 
         ' NEO_CHANGE_CLASS
 
+        Try
         Select Case action
             ' NEO_CHANGE_CLASS
             Case CONTROLS_CHANGED.ChGain
@@ -598,9 +599,11 @@ Partial Public Class formOutputConfig
                 ' NEO_CHANGE_CLASS
                 neo.foSetLinearGain(2, channel, numLinearGainOut.Value, False)
         End Select
-        ' Removal happens only after the device call returns. With no duplicates in the list, this
-        ' drops exactly the action just sent.
+        Finally
+        ' Removal happens after the device call returns or fails. With no duplicates in the list,
+        ' this drops exactly the action just sent.
         listPendingActions.Remove(action)
+        End Try
 
     End Sub
 

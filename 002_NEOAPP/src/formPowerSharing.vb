@@ -9,6 +9,8 @@ Public Class formPowerSharing
 
     Dim Automatico As Boolean = False
 
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+
     ''' <summary>
     ''' Each array needs one entry per cbChCount item, in the same order.
     ''' </summary>
@@ -105,7 +107,9 @@ Public Class formPowerSharing
         ' Llamada necesaria para el diseñador.
         InitializeComponent()
 
-        Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon()).Clone
+        Dim hIcon As IntPtr = My.Resources.LOGO_MELDAREL64X.GetHicon()
+        Me.Icon = System.Drawing.Icon.FromHandle(hIcon).Clone
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
         BrandTextHelper.BrandTextControl(Me)
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().

@@ -19,7 +19,9 @@ Public Class formRecordConfig
         InitializeComponent()
 
         'This changes the form icon.
-        Me.Icon = CType(System.Drawing.Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon()).Clone(), Icon)
+        Dim hIcon As IntPtr = My.Resources.LOGO_MELDAREL64X.GetHicon()
+        Me.Icon = CType(System.Drawing.Icon.FromHandle(hIcon).Clone(), Icon)
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
         BrandTextHelper.BrandTextControl(Me)
 
         parentLoc = loc
@@ -35,6 +37,9 @@ Public Class formRecordConfig
 #End Region
 
 #Region "FUNÇÕES"
+    <System.Runtime.InteropServices.DllImport("user32.dll")>
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
 #End Region
 
 #Region "BOTÕES"

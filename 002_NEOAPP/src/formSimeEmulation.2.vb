@@ -32,10 +32,14 @@ Partial Public Class formSimeEmulation
     Private textoHighColor As Color = Color.Red
     Private textoLowColor As Color = Color.Blue
 
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+
     'NEO DEVICE: Talk with Sime using NEO's protocol
     Public Sub New(ip As String, loc As Point, Optional embedded As Boolean = False)
         InitializeComponent()
-        Me.Icon = Drawing.Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone
+        Dim hIcon As IntPtr = My.Resources.LOGO_MELDAREL64X.GetHicon()
+        Me.Icon = Drawing.Icon.FromHandle(hIcon).Clone
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
         BrandTextHelper.BrandTextControl(Me)
         Me.parentLoc = loc
         Me.myNeo = New NEO240EN()
@@ -121,6 +125,7 @@ Partial Public Class formSimeEmulation
         If Not Iniciado Or Automatico Then Exit Sub
         If Me.myNeo Is Nothing Then Exit Sub
         If Not Me.myNeo.Connected Then Exit Sub
+        If Me.myNeo.NeoConfig.systemStatus.EMG_Active = True Then Exit Sub
         If e.ColumnIndex = 2 And e.RowIndex >= 0 Then
             Dim zId As UInt16
             Dim valor As Boolean

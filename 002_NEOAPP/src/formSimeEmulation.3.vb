@@ -151,6 +151,8 @@ Fallo:
         Dim activeDisarmed As Boolean
         Dim activeFailure As Boolean
         Dim activeEmergency As Boolean
+        Dim Zxinfo As String = Nothing
+        Dim ZxtIp As String = Nothing
 
         If Not Iniciado Then Exit Sub
         If myNeo Is Nothing Then Exit Sub
@@ -178,6 +180,9 @@ Fallo:
             activeDisarmed = myNeo.DisarmStatusActive(CUShort(i))
             activeFailure = myNeo.FailureStatusActive(CUShort(i))
             activeEmergency = myNeo.EmergencyStatusActive(CUShort(i))
+            myNeo.foGetZoneExtraInfo(CUShort(i), Zxinfo, ZxtIp)
+            dgZones.Rows.Item(i - 1).SetValues(
+                CUShort(i), zoneVolume, zoneMute, zoneSource, zoneSourceBundle, activeDisarmed, activeFailure, activeEmergency, -100, Zxinfo, ZxtIp)
         Next
 Fallon:
         Automatico = False

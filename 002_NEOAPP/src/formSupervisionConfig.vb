@@ -75,6 +75,8 @@ Partial Public Class formSupervisionConfig
 
     Dim ComboBoxSupModes As ArrayList = Nothing
 
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+
     Public Sub New(ByRef neoRef As NEO240EN, ByVal loc As Point, Optional ByVal embedded As Boolean = False, Optional ByVal accessLevel As Byte = 3)
 
         ' Llamada necesaria al diseñador.
@@ -82,7 +84,9 @@ Partial Public Class formSupervisionConfig
 
         ' Add cualquier inicialización después de la llamada a InitializeComponent().
 
-        Me.Icon = Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone()
+        Dim hIcon As IntPtr = My.Resources.LOGO_MELDAREL64X.GetHicon
+        Me.Icon = Icon.FromHandle(hIcon).Clone()
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
 
         BrandTextHelper.BrandTextControl(Me)
 

@@ -7,6 +7,7 @@ Public Class formUdpClientsInfo
     Private Automatico As Boolean = False
     Private embedded_mode As Boolean = False
     Private first_Refresh As Boolean = False
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
 
     Public Sub New(ByRef neoRef As MELDAREL.Device.NEO240EN, loc As Point, Optional embedded As Boolean = False)
 
@@ -14,7 +15,9 @@ Public Class formUdpClientsInfo
         Me.InitializeComponent()
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
-        Me.Icon = System.Drawing.Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon).Clone
+        Dim hIcon As IntPtr = My.Resources.LOGO_MELDAREL64X.GetHicon
+        Me.Icon = System.Drawing.Icon.FromHandle(hIcon).Clone
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
         Call BrandTextHelper.BrandTextControl(Me)
         parentLoc = loc
         neo = neoRef
@@ -38,8 +41,7 @@ Public Class formUdpClientsInfo
     End Sub
 
     Private Sub refreshInfo()
-        ' Any error ends the refresh early, leaving the rows added so far. A lastCom above 255
-        ' makes CByte overflow and land here.
+        ' Any error ends the refresh early, leaving the rows added so far.
         On Error GoTo lbl_exit
         Dim I As Integer
 
@@ -47,7 +49,7 @@ Public Class formUdpClientsInfo
         Dim wMode As String
         Dim exclusive As Boolean
         Dim connStart As Date
-        Dim lastCom As Byte
+        Dim lastCom As Long
         Dim tag As String
         Dim [index] As Byte
         Dim levelAccess As Byte
@@ -64,7 +66,7 @@ Public Class formUdpClientsInfo
                     strIp = ""
                     wMode = "Configuration"
                     exclusive = .exclusive
-                    lastCom = CByte(.lastCom)
+                    lastCom = CLng(.lastCom)
                     tag = .tag
                     levelAccess = .levelAccess
                     [index] = .clientIndex

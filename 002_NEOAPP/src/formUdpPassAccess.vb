@@ -17,13 +17,21 @@ Public Class formUdpPassAccess
     Private responseTickCount As UInt16 = 0
     Private textPassVisible = False
 
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+
     Sub New(ByRef neoRef As NEO240EN, ByVal loc As Point, ByVal owner As Form, Optional ByVal embedded As Boolean = False)
 
         ' This call is required by the designer.
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Me.Icon = Drawing.Icon.FromHandle(My.Resources.LOGO_MELDAREL64X.GetHicon()).Clone()
+        Using logoBmp As Bitmap = My.Resources.LOGO_MELDAREL64X
+            Dim hIcon As IntPtr = logoBmp.GetHicon()
+            Using tmpIcon As Drawing.Icon = Drawing.Icon.FromHandle(hIcon)
+                Me.Icon = CType(tmpIcon.Clone(), Drawing.Icon)
+            End Using
+            If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
+        End Using
         BrandTextControl(Me)
         parentLoc = loc
         neo = neoRef

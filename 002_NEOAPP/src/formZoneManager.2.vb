@@ -32,6 +32,8 @@ Partial Public Class formZoneManager
 
     Private embedded_mode As Boolean = False
 
+    Private Declare Function DestroyZmIconHandle Lib "user32" Alias "DestroyIcon" (ByVal hIcon As IntPtr) As Boolean
+
     ''' <summary>
     ''' loc is only stored here. When embedded is True, the back button is hidden.
     ''' </summary>
@@ -44,7 +46,9 @@ Partial Public Class formZoneManager
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Icon = Drawing.Icon.FromHandle((My.Resources.LOGO_MELDAREL64X.GetHicon)).Clone()
+        Dim hIcon As IntPtr = My.Resources.LOGO_MELDAREL64X.GetHicon
+        Icon = Drawing.Icon.FromHandle(hIcon).Clone()
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyZmIconHandle(hIcon)
         BrandTextControl(Me)
         parentLoc = loc
         neo = neoRef

@@ -432,6 +432,7 @@ Partial Public Class formZoneManager
         If Not neo.Connected Then Exit Sub
 
         If dgCobranetSources.CurrentCell Is Nothing Then Exit Sub
+        If e.RowIndex < 0 Then Exit Sub
 
         If dgCobranetSources.CurrentCell.ColumnIndex = colPreLink.Index Then
 
@@ -550,6 +551,10 @@ Partial Public Class formZoneManager
         ' e.CurrentValue is the state before this change. So checked = True means the item is
         ' being unchecked, and the channel is removed from its zone.
         Dim checked As Boolean = e.CurrentValue = CheckState.Checked
+
+        If dgZonesBuilder.SelectedRows IsNot Nothing AndAlso dgZonesBuilder.SelectedRows.Count = 1 Then
+            UInt16.TryParse(dgZonesBuilder.SelectedRows(0).Cells(0).Value, zone_num)
+        End If
 
         If channel_number < 1 Or channel_number > neo.NeoConfig.zm.outputs.Length Then Exit Sub
         If zone_num < 1 Or zone_num > neo.NeoConfig.zm.zones.Length Then Exit Sub

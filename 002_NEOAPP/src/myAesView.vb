@@ -424,10 +424,10 @@ Public Class myAesView
                 ' WriteAllText replaces any existing file, so each Log selection starts a new file
                 ' with a fresh header.
                 File.WriteAllText(logFilePath, csvLine)
+                logIsOn = True
             Catch ex As Exception
                 MessageBox.Show("Error occured while opening the file.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
-            logIsOn = True
         End If
     End Sub
 

@@ -72,6 +72,8 @@ Public Class myFlexnetSlaveInfoTable
             neo = Nothing
         End If
         neo = New MELDAREL.Device.NEO240EN
+        ' A new connection must redraw on its first valid counter, whatever its value.
+        lastDataVersion = -1
         ' Only a "state" of 1 counts as connected; any other value takes the cleanup branch.
         If neo.foConnect(extension_ip, 60000, False, Nothing)("state") = 1 Then
             neo.BroadcastMode = False

@@ -90,6 +90,7 @@ Public Class myFlexnetSlaveInfoTable
 
     Public Sub Dispose()
         Disconnect()
+        If Not (Me.table Is Nothing) Then Me.table.Dispose()
         Me.table = Nothing
     End Sub
 
@@ -104,6 +105,7 @@ Public Class myFlexnetSlaveInfoTable
         End If
 
         neo = New NEO240EN
+        lastDataVersion = -1
         ' Only a "state" of 1 counts as connected. Anything else releases the object and clears
         ' deviceIp, so Connected reads False.
         If neo.foConnect(extension_ip, 60000, False, Nothing)("state") = 1 Then
@@ -151,6 +153,7 @@ Public Class myFlexnetSlaveInfoTable
 
         If Not isConnected Then
             titleLabel.Text = "No active connection"
+            lastDataVersion = -1
             For i As Integer = 0 To dgInfo.Rows.Count - 1
                 ' The blank values follow the column order, with "" for text columns and False for
                 ' check box columns.
@@ -160,6 +163,7 @@ Public Class myFlexnetSlaveInfoTable
         ElseIf neo.NeoConfig.deviceInfo.master Then
             ' A master device carries no extension data, so its rows are blanked too.
             titleLabel.Text = BrandTextHelper.BrandText("Error: connected to NEO_Master device")
+            lastDataVersion = -1
             For i As Integer = 0 To dgInfo.Rows.Count - 1
                 dgInfo.Rows(i).SetValues("", "", False, False, False, "", "", False, "", "", "", False, "", "")
             Next

@@ -184,6 +184,10 @@ Public Class FlexnetMasterTests
             f.dgFlexDevices.ClearSelection()
             Ui.Click(f.btnViewDevConfig)
             Ui.WaitUntil(Function() title.Text = "No active connection")
+            ' Viewed again, the unit's outputs come back though its data has not changed.
+            f.dgFlexDevices.Rows(0).Selected = True
+            Ui.Click(f.btnViewDevConfig)
+            Ui.WaitUntil(Function() title.Text.Contains("127.0.0.115") AndAlso "1".Equals(If(grid.Rows(0).Cells(0).Value, "").ToString()))
         End Using
     End Sub
 

@@ -470,7 +470,11 @@ Partial Public Class MainForm
 
         'Show events in messagebox
         If (Me.last_event <> NEO_EVENTS.NONE) Then
-            Select Case last_event
+            ' Taken and cleared before reporting, so an event stored while a dialog is open is
+            ' kept for a later tick and the same event is not shown again.
+            Dim ev = last_event
+            last_event = NEO_EVENTS.NONE
+            Select Case ev
                 Case NEO_EVENTS.TRANSFER_OK_UNPLUG_NEO
                     MessageBox.Show("File sent succesfully. Please, wait 30 seconds and then disconnect and connect NEO device from power supply to complete firmware update", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Case NEO_EVENTS.TRANSFER_SUCCESS
@@ -494,7 +498,6 @@ Partial Public Class MainForm
                 Case NEO_EVENTS.FIRMWARE_UPDATE_ERROR
                     MessageBox.Show("Firmware update error occurred", "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             End Select
-            last_event = NEO_EVENTS.NONE
         End If
 ' Any runtime error in the tick jumps here, so Refreshing is always cleared and later ticks are
 ' not locked out.

@@ -602,6 +602,18 @@ Public Class MainWindowTests
             Dim [error] As Func(Of String) = Ui.AnswerNextDialog("OK", caption:="Error")
             s.Neo.foUdpFileWriteToETXSD(Path.Combine(TestFiles(), "missing-file.txt"))
             Ui.WaitUntil(Function() [error]() = "Error: File transfer denied: read error")
+
+            ' An event that comes while another's dialog is open is shown once that dialog is closed.
+            info = Nothing
+            WhenTrue(Function() Application.OpenForms.OfType(Of Form)().Any(Function(x) x.Modal AndAlso x.Text = "Info"),
+                     Sub()
+                         s.Neo.foUdpFileWriteToETXSD(Path.Combine(TestFiles(), "missing-file.txt"))
+                         info = Ui.AnswerNextDialog("OK", caption:="Info")
+                     End Sub)
+            [error] = Ui.AnswerNextDialog("OK", caption:="Error")
+            s.Neo.foUdpFileWriteToETXSD(file)
+            Ui.WaitUntil(Function() info IsNot Nothing AndAlso info() IsNot Nothing)
+            Ui.WaitUntil(Function() [error]() = "Error: File transfer denied: read error")
         End Using
     End Sub
 

@@ -71,7 +71,7 @@ Public Class formAuxFrame
     Protected Friend Sub addMessage(ByVal text As String, ByVal color As Color, ByVal bold As Boolean, ByVal sender As Object)
         Dim fs As FontStyle = If(bold, FontStyle.Bold, FontStyle.Regular)
         Me.lblGlobalInfo.ForeColor = color
-        Me.lblGlobalInfo.Font = New Font(Me.lblGlobalInfo.Font, fs)
+        If Me.lblGlobalInfo.Font.Style <> fs Then Me.lblGlobalInfo.Font = New Font(Me.lblGlobalInfo.Font, fs)
         Me.lblGlobalInfo.Text = text
         lastMessageT = Date.Now
     End Sub

@@ -224,13 +224,14 @@ Public Class MainWindowTests
         Using s As New AppSession(60507, password:="level5", connect:=False, ip:=IP, deviceOptions:={"--etxfw", "307"})
             Dim said As Func(Of String) = Ui.AnswerNextDialog("Yes", caption:="Firmware Version Warning")
             s.Connect()
-            Assert.NotNull(said())
+            Ui.WaitUntil(Function() said() IsNot Nothing)
             Assert.False(s.Main.panelNotCompatible.Visible)
         End Using
         ' Level 5 on an older firmware is told once that a newer one exists.
         Using s As New AppSession(60508, password:="level5", connect:=False, ip:=IP, deviceOptions:={"--etxfw", "305"})
             Dim said As Func(Of String) = Ui.AnswerNextDialog("OK", caption:="Firmware Version Warning")
             s.Connect()
+            Ui.WaitUntil(Function() said() IsNot Nothing)
             Assert.Equal("Firmware Version Warning: A new firmware is available for this Neo device. Please update to the latest version.", said())
             Assert.False(s.Main.panelNotCompatible.Visible)
         End Using
@@ -243,13 +244,13 @@ Public Class MainWindowTests
             d.foSetTime(Date.Now.AddHours(-3))
             Dim said As Func(Of String) = Ui.AnswerNextDialog("No", caption:="Date-time mismatch")
             s.Connect()
-            Assert.NotNull(said())
+            Ui.WaitUntil(Function() said() IsNot Nothing)
             Assert.True(DeviceTimeError(d) > 3000)
 
             Ui.Click(s.Main.btnConnect)
             said = Ui.AnswerNextDialog("Yes", caption:="Date-time mismatch")
             s.Connect()
-            Assert.NotNull(said())
+            Ui.WaitUntil(Function() said() IsNot Nothing)
             Assert.True(DeviceTimeError(d) < 5)
             d.Dispose()
         End Using

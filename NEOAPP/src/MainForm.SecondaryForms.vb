@@ -13,47 +13,47 @@ Partial Public Class MainForm
     ''' the same button is pressed again while its form is still embedded and open.
     ''' </summary>
     Private Sub btnZoneManager_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEvents.Click, btnSystem.Click, btnZoneManager.Click, btnSerialPorts.Click, btnFlexnet.Click, btnAcsinet.Click, btnFileTransfer.Click, btnPresets.Click, btnGPIO.Click, btnETXComm.Click, btnMeasurements.Click, btnVumeters.Click, btnSupervision.Click, btnAudioMessages.Click, btnUdpClients.Click, btnDSPMonitor.Click, btnLogs.Click, btnDebugTools.Click, btnAesModule.Click, btnAesMonitor.Click
-        Dim tempBool As Boolean = False
+        Dim formLoaded As Boolean = False
         If Not Iniciado Then Exit Sub
         If sender.Equals(lastPressedButton) And (embeddedForm IsNot Nothing AndAlso Not embeddedForm.IsDisposed) Then Exit Sub
 
         If sender.Equals(btnZoneManager) Then
             If neo.NeoConfig.deviceInfo.master Then
-                tempBool = LoadNewSecondaryForm(New formZoneManager(neo, Me.Location, True, userAccessLevel))
+                formLoaded = LoadNewSecondaryForm(New formZoneManager(neo, Me.Location, True, userAccessLevel))
             Else
-                tempBool = LoadNewSecondaryForm(New formZoneManagerEx(neo, Me.Location, True))
+                formLoaded = LoadNewSecondaryForm(New formZoneManagerEx(neo, Me.Location, True))
             End If
         ElseIf sender.Equals(btnEvents) Then
-            tempBool = LoadNewSecondaryForm(New formEvents(neo, Me.Location, True))
+            formLoaded = LoadNewSecondaryForm(New formEvents(neo, Me.Location, True))
         ElseIf sender.Equals(btnFlexnet) Then
-            tempBool = LoadNewSecondaryForm(New formFlexnetMaster(neo, Me.Location, True, userAccessLevel))
+            formLoaded = LoadNewSecondaryForm(New formFlexnetMaster(neo, Me.Location, True, userAccessLevel))
         ElseIf sender.Equals(btnAcsinet) Then
             ' Firmware-version ranges pick the panel: below 140 formAcsiLocalBus (ACSI Devices),
             ' from 140 formAcsiNet.
             If neo.NeoConfig.deviceInfo.etxFwVer < 140 Then
-                tempBool = LoadNewSecondaryForm(New formAcsiLocalBus(neo, Me.Location, True, userAccessLevel))
+                formLoaded = LoadNewSecondaryForm(New formAcsiLocalBus(neo, Me.Location, True, userAccessLevel))
             ElseIf neo.NeoConfig.deviceInfo.etxFwVer <= 301 Then
-                tempBool = LoadNewSecondaryForm(New formAcsiNet(neo, Me.Location, True, userAccessLevel))
+                formLoaded = LoadNewSecondaryForm(New formAcsiNet(neo, Me.Location, True, userAccessLevel))
             Else
-                tempBool = LoadNewSecondaryForm(New formAcsiNet(neo, Me.Location, True, userAccessLevel))
+                formLoaded = LoadNewSecondaryForm(New formAcsiNet(neo, Me.Location, True, userAccessLevel))
             End If
         ElseIf sender.Equals(btnAudioMessages) Then
             ' Without a connection, the audio messages panel is built without the device.
             If neo IsNot Nothing AndAlso neo.Connected Then
-                tempBool = LoadNewSecondaryForm(New formAudioMessages(neo, Me.Location, True))
+                formLoaded = LoadNewSecondaryForm(New formAudioMessages(neo, Me.Location, True))
             Else
-                tempBool = LoadNewSecondaryForm(New formAudioMessages(Me.Location, True))
+                formLoaded = LoadNewSecondaryForm(New formAudioMessages(Me.Location, True))
             End If
         ElseIf sender.Equals(btnSystem) Then
-            tempBool = LoadNewSecondaryForm(New formSystem(neo, Me.Location, userAccessLevel, True))
+            formLoaded = LoadNewSecondaryForm(New formSystem(neo, Me.Location, userAccessLevel, True))
         ElseIf sender.Equals(btnSerialPorts) Then
-            tempBool = LoadNewSecondaryForm(New formSerialPorts(neo, Me.Location, True, userAccessLevel))
+            formLoaded = LoadNewSecondaryForm(New formSerialPorts(neo, Me.Location, True, userAccessLevel))
         ElseIf sender.Equals(btnPresets) Then
-            tempBool = LoadNewSecondaryForm(New formPresets(neo, Me.Location, True))
+            formLoaded = LoadNewSecondaryForm(New formPresets(neo, Me.Location, True))
         ElseIf sender.Equals(btnGPIO) Then
-            tempBool = LoadNewSecondaryForm(New formGPIO(neo, Me.Location, True, userAccessLevel))
+            formLoaded = LoadNewSecondaryForm(New formGPIO(neo, Me.Location, True, userAccessLevel))
         ElseIf sender.Equals(btnETXComm) Then
-            tempBool = LoadNewSecondaryForm(New formETXCommTool(neo, Me.Location, True, userAccessLevel))
+            formLoaded = LoadNewSecondaryForm(New formETXCommTool(neo, Me.Location, True, userAccessLevel))
         ElseIf sender.Equals(btnFileTransfer) Then
             ' The firmware form is kept as a single instance. If a frame holding it is found by
             ' title, it is pulled back into the main window. If it exists but is in no frame,
@@ -64,7 +64,7 @@ Partial Public Class MainForm
                 For i As Integer = 0 To auxFrameForms.Length - 1
                     If Not auxFrameForms(i) Is Nothing Then
                         If auxFrameForms(i).Text = formFirmwareUpdate.Text Then
-                            tempBool = LoadNewSecondaryForm(formFirmwareUpdate)
+                            formLoaded = LoadNewSecondaryForm(formFirmwareUpdate)
                             ' Text is cleared before Close so that ExternalForm_FormClosed no
                             ' longer matches this frame's title to the cached form and keeps the
                             ' cached reference. LoadNewSecondaryForm runs first so the form
@@ -82,16 +82,16 @@ Partial Public Class MainForm
                 formFirmwareUpdate = New formFirmwareUpdate2(neo, Me.Location, True, userAccessLevel)
             End If
 
-            If Not exists Then tempBool = LoadNewSecondaryForm(formFirmwareUpdate)
+            If Not exists Then formLoaded = LoadNewSecondaryForm(formFirmwareUpdate)
 
         ElseIf sender.Equals(btnSupervision) Then
-            tempBool = LoadNewSecondaryForm(New formSupervisionConfig(neo, Me.Location, True, userAccessLevel))
+            formLoaded = LoadNewSecondaryForm(New formSupervisionConfig(neo, Me.Location, True, userAccessLevel))
         ElseIf sender.Equals(btnMeasurements) Then
-            tempBool = LoadNewSecondaryForm(New formMeasurements(neo, Me.Location, True))
+            formLoaded = LoadNewSecondaryForm(New formMeasurements(neo, Me.Location, True))
         ElseIf sender.Equals(btnVumeters) Then
-            tempBool = LoadNewSecondaryForm(New formVumeters(neo, Me.Location, True))
+            formLoaded = LoadNewSecondaryForm(New formVumeters(neo, Me.Location, True))
         ElseIf sender.Equals(btnUdpClients) Then
-            tempBool = LoadNewSecondaryForm(New formUdpClientsInfo(neo, Me.Location, True))
+            formLoaded = LoadNewSecondaryForm(New formUdpClientsInfo(neo, Me.Location, True))
         ElseIf sender.Equals(btnDSPMonitor) Then
             ' This follows the same single-instance and re-embed logic as the firmware form.
             Dim exists As Boolean = False
@@ -100,7 +100,7 @@ Partial Public Class MainForm
                 For i As Integer = 0 To auxFrameForms.Length - 1
                     If Not auxFrameForms(i) Is Nothing Then
                         If auxFrameForms(i).Text = formDspLocal.Text Then
-                            tempBool = LoadNewSecondaryForm(formDspLocal)
+                            formLoaded = LoadNewSecondaryForm(formDspLocal)
                             auxFrameForms(i).Text = String.Empty
                             auxFrameForms(i).Close()
                             auxFrameForms(i) = Nothing
@@ -114,11 +114,11 @@ Partial Public Class MainForm
                 formDspLocal = New formDsp(neo, Me.Location, userAccessLevel, True)
             End If
 
-            If Not exists Then tempBool = LoadNewSecondaryForm(formDspLocal)
+            If Not exists Then formLoaded = LoadNewSecondaryForm(formDspLocal)
         ElseIf sender.Equals(btnDebugTools) Then
-            tempBool = LoadNewSecondaryForm(New formDebugTools(neo, Me.Location, userAccessLevel, True))
+            formLoaded = LoadNewSecondaryForm(New formDebugTools(neo, Me.Location, userAccessLevel, True))
         ElseIf sender.Equals(btnAesMonitor) Then
-            tempBool = LoadNewSecondaryForm(New formAesMonitor(neo, Me.Location, userAccessLevel, True))
+            formLoaded = LoadNewSecondaryForm(New formAesMonitor(neo, Me.Location, userAccessLevel, True))
         ElseIf sender.Equals(btnLogs) Then
             ' This follows the same single-instance and re-embed logic as the firmware form.
             Dim exists As Boolean = False
@@ -129,7 +129,7 @@ Partial Public Class MainForm
                         If auxFrameForms(i).Text = formLogs.Text Then
 
                             'Show the current status of the log view
-                            tempBool = LoadNewSecondaryForm(formLogs)
+                            formLoaded = LoadNewSecondaryForm(formLogs)
                             auxFrameForms(i).Text = String.Empty
                             auxFrameForms(i).Close()
                             auxFrameForms(i) = Nothing
@@ -144,13 +144,13 @@ Partial Public Class MainForm
                 formLogs = New formLogsViewer2(neo, Me.Location, userAccessLevel, Me.Text, True)
             End If
 
-            If Not exists Then tempBool = LoadNewSecondaryForm(formLogs)
+            If Not exists Then formLoaded = LoadNewSecondaryForm(formLogs)
         ElseIf sender.Equals(btnAesModule) Then
-            tempBool = LoadNewSecondaryForm(New formAesModule(neo, Me.Location, True, userAccessLevel))
+            formLoaded = LoadNewSecondaryForm(New formAesModule(neo, Me.Location, True, userAccessLevel))
         End If
 
         ' The pressed button and bars change only when the new form was actually loaded.
-        If tempBool Then
+        If formLoaded Then
             lastPressedButton = sender
             RedrawLeftAndUpperBars()
         End If

@@ -59,7 +59,7 @@ Public Class formAesModule
         End If
     End Sub
 
-    Private Sub formAesLocalMonitor_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub formAesModule_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Location = Point.Add(parentLoc, New Size(20, 40))
         SplitContainer1.Panel2.Visible = False
@@ -69,7 +69,7 @@ Public Class formAesModule
         updateFormInfo()
 
         ' With a null sender, this opens the monitor panel by default when the form loads.
-        Button1_Click(Nothing, Nothing)
+        btnMonitor_Click(Nothing, Nothing)
     End Sub
 
 
@@ -254,7 +254,7 @@ Public Class formAesModule
         End If
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnMonitor.Click
+    Private Sub btnMonitor_Click(sender As Object, e As EventArgs) Handles btnMonitor.Click
         ' Static locals belong to this form instance and persist between clicks. The first call,
         ' made from Load, opens the monitor.
         Static monitorVisible As Boolean = False

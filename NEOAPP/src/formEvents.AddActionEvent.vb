@@ -352,17 +352,17 @@ Partial Public Class formEvents
                 i += 1
             Next
 
-            Dim nes As Collection
+            Dim result As Collection
             If editionMode Then
-                nes = neo.foSetEditEvent(id, EventPrio, InCondID, OutCondID, returntype, mExecutionMode, mUndoActions, mVAEvent, mEvacSequence, mRememberTrigger, mRepetitions, EventTimeoutMin, EventTimeoutSec, mActions, txtEventName.Text, txtEventDesc.Text, chkEventEnabled.Checked)
+                result = neo.foSetEditEvent(id, EventPrio, InCondID, OutCondID, returntype, mExecutionMode, mUndoActions, mVAEvent, mEvacSequence, mRememberTrigger, mRepetitions, EventTimeoutMin, EventTimeoutSec, mActions, txtEventName.Text, txtEventDesc.Text, chkEventEnabled.Checked)
             Else
-                nes = neo.foSetAddEvent(EventPrio, InCondID, OutCondID, returntype, mExecutionMode, mUndoActions, mVAEvent, mEvacSequence, mRememberTrigger, mRepetitions, EventTimeoutMin, EventTimeoutSec, mActions, txtEventName.Text, txtEventDesc.Text, chkEventEnabled.Checked)
+                result = neo.foSetAddEvent(EventPrio, InCondID, OutCondID, returntype, mExecutionMode, mUndoActions, mVAEvent, mEvacSequence, mRememberTrigger, mRepetitions, EventTimeoutMin, EventTimeoutSec, mActions, txtEventName.Text, txtEventDesc.Text, chkEventEnabled.Checked)
             End If
 
             ' The result collection carries a NEO_RESULT under "state". Only a non-OK result is
             ' reported.
-            If nes("state") <> MELDAREL.Device.NEO240EN.NEO_RESULT.OK Then
-                Dim strErro As String = CType(nes("state"), MELDAREL.Device.NEO240EN.NEO_RESULT).ToString
+            If result("state") <> MELDAREL.Device.NEO240EN.NEO_RESULT.OK Then
+                Dim strErro As String = CType(result("state"), MELDAREL.Device.NEO240EN.NEO_RESULT).ToString
                 MessageBox.Show(strErro, "Error", MessageBoxButtons.OK)
             End If
 
@@ -370,7 +370,7 @@ Partial Public Class formEvents
 
     End Sub
 
-    Private Sub btnAddOp2_Click(sender As Object, e As EventArgs) Handles btnCleanOp2.Click
+    Private Sub btnCleanOp2_Click(sender As Object, e As EventArgs) Handles btnCleanOp2.Click
         lbOp2Index.ClearSelected()
     End Sub
 

@@ -102,7 +102,7 @@ Partial Public Class formEvents
         Dim tag_platform_str As String = String.Empty
         ' This many Op1 sources are listed. It stays 8 when there are 8 or fewer CN sources, or
         ' when none has an id above 100.
-        Dim op1_source_first_investigations As UInt16 = 8
+        Dim op1SourceCount As UInt16 = 8
         If neo.NeoConfig.deviceInfo.isNeoPlus Then
             tag_platform_str = " (AES)"
         Else
@@ -112,12 +112,12 @@ Partial Public Class formEvents
             If neo.NeoConfig.zm.sources_cn.Count > 8 Then
                 For i = 0 To neo.NeoConfig.zm.sources_cn.Count - 1
                     If (neo.NeoConfig.zm.sources_cn(i).id > 100) Then
-                        'We found a first investigation
+                        ' The first source with an id above 100
                         If (i > 8) Then
-                            op1_source_first_investigations = i
+                            op1SourceCount = i
                             Exit For
                         Else
-                            op1_source_first_investigations = 8
+                            op1SourceCount = 8
                             Exit For
                         End If
                     End If
@@ -125,7 +125,7 @@ Partial Public Class formEvents
             End If
         End If
         '---
-        For i = 1 To op1_source_first_investigations
+        For i = 1 To op1SourceCount
             ' Numbering starts at 9. If the first id above 100 is at index 12, this lists "Source
             ' 9" to "Source 20", each with the platform tag.
             lbOp1Source.Items.Add(("Source " & (8 + i).ToString & tag_platform_str))

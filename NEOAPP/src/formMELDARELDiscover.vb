@@ -272,9 +272,9 @@ Public Class formMELDARELDiscover
         End If
 
         'Get data to run
-        Dim devModel As String = dgDevices.SelectedRows(0).Cells(CELL_MAC).Value
+        Dim devMAC As String = dgDevices.SelectedRows(0).Cells(CELL_MAC).Value
         ' The device is addressed by its MAC, taken from the selected row.
-        meldarelDisc.Identify(numIdDuration.Value, devModel, checkUnicastSend.Checked)
+        meldarelDisc.Identify(numIdDuration.Value, devMAC, checkUnicastSend.Checked)
     End Sub
 
     Private Sub btnHardReset_Click(sender As Object, e As EventArgs) Handles btnFactoryReset.Click
@@ -298,7 +298,7 @@ Public Class formMELDARELDiscover
         End If
 
         'Get data to run
-        Dim devSerial As String = dgDevices.SelectedRows(0).Cells(CELL_MAC).Value
+        Dim devMAC As String = dgDevices.SelectedRows(0).Cells(CELL_MAC).Value
 
         'Ask the user
         Dim usAns As DialogResult = MessageBox.Show("This action will clear all device configuration and load its factory default values. Confirm?", "Factory Reset", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
@@ -308,7 +308,7 @@ Public Class formMELDARELDiscover
             Return
         End If
 
-        meldarelDisc.HardReset(devSerial, checkUnicastSend.Checked)
+        meldarelDisc.HardReset(devMAC, checkUnicastSend.Checked)
     End Sub
 
     Private Sub btnSetIP_Click(sender As Object, e As EventArgs) Handles btnSetIP.Click

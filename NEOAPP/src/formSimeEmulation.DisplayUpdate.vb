@@ -33,10 +33,10 @@ Partial Public Class formSimeEmulation
     Private Sub SourceGainChanged(senderIp As String, sourceId() As UInt16, sourceGain() As SByte, sourceMute() As Boolean) Handles myNeo.evSimeSourcesGainChanged
         If sourceId IsNot Nothing Then
             For Each id As UInt16 In sourceId
-                Dim evien As New EventOccurredInfo
-                evien.evCode = EventTypes.SOURCE_CHANGED
-                evien.itemId = id
-                qEvents.Enqueue(evien)
+                Dim evInfo As New EventOccurredInfo
+                evInfo.evCode = EventTypes.SOURCE_CHANGED
+                evInfo.itemId = id
+                qEvents.Enqueue(evInfo)
             Next
         End If
     End Sub

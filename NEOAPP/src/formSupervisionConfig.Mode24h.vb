@@ -14,16 +14,16 @@ Partial Public Class formSupervisionConfig
         ' The warning shows only when the enable box itself is switched on and some entry in
         ' either list is checked.
         If sender.Equals(check24hModeEnabled) And check24hModeEnabled.Checked = True Then
-            Dim primo As Boolean = False
+            Dim anyEolChecked As Boolean = False
             ' listChecksB is read with listChecksA's indexes, so it must hold at least as many
             ' items.
             For index = 0 To listChecksA.Count - 1
                 If listChecksA.Item(index).Checked Or listChecksB.Item(index).Checked Then
-                    primo = True
+                    anyEolChecked = True
                     Exit For
                 End If
             Next
-            If primo Then MessageBox.Show("The 24h mode applies to impedance line and amplifier monitoring, not for EOL.", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            If anyEolChecked Then MessageBox.Show("The 24h mode applies to impedance line and amplifier monitoring, not for EOL.", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
     End Sub
     Private Sub num24hMode_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles num24hModeMinute.ValueChanged, num24hModeHour.ValueChanged

@@ -449,7 +449,7 @@ Partial Public Class formSystem
         Dim r As LibNEODataAccess.NEOResponse
         r = neo.foSetCM2SupervisionDisable(Not checkEnableCM2Supervision.Checked, False)
     End Sub
-    Private Sub checkDisableCM2SwitchRestart_CheckedChanged(sender As Object, e As System.EventArgs) Handles checkEnableCM2SwitchRestart.CheckedChanged
+    Private Sub checkEnableCM2SwitchRestart_CheckedChanged(sender As Object, e As System.EventArgs) Handles checkEnableCM2SwitchRestart.CheckedChanged
         If neo Is Nothing Then Exit Sub
         If Not Iniciado Or Automatico Or Not neo.Connected Then Exit Sub
 

@@ -165,7 +165,7 @@ L0:
         End If
     End Sub
 
-    Private Sub btnCloneVa2Pa_Click(sender As Object, e As EventArgs) Handles btnClonePa2Va.Click
+    Private Sub btnClonePa2Va_Click(sender As Object, e As EventArgs) Handles btnClonePa2Va.Click
         If Iniciado Then
             If Not neo Is Nothing Then
                 If neo.Connected Then

@@ -329,7 +329,7 @@ Public Class myAesView
     ''' and lbChNone add or delete the views themselves. Clicks on cbTx1 and cbTx2 reach this
     ''' handler but return early, because cbTx1_CheckedChanged handles them.
     ''' </summary>
-    Private Sub CheckBox1_Click(sender As Object, e As EventArgs) Handles cb1.Click, cb2.Click, cb3.Click, cb4.Click, cb5.Click, cb6.Click, cb7.Click, cb8.Click, cbTx2.Click, cbTx1.Click
+    Private Sub cbRxChannel_Click(sender As Object, e As EventArgs) Handles cb1.Click, cb2.Click, cb3.Click, cb4.Click, cb5.Click, cb6.Click, cb7.Click, cb8.Click, cbTx2.Click, cbTx1.Click
         Dim index As Byte
         If sender Is cb1 Then
             index = 1

@@ -266,13 +266,13 @@ Partial Public Class MainForm
                 If neo.NeoConfig.deviceInfo.master Then
                     ' And binds tighter than Or, so this warns below version 6, or on version 6
                     ' with build 0. Example: 5.x warns, 6 build 0 warns, 6 build 1 does not.
-                    If neo.NeoConfig.deviceInfo.frontFwVer < 6 Or neo.NeoConfig.deviceInfo.frontFwVer = 6 And neo.NeoConfig.deviceInfo.frontBuildNum < 1 Then
+                    If neo.NeoConfig.deviceInfo.frontFwVer < MAX_ACCEPTED_FW_VERSION_NEOPlus_FRONTAL Or neo.NeoConfig.deviceInfo.frontFwVer = MAX_ACCEPTED_FW_VERSION_NEOPlus_FRONTAL And neo.NeoConfig.deviceInfo.frontBuildNum < MAX_ACCEPTED_FW_VERSION_NEOPlus_FRONTAL_BUILD Then
                         MessageBox.Show("A new front panel firmware is available for this Neo device. Please update to the latest version.",
                                         "Firmware Version Warning", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End If
                 End If
                 If neo.NeoConfig.deviceInfo.etxFwVer = MAX_ACCEPTED_FW_VERSION_NEOPlus Then
-                    If neo.NeoConfig.deviceInfo.etxBuildNum < 1 Then
+                    If neo.NeoConfig.deviceInfo.etxBuildNum < MAX_ACCEPTED_FW_VERSION_NEOPlus_BUILD Then
                         MessageBox.Show("A new firmware build is available for this Neo device. Please update to the latest version.",
                                         "Firmware Version Warning", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End If
@@ -356,15 +356,15 @@ Partial Public Class MainForm
     End Function
 
     Public Function GetLatestFrontFirmwareVersion() As Integer
-        Return 6
+        Return MAX_ACCEPTED_FW_VERSION_NEOPlus_FRONTAL
     End Function
 
     Public Function GetLatestFirmwareBuild() As Integer
-        Return 1
+        Return MAX_ACCEPTED_FW_VERSION_NEOPlus_BUILD
     End Function
 
     Public Function GetLatestFrontFirmwareBuild() As Integer
-        Return 1
+        Return MAX_ACCEPTED_FW_VERSION_NEOPlus_FRONTAL_BUILD
     End Function
 
     Public Function GetLatestMipaudFirmwareVersion() As String

@@ -672,7 +672,7 @@ Err_MD1EMGEJEC_Tick:
                         If Me.localErrors Is Nothing Then
                             'First time events
                             For i As Integer = 0 To actLoc.Length - 1
-                                If actLoc(i) = True Then localErrorsCount += CType(1, UInt16)
+                                If actLoc(i) = True Then localErrorsCount += 1US
                             Next i
                             notify = (localErrorsCount > 0) 'Some error?
                         Else
@@ -681,7 +681,7 @@ Err_MD1EMGEJEC_Tick:
                             ' stored {T,F,F} and new {T,T,F} give a count of 2 and notify.
                             For i As Integer = 0 To Me.localErrors.Length - 1
                                 If actLoc(i) = True Then
-                                    localErrorsCount += CType(1, UInt16)
+                                    localErrorsCount += 1US
                                     If Me.localErrors(i) = False Then
                                         'Local error activation
                                         notify = True

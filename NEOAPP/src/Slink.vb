@@ -189,7 +189,6 @@ Public Class Slink
                 ' SlinkThread's next reconnect starts a new receive.
                 If (socketIsConnected) Then
                     ' continue waiting for more data
-                    Dim locker As New Object()
                     socketRxResult = udpSocket.BeginReceiveFrom(dataBuffer, 0, dataBuffer.Length, 0, udpSocketIpEndpoint, socketRxCallback, udpSocket)
                 End If
             End Try

@@ -48,10 +48,10 @@ Partial Public Class formGPIO
             ' Zero-based items 4 to 7 are channels 5 to 8, so each list needs at least eight
             ' entries.
             For index As Integer = 4 To 7
-                CType(labelsCieZxValues.Item(index), Object).Visible = master Or Not ext4Ch
-                CType(labelsCieZxStatus.Item(index), Object).Visible = master Or Not ext4Ch
-                CType(labelsEOL_A.Item(index), Object).Visible = master Or Not ext4Ch
-                CType(labelsEOL_B.Item(index), Object).Visible = master Or Not ext4Ch
+                labelsCieZxValues.Item(index).Visible = master Or Not ext4Ch
+                labelsCieZxStatus.Item(index).Visible = master Or Not ext4Ch
+                labelsEOL_A.Item(index).Visible = master Or Not ext4Ch
+                labelsEOL_B.Item(index).Visible = master Or Not ext4Ch
             Next index
 
             formModeMaster = master

@@ -95,9 +95,8 @@ Public Class formMELDARELDiscover
 
         If dgDevices.SelectedRows IsNot Nothing AndAlso dgDevices.SelectedRows.Count = 1 Then
             If Not GetRawModel(dgDevices.SelectedRows.Item(0)).ToUpper.Contains("ZES") Then
-                ' Cell 3 is CELL_IP. The caller reads it through DirectConnectIp after the form
-                ' closes.
-                connectIp = dgDevices.SelectedRows.Item(0).Cells.Item(3).Value.ToString
+                ' The caller reads it through DirectConnectIp after the form closes.
+                connectIp = dgDevices.SelectedRows.Item(0).Cells.Item(CELL_IP).Value.ToString
                 Close()
             End If
         End If
@@ -193,7 +192,7 @@ Public Class formMELDARELDiscover
         GroupTools.Enabled = True
 
         'Let user try "connect in neoapp" in all devices (including NEO370 and BCL) BUT not ZES devices 
-        If dgDevices.SelectedRows(0).Cells(0).Value Is Nothing Then
+        If dgDevices.SelectedRows(0).Cells(CELL_MODEL).Value Is Nothing Then
             ' A row with no model value cannot be connected.
             btnConnect.Enabled = False
         Else
@@ -507,13 +506,13 @@ Public Class formMELDARELDiscover
                     ' Last Seen cells are written as "HH:mm:ss", and "H:m:s" also reads those
                     ' two-digit fields. The parsed time falls on today's date, so a row seen 6 s
                     ' ago at 10:00:06 compares as 10:00:00 and turns red.
-                    LastSeen = DateTime.ParseExact(dgDevices.Rows(i).Cells(5).Value, "H:m:s", Nothing)
+                    LastSeen = DateTime.ParseExact(dgDevices.Rows(i).Cells(CELL_LASTSEEN).Value, "H:m:s", Nothing)
                     If (DateTime.Now - LastSeen).TotalSeconds > 5 Then
-                        dgDevices.Rows(i).Cells(5).Style.ForeColor = Color.Red
-                        dgDevices.Rows(i).Cells(5).Style.SelectionForeColor = Color.Red
+                        dgDevices.Rows(i).Cells(CELL_LASTSEEN).Style.ForeColor = Color.Red
+                        dgDevices.Rows(i).Cells(CELL_LASTSEEN).Style.SelectionForeColor = Color.Red
                     Else
-                        dgDevices.Rows(i).Cells(5).Style.ForeColor = Color.Black
-                        dgDevices.Rows(i).Cells(5).Style.SelectionForeColor = Color.Black
+                        dgDevices.Rows(i).Cells(CELL_LASTSEEN).Style.ForeColor = Color.Black
+                        dgDevices.Rows(i).Cells(CELL_LASTSEEN).Style.SelectionForeColor = Color.Black
                     End If
                 Next
             End If

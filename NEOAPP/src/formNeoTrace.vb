@@ -74,8 +74,8 @@ Partial Public Class formNeoTrace
             If i < 3 Then ip += "."
         Next
         With sockets(sockets.Length - 1)
-            ' Must stay equal to TRACE_PORT, the port the device was told to send traces to.
-            .LocalPort = 10000
+            ' TRACE_PORT is the port the device was told to send traces to.
+            .LocalPort = TRACE_PORT
             .RemoteHost = ip
             .RemotePort = 60000
             AddHandler .DataArrival, AddressOf DataArrivalEventHandler
@@ -166,7 +166,7 @@ Partial Public Class formNeoTrace
         ReDim Preserve sockets(sockets.Length)
         sockets(sockets.Length - 1) = New MELDAREL.Tools.UDP
         With sockets(sockets.Length - 1)
-            .LocalPort = 10000
+            .LocalPort = TRACE_PORT
             .RemoteHost = "192.168.1.30"
             .RemotePort = 60000
             AddHandler .DataArrival, AddressOf DataArrivalEventHandler

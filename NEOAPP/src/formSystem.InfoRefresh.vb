@@ -231,7 +231,7 @@ Partial Public Class formSystem
         ' The CM2 advanced settings apply only to non-NeoPlus units with an extension. The panel
         ' visibility follows the loaded checkbox state.
         If Not neo.NeoConfig.deviceInfo.isNeoPlus And neo.NeoConfig.deviceInfo.extension Then
-            '#999 no se indica la version del FW
+            ' no se indica la version del FW
             checkCM2Advanced.Checked = neo.NeoConfig.cm2.advSupervision.enabled
             numCM2RuntimeThreshold.Value = neo.NeoConfig.cm2.advSupervision.runtime_err_threshold
             numCM2FatalThreshold.Value = neo.NeoConfig.cm2.advSupervision.fatal_err_threshold
@@ -288,14 +288,14 @@ Partial Public Class formSystem
         If serialEditionActive Then
             ' 10000 ms after the last keystroke the unsent edit is dropped and the device value is
             ' reloaded.
-            If (Date.Now - serialEditionTimestamp).TotalMilliseconds > 10000 Then
+            If (Date.Now - serialEditionTimestamp).TotalMilliseconds > SERIAL_OR_PLACE_EDITION_TIMEOUT_ms Then
                 serialEditionActive = False
                 need2Update = True
             End If
         End If
 
         If placeEditionActive Then
-            If (Date.Now - placeEditionTimestamp).TotalMilliseconds > 10000 Then
+            If (Date.Now - placeEditionTimestamp).TotalMilliseconds > SERIAL_OR_PLACE_EDITION_TIMEOUT_ms Then
                 placeEditionActive = False
                 need2Update = True
             End If

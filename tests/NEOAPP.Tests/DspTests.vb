@@ -3,7 +3,7 @@ Imports NEOAPP
 Imports MELDAREL.Device
 
 ''' <summary>
-''' The DSP screens (issue 6): the routing page the main window's DSP button opens, and the
+''' The DSP screens: the routing page the main window's DSP button opens, and the
 ''' dialogs its buttons open (input, output, record, monitor, CobraNet, delays, power sharing).
 ''' </summary>
 Public Class DspTests

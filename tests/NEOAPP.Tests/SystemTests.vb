@@ -837,6 +837,8 @@ Public Class SupervisionTests
             Dim local As String = IO.Path.Combine(s.Neo.NEOLDAWorkingPath, "ac.csv")
             If IO.File.Exists(local) Then IO.File.Delete(local)
             Ui.Click(f.btnACStart)
+            ' The read is a file transfer: the main window reports it in a dialog.
+            Ui.AnswerNextDialog("OK", caption:="Info")
             Ui.Click(f.btnGetCSVFile)
             Ui.WaitUntil(Function() IO.File.Exists(local))
             Dim rows() As String = IO.File.ReadAllLines(local)

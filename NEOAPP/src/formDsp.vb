@@ -795,6 +795,9 @@ ErrHandler:
             Exit Sub
 
         End If
+        ' A tick while the link is down keeps the sequence where it was, as an emergency does;
+        ' only a runtime error starts it again.
+        Exit Sub
 ErrHandler:
         check_audio_test_mode_line_counter = 0
 

@@ -138,10 +138,15 @@ Public Class Slink
         udpSocket.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
         ' Connecting the UDP socket fixes the remote end, so Send needs no endpoint and datagrams
         ' from other sources are not delivered.
-        udpSocket.Connect(udpSocketIpEndpoint)
-        ' Only one receive is outstanding at a time, because every receive shares dataBuffer.
-        socketRxResult = udpSocket.BeginReceiveFrom(dataBuffer, 0, dataBuffer.Length, 0, udpSocketIpEndpoint, socketRxCallback, udpSocket)
-        socketIsConnected = True
+        Try
+            udpSocket.Connect(udpSocketIpEndpoint)
+            ' Only one receive is outstanding at a time, because every receive shares dataBuffer.
+            socketRxResult = udpSocket.BeginReceiveFrom(dataBuffer, 0, dataBuffer.Length, 0, udpSocketIpEndpoint, socketRxCallback, udpSocket)
+            socketIsConnected = True
+        Catch ex As SocketException
+            ' An unreachable network or an address that can't be connected: the flag stays False
+            ' and SlinkThread tries again later.
+        End Try
     End Sub
 
     ''' <summary>

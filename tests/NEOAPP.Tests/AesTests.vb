@@ -91,6 +91,10 @@ Public Class AesTests
             Dim v As myAesView = AddView(f, IP)
             Assert.Equal("Device with IP " & IP & " is already being monitored.", MessageAfter(Sub() AddView(f, IP)))
             Assert.Single(f.SplitContainer1.Panel2.Controls.OfType(Of myAesView)())
+            ' An address the socket can't connect to gives a view without a link, and the program goes on.
+            Dim unlinked As myAesView = AddView(f, "127.255.255.255")
+            Ui.Pump(300)
+            Assert.False(unlinked.slinkConnection.sendCommand(New Byte() {1}))
 
             ' Another panel replaces the monitor: its views' links close (their threads would keep the program alive).
             s.Open(Of formAesModule)(s.Main.btnAesModule)

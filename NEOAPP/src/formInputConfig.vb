@@ -108,6 +108,12 @@ Public Class formInputConfig
     '
     Private Sub Salir() Handles btnBack.Click
         On Error Resume Next
+        ' Edits still waiting for the quiet period are sent before the screen closes.
+        If listPendingActions IsNot Nothing Then
+            For pending As Integer = 1 To listPendingActions.Count
+                SendPendingActions()
+            Next
+        End If
         Me.Close()
         ' The form is disposed here. Handlers that still run afterwards must not rely on
         ' ControlesEQ.

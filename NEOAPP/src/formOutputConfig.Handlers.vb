@@ -84,6 +84,12 @@ Partial Public Class formOutputConfig
 
     Private Sub Salir() Handles btnBack.Click
         On Error Resume Next
+        ' Edits still waiting for the quiet period are sent before the screen closes.
+        If listPendingActions IsNot Nothing Then
+            For pending As Integer = 1 To listPendingActions.Count
+                SendPendingActions()
+            Next
+        End If
         Me.Close()
         ControlesEQ = Nothing
         Me.Dispose()

@@ -210,9 +210,11 @@ Public Class DspTests
                     Assert.Equal("3", d.labelVolume.Text)
                     Assert.Equal(0, CInt(cfg.adau.inProc(1).volume_dB))
 
-                    ' Back closes the dialog.
+                    ' Back closes the dialog and sends the edit made just before it.
+                    Drag(d.scrollGain, -9)
                     Ui.Click(d.btnBack)
                     Assert.True(d.IsDisposed)
+                    Assert.Equal(-9, CInt(cfg.adau.inProc(0).volume_dB))
                 End Sub)
             ' The main window takes clicks again.
             Assert.True(s.Main.Enabled)
@@ -262,9 +264,11 @@ Public Class DspTests
                     s.Neo.foSetToneGenerator(2, 2, False, 1000, False)
                     Ui.WaitUntil(Function() d.rbToneOFF.Checked AndAlso d.numToneFreq.Value = 1000)
 
-                    ' Escape closes the dialog.
+                    ' Escape closes the dialog and sends the edit made just before it.
+                    Drag(d.scrollGain, -12)
                     d.GetType().GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(d, {New KeyEventArgs(Keys.Escape)})
                     Assert.True(d.IsDisposed)
+                    Assert.Equal(-12, CInt(cfg.adau.outProc(1).volume_dB))
                 End Sub)
             Assert.True(s.Main.Enabled)
         End Using

@@ -292,14 +292,14 @@ Public Class formSerialPorts
         ' A VCC can be added only while a free address and at least one zone exist.
         btnAddVCC.Enabled = ((cbAddr.Items.Count > 0) And (cbZones.Items.Count > 0))
 
-        ' Modbus
+        ' Modbus: during an edit the view keeps the mode and value being edited.
         If (neo.NeoConfig.modbusConfig.enabled = False) Then
-            Call Me.ModbusUpdateConfigurationView(0) ' Disabled
+            If Not (Me.modbusEditActive) Then Call Me.ModbusUpdateConfigurationView(0) ' Disabled
         ElseIf (neo.NeoConfig.modbusConfig.mode_rtu = True) Then
-            Call Me.ModbusUpdateConfigurationView(1) ' MODBUS-RTU
+            If Not (Me.modbusEditActive) Then Call Me.ModbusUpdateConfigurationView(1) ' MODBUS-RTU
             ModbusNumericCustomLabelData.Text = neo.NeoConfig.modbusConfig.rtu_addr.ToString()
         ElseIf (neo.NeoConfig.modbusConfig.mode_tcp = True) Then
-            Call Me.ModbusUpdateConfigurationView(2) ' MODBUS-TCP
+            If Not (Me.modbusEditActive) Then Call Me.ModbusUpdateConfigurationView(2) ' MODBUS-TCP
             ModbusNumericCustomLabelData.Text = neo.NeoConfig.modbusConfig.tcp_port.ToString()
         End If
         Call Me.ModbusUpdateConfigurationParameters()

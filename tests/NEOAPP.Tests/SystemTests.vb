@@ -599,6 +599,10 @@ Public Class SerialPortsTests
             Ui.Click(f.buttonEditModbus)
             f.ModbusMode.SelectedIndex = 1
             f.ModbusNumericCustom.Value = 17
+            ' A refresh from the device meanwhile leaves the edit as it is.
+            s.Neo.foSetSerialPortConfig(True, NEO240EN.SERIAL_MODES.MODE_485, NEO240EN.SERIAL_BAUD_RATES.BR_38400, NEO240EN.SERIAL_PARITY.EVEN, NEO240EN.SERIAL_STOP_BITS.TWO, False)
+            Ui.WaitUntil(Function() CInt(f.cbBaudRatesVA.SelectedItem) = 38400)
+            Assert.Equal("RTU Address", f.ModbusLabelCustom.Text)
             Ui.Click(f.buttonConfirmModbus)
             Assert.True(s.Neo.NeoConfig.modbusConfig.mode_rtu)
             Assert.Equal(17, s.Neo.NeoConfig.modbusConfig.rtu_addr)

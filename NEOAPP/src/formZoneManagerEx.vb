@@ -311,12 +311,12 @@ L0:
     End Sub
 
     Private Sub BuildLiveSourcesComboValues()
-        Using sourcePrioComboColumn As DataGridViewComboBoxColumn = CType(Me.dgLiveSources.Columns(Me.colLiveSourcePrio.Index), DataGridViewComboBoxColumn)
-            ReDim liveSoucesComboValues(0 To sourcePrioComboColumn.Items.Count - 1)
-            For x As Int32 = 0 To sourcePrioComboColumn.Items.Count - 1
-                liveSoucesComboValues(x) = sourcePrioComboColumn.Items(x).ToString
-            Next
-        End Using
+        ' The column stays the grid's own, so it is read and not disposed.
+        Dim sourcePrioComboColumn As DataGridViewComboBoxColumn = CType(Me.dgLiveSources.Columns(Me.colLiveSourcePrio.Index), DataGridViewComboBoxColumn)
+        ReDim liveSoucesComboValues(0 To sourcePrioComboColumn.Items.Count - 1)
+        For x As Int32 = 0 To sourcePrioComboColumn.Items.Count - 1
+            liveSoucesComboValues(x) = sourcePrioComboColumn.Items(x).ToString
+        Next
         Me.dgLiveSources.NotifyCurrentCellDirty(True)
     End Sub
 
@@ -362,13 +362,14 @@ L0:
         Dim newPrio As Integer
         Dim overrideSys As MELDAREL.Device.NEO240EN.LIVE_SOURCES_MODE_FLAGS = 0
 
-        Dim cellPrio As String = Me.dgLiveSources.Rows(index).Cells(Me.colLiveSourcePrio.Index).Value.ToString
+        ' A cell the device never filled reads as empty text.
+        Dim cellPrio As String = Convert.ToString(Me.dgLiveSources.Rows(index).Cells(Me.colLiveSourcePrio.Index).Value)
         newPrio = GetNumberFromString(cellPrio)
         ' An item with no readable level is not sent.
         If newPrio < 0 Then Exit Sub
         newPrioLevel = CType(newPrio, MELDAREL.Device.NEO240EN.LIVE_SOURCES_PRIO_LEVELS)
         ' The volume must parse as an SByte (-128..127); otherwise nothing is sent.
-        If Not SByte.TryParse(Me.dgLiveSources.Rows(index).Cells(colLiveSourceVol.Index).Value.ToString, newVol) Then Exit Sub
+        If Not SByte.TryParse(Convert.ToString(Me.dgLiveSources.Rows(index).Cells(colLiveSourceVol.Index).Value), newVol) Then Exit Sub
         If CType(dgLiveSources.Rows(index).Cells(colLiveSourceOverrideVol.Index).Value, Boolean) = True Then
             overrideSys += MELDAREL.Device.NEO240EN.LIVE_SOURCES_MODE_FLAGS.OVER_SYS_VOL
         End If

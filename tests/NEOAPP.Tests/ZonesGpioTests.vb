@@ -908,6 +908,8 @@ Public Class ZoneManagerExTests
     <Fact>
     Public Sub LiveSourcesAndTheirTransmission()
         Using s As New AppSession(60933, ip:=Ip, deviceOptions:={"--master", "0", "--model-code", "6"})
+            ' The device reports six live sources for its eight outputs.
+            ReDim Preserve s.Neo.NeoConfig.zm_ex.liveSources(5)
             Dim f As formZoneManagerEx = s.Open(Of formZoneManagerEx)(s.Main.btnZoneManager)
             Ui.WaitUntil(Function() f.TabControlMain.TabPages.Contains(f.TabPage1))
             f.TabControlMain.SelectedTab = f.TabPage1
@@ -937,9 +939,11 @@ Public Class ZoneManagerExTests
             Ui.WaitUntil(Function() f.labelStreamIP.Text = "(IP:239.1.1.30  MAC: 01:00:5E:01:01:1E)")
             Assert.Equal("[3]  Over SIME sources", Cell(dg, f.colLiveSourcePrio.Index, 2))
             Assert.Equal("True", Cell(dg, f.colLiveSrcTxDisabled.Index, 4))
-            ' Refused: a volume above 12 dB.
+            ' Refused: a volume above 12 dB, and a volume on a row the device left empty.
             Type(dg, f.colLiveSourceVol.Index, 2, "20")
             Assert.Equal(-10, CInt(s.Neo.NeoConfig.zm_ex.liveSources(2).volume))
+            Type(dg, f.colLiveSourceVol.Index, 7, "-5")
+            Assert.Equal(6, s.Neo.NeoConfig.zm_ex.liveSources.Length)
         End Using
     End Sub
 End Class

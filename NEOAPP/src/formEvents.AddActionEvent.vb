@@ -197,12 +197,15 @@ Partial Public Class formEvents
                     Else
                         mRepeats = numMsgRepetitions.Value
                     End If
-                    If rbSlot1.Checked Then
-                        ' The first two characters of the trimmed message entry are its id. The
-                        ' last argument selects slot 1 or 2.
-                        newActionData = neo.fBuildActionPlayMsg(cbMsgAvailable.SelectedItem.ToString.Trim.Substring(0, 2), mRepeats, 1)
-                    Else
-                        newActionData = neo.fBuildActionPlayMsg(cbMsgAvailable.SelectedItem.ToString.Trim.Substring(0, 2), mRepeats, 2)
+                    ' With no message chosen nothing is built.
+                    If cbMsgAvailable.SelectedIndex >= 0 Then
+                        If rbSlot1.Checked Then
+                            ' The first two characters of the trimmed message entry are its id. The
+                            ' last argument selects slot 1 or 2.
+                            newActionData = neo.fBuildActionPlayMsg(cbMsgAvailable.SelectedItem.ToString.Trim.Substring(0, 2), mRepeats, 1)
+                        Else
+                            newActionData = neo.fBuildActionPlayMsg(cbMsgAvailable.SelectedItem.ToString.Trim.Substring(0, 2), mRepeats, 2)
+                        End If
                     End If
 
                 Case 8 'delay

@@ -557,6 +557,18 @@ Public Class EventsTests
             Assert.Equal(0, s.Neo.NeoConfig.events.aCount)
             Assert.Equal(0, s.Neo.NeoConfig.events.eCount)
         End Using
+
+        ' A message play with no message to choose: below firmware 125, nothing recorded.
+        Using s As New AppSession(60816, ip:=IP, deviceOptions:={"--etxfw", "121"}), off As New EditModeOff(s)
+            Dim f As formEvents = OpenEvents(s)
+            EnterEditMode(f)
+            f.TabControl1.SelectedTab = f.TabPageAct
+            f.lbAAvailable.SelectedIndex = 7
+            Assert.Equal(0, f.cbMsgAvailable.Items.Count)
+            Ui.Click(f.btnAddAction)
+            Ui.Pump(300)
+            Assert.Equal(0, s.Neo.NeoConfig.events.aCount)
+        End Using
     End Sub
 
     <Fact>

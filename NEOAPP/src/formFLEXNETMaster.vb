@@ -1280,11 +1280,12 @@ exErr:
 
     Private Sub formFlexnetMaster_SizeChanged(sender As System.Object, e As System.EventArgs) Handles Me.SizeChanged
         ' SizeChanged also fires while InitializeComponent sets the size, before the fields exist.
-        ' Iniciado is still False then.
+        ' Iniciado is still False then. A top-level window has no parent and follows its own width.
         If Not Iniciado Then Return
-        Me.GroupBoxLinkedDevs.Width = Me.Parent.Width - Me.GroupBoxLinkedDevs.Location.X - 20
+        Dim areaWidth As Integer = If(Me.Parent Is Nothing, Me.ClientSize.Width, Me.Parent.Width)
+        Me.GroupBoxLinkedDevs.Width = areaWidth - Me.GroupBoxLinkedDevs.Location.X - 20
 
-        Me.GroupBoxExtraInfo.Width = Me.Parent.Width - Me.GroupBoxExtraInfo.Location.X - 20
+        Me.GroupBoxExtraInfo.Width = areaWidth - Me.GroupBoxExtraInfo.Location.X - 20
         LayoutLinkMonitorPanels()
     End Sub
 

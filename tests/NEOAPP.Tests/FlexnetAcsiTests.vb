@@ -124,6 +124,13 @@ Public Class FlexnetMasterTests
             Assert.True(f.btnDiscover.Enabled)
             Ui.Click(f.btnDiscover)
             Ui.WaitUntil(Function() f.dgFlexDevices.Rows.Cast(Of DataGridViewRow)().Any(Function(r) "127.0.0.119".Equals(r.Cells(5).Value) AndAlso "9009".Equals(r.Cells(2).Value)))
+
+            ' Opened as a window of its own, the lists follow the window's width.
+            Using w As New formFlexnetMaster(s.Neo, Point.Empty)
+                w.Show()
+                w.Width += 100
+                Assert.Equal(w.ClientSize.Width - w.GroupBoxLinkedDevs.Left - 20, w.GroupBoxLinkedDevs.Width)
+            End Using
         End Using
     End Sub
 

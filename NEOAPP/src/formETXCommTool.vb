@@ -311,8 +311,8 @@ nop:
         If dgRegistersTable.Rows Is Nothing Then Exit Sub
 
         ' Accepts hex with an optional 0x prefix in either case. For example, "0x1f" becomes 1 *
-        ' 16 + 15 = 31. An empty entry parses as 0.
-        val = dgRegistersTable.Rows(e.RowIndex).Cells(colNewVal.Index).Value.ToUpper
+        ' 16 + 15 = 31. An empty or cleared entry parses as 0.
+        val = Convert.ToString(dgRegistersTable.Rows(e.RowIndex).Cells(colNewVal.Index).Value).ToUpper
         valid = True
         If val.Length >= 2 Then
             If val.Substring(0, 2) = "0X" Then val = val.Substring(2)
@@ -1005,7 +1005,7 @@ nop:
         Dim ret(5) As Byte
         Dim i As Integer
 
-        strRow = dgStaticMAC.Rows(rowIndex).Cells(col_macAddr.Index).Value
+        strRow = Convert.ToString(dgStaticMAC.Rows(rowIndex).Cells(col_macAddr.Index).Value)
         macData = strRow.ToUpper().Split(New Char() {":", "."})
         If macData.Length <> 6 Then
             Return Nothing

@@ -179,7 +179,11 @@ Partial Public Class formNeoTrace
 
         Dim stData As String = String.Empty
 
-        sockets(0).GetData(stData)
+        ' Every socket raises this event, so the datagram is read from the socket that holds it.
+        For Each socket As MELDAREL.Tools.UDP In sockets
+            socket.GetData(stData)
+            If stData.Length > 0 Then Exit For
+        Next
 
         ' Datagrams of 16 characters or fewer are dropped. Longer ones split after the 16th
         ' character; a 20-character datagram gives a 16-character source field and 4 characters of
